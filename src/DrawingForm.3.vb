@@ -1,0 +1,269 @@
+Option Strict Off
+Option Explicit On
+Partial Public Class DrawingForm
+    Inherits System.Windows.Forms.Form
+
+	Friend WithEvents coordinateLabel As System.Windows.Forms.Label
+
+	Private Sub PrintSummaryLine()
+		
+		' The arc routines store Moto3 * 2 or Moto2 * 2 times the scale in ArcRadius. It is halved
+		' in place here, so the shared value stays halved afterwards and each further call halves
+		' it again.
+		SharedState.ArcRadius = (SharedState.ArcRadius / 2)
+		
+		Dim anatax As Single
+		' The written point is the centre minus one radius. For example, CenterX 100, ArcCenterX
+		' 20, OffsetX 0 and a halved radius of 10 give 110.
+		anatax = SharedState.CenterX + SharedState.ArcCenterX + SharedState.OffsetX - SharedState.ArcRadius
+		
+		Dim anatay As Single
+		anatay = SharedState.CenterY + SharedState.ArcCenterY + SharedState.OffsetY - SharedState.ArcRadius
+		
+		Dim anata2 As String
+		Dim anatax2, anatay2, anataw2, anatawu2, anatawz2 As String
+		' Str puts a leading space before non-negative numbers and always uses "." as the decimal
+		' separator, whatever the locale; Trim drops the space.
+		anatax2 = Trim(Str(anatax))
+		anatay2 = Trim(Str(anatay))
+		
+		anataw2 = Trim(Str(SharedState.ArcRadius))
+		anatawu2 = Trim(Str(SharedState.ArcStartAngle))
+		anatawz2 = Trim(Str(SharedState.ArcEndAngle))
+		
+		' Fields are separated by three spaces and the record ends with two zero fields.
+		' FileNumber must already be open for output.
+		anata2 = "ci" & "   " & anatax2 & "   " & anatay2 & "   "
+		anata2 = anata2 & anataw2 & "   " & anatawu2 & "   " & anatawz2 & "   "
+		anata2 = anata2 & "0" & "     " & "0"
+		
+		PrintLine(SharedState.FileNumber, anata2)
+		
+	End Sub
+	Private Sub DrawOutline()
+		
+		Dim moziretu() As String
+		ReDim moziretu(10)
+		' Split replaces the array made by ReDim. HeaderText needs at least three "x"-separated
+		' parts, or reading moziretu(1) or moziretu(2) throws. Val gives 0 for a part that does
+		' not start with a number.
+		moziretu = Split(SharedState.HeaderText, "x")
+		Dim moziretuX As Integer
+		moziretuX = UBound(moziretu)
+		
+		Dim moto01, moto02, Moto1, Moto2, Moto3, Moto4, Moto5, Moto6 As Single
+		moto01 = Val(moziretu(0))
+		Dim MotoSeni1 As Single
+		MotoSeni1 = PreviewPictureBox.Height * 0.75
+		Select Case SharedState.DrawMode
+			Case "jww図面" '用紙からの倍率の算出（jww）
+				SharedState.ReservedDoubleH = 1
+			Case "VB2010"
+				' The scale fits the first dimension into three quarters of the preview height,
+				' rounded half up to two decimals. For example, a height of 400 gives 300, and a
+				' first dimension of 250 gives 300 / 250 = 1.2.
+				SharedState.ReservedDoubleH = Int(MotoSeni1 / moto01 * 100 + 0.5) / 100 'VB2010
+			Case Else
+				' For any other mode, ReservedDoubleH keeps its previous value.
+				Diagnostics.Debugger.Break()
+		End Select
+		moto02 = Val(moziretu(1))
+		Moto1 = Val(moziretu(2))
+		Moto2 = SharedState.Entries(SharedState.ColumnCount).sw
+		Moto3 = SharedState.Entries(SharedState.ColumnCount).sx
+		
+		Moto4 = moto01 / 2
+		Moto5 = moto02 / 2
+		
+		SharedState.Spacing = 15
+		
+		' This call comes after the scale and Spacing are set, since it receives both.
+		Call BuildPointTable(SharedState.ReservedDoubleH, Moto4, Moto5, SharedState.Spacing)
+		
+		' The drawing code mirrors with "* -1", which reflects about zero, not about OriginX or
+		' OriginY. Lines and outline stay centred only while both are 0.
+		SharedState.OriginX = 0 '描く要素Aのx方向
+		SharedState.OriginY = 0 '描く要素Aのy方向
+		
+		SharedState.LineLabel = "中心線の1本目"
+		' The centre lines reach 5 units past the outline at each end, before scaling.
+		Moto6 = 5
+		SharedState.CurrentPen = New Pen(SharedState.CenterLineColor, 1)
+		SharedState.EntityKind = "直線"
+		SharedState.CurrentPen.DashStyle = System.Drawing.Drawing2D.DashStyle.DashDot
+		SharedState.StartX = SharedState.OriginX
+		SharedState.EndX = SharedState.StartX
+		SharedState.StartY = (SharedState.OriginY - Moto4 - Moto6) * SharedState.ReservedDoubleH
+		SharedState.EndY = SharedState.StartY * -1
+		Call ApplyHeadMirror()
+		
+		SharedState.LineLabel = "中心線の2本目"
+		SharedState.StartX = (SharedState.OriginX - Moto5 - Moto6) * SharedState.ReservedDoubleH
+		SharedState.EndX = SharedState.StartX * -1
+		SharedState.StartY = SharedState.OriginY
+		SharedState.EndY = SharedState.StartY
+		Call ApplyHeadMirror()
+		
+		SharedState.LineLabel = "普通の線"
+		
+		' Only "通常" and "反転" are matched. Any other value in ReservedTextI or ReservedTextJ leaves
+		' only the two centre lines drawn.
+		Select Case SharedState.ReservedTextI
+			Case "通常" '段落ちの種類（通常なら１、反転で２）
+				Select Case SharedState.ReservedTextJ
+					Case "通常" '段落ちの種類（通常なら１、反転で２）
+						Call DrawStandardEdges(moto01, moto02, Moto1, Moto4, Moto5, Moto3, Moto2) '通常
+						
+					Case "反転" '段落ちの種類（通常なら１、反転で２）
+						Call DrawFlippedEdges(moto01, moto02, Moto1, Moto4, Moto5, Moto3, Moto2) '段落ちの鋼管の位置が幅に関係しない場合
+				End Select
+			Case "反転" '段落ちの種類（通常なら１、反転で２）
+				Select Case SharedState.ReservedTextJ
+					Case "通常" '段落ちの種類（通常なら１、反転で２）
+						Call DrawBendLeft(moto01, moto02, Moto1, Moto4, Moto5, Moto3, Moto2) '通常
+						
+					Case "反転" '段落ちの種類（通常なら１、反転で２）
+						Call DrawBendRight(moto01, moto02, Moto1, Moto4, Moto5, Moto3, Moto2) '段落ちの鋼管の位置が幅に関係しない場合
+				End Select
+				
+		End Select
+		
+	End Sub
+	''' <summary>
+	''' Draws six straight edges and three arcs around OriginX and OriginY. Each value is scaled by
+	''' ReservedDoubleH before ApplyHeadMirror or AlignPartWithOffset receives it.
+	''' </summary>
+	Private Sub DrawStandardEdges(ByVal bh As Object, ByVal bw As Object, ByVal bt As Object, ByVal Moto4 As Object, ByVal Moto5 As Object, ByVal Moto3 As Object, ByVal Moto2 As Object)
+		'角が右の場合の通常
+		SharedState.CurrentPen = New Pen(SharedState.NormalLineColor, 1)
+		SharedState.EntityKind = "直線"
+		SharedState.StartX = (SharedState.OriginX - Moto5) * SharedState.ReservedDoubleH
+		SharedState.EndX = SharedState.StartX
+		SharedState.StartY = (SharedState.OriginY - Moto4) * SharedState.ReservedDoubleH
+		SharedState.EndY = SharedState.StartY * -1
+		Call ApplyHeadMirror()
+		
+		SharedState.StartX = (SharedState.OriginX - Moto5 + bt) * SharedState.ReservedDoubleH
+		SharedState.EndX = SharedState.StartX
+		SharedState.StartY = (SharedState.OriginY + Moto4 - Moto3) * SharedState.ReservedDoubleH
+		SharedState.EndY = (SharedState.OriginY - Moto4 + bt + Moto2) * SharedState.ReservedDoubleH
+		Call ApplyHeadMirror()
+		
+		SharedState.StartX = (SharedState.OriginX - Moto5) * SharedState.ReservedDoubleH
+		SharedState.EndX = (SharedState.OriginX - Moto5 + (bt - Moto3)) * SharedState.ReservedDoubleH
+		SharedState.StartY = (SharedState.OriginY + Moto4) * SharedState.ReservedDoubleH
+		SharedState.EndY = SharedState.StartY
+		Call ApplyHeadMirror()
+		
+		SharedState.StartX = (SharedState.OriginX - Moto5 + bt + Moto2) * SharedState.ReservedDoubleH
+		SharedState.EndX = (SharedState.OriginX + Moto5 - Moto3) * SharedState.ReservedDoubleH
+		SharedState.StartY = (SharedState.OriginY - Moto4 + bt) * SharedState.ReservedDoubleH
+		SharedState.EndY = SharedState.StartY
+		Call ApplyHeadMirror()
+		
+		SharedState.StartX = (SharedState.OriginX - Moto5) * SharedState.ReservedDoubleH
+		SharedState.EndX = SharedState.StartX * -1
+		SharedState.StartY = (SharedState.OriginY - Moto4) * SharedState.ReservedDoubleH
+		SharedState.EndY = SharedState.StartY
+		Call ApplyHeadMirror()
+		SharedState.StartX = (SharedState.OriginX + Moto5) * SharedState.ReservedDoubleH
+		SharedState.EndX = SharedState.StartX
+		SharedState.StartY = (SharedState.OriginY - Moto4) * SharedState.ReservedDoubleH
+		SharedState.EndY = (SharedState.OriginY - Moto4 + (bt - Moto3)) * SharedState.ReservedDoubleH
+		Call ApplyHeadMirror()
+		
+		SharedState.EntityKind = "円弧"
+		SharedState.ArcCenterX = (SharedState.OriginX - Moto5 + bt) * SharedState.ReservedDoubleH
+		SharedState.ArcCenterY = (SharedState.OriginY + Moto4) * SharedState.ReservedDoubleH
+		' PrintSummaryLine halves this value before writing it.
+		SharedState.ArcRadius = (Moto3 * 2) * SharedState.ReservedDoubleH
+		SharedState.ArcStartAngle = 0
+		SharedState.ArcEndAngle = 90
+		Call AlignPartWithOffset()
+		
+		SharedState.ArcCenterX = (SharedState.OriginX + Moto5) * SharedState.ReservedDoubleH
+		SharedState.ArcCenterY = (SharedState.OriginY - Moto4 + bt) * SharedState.ReservedDoubleH
+		SharedState.ArcRadius = (Moto3 * 2) * SharedState.ReservedDoubleH
+		SharedState.ArcStartAngle = 0
+		SharedState.ArcEndAngle = 90
+		Call AlignPartWithOffset()
+		
+		SharedState.ArcCenterX = (SharedState.OriginX - Moto5 + bt) * SharedState.ReservedDoubleH
+		SharedState.ArcCenterY = (SharedState.OriginY - Moto4 + bt) * SharedState.ReservedDoubleH
+		SharedState.ArcRadius = (Moto2 * 2) * SharedState.ReservedDoubleH
+		SharedState.ArcStartAngle = 180
+		SharedState.ArcEndAngle = 90
+		Call AlignPartWithOffset()
+		
+	End Sub
+	''' <summary>
+	''' This mirrors DrawStandardEdges across the vertical axis. Every x is negated (−Moto5 becomes
+	''' +Moto5, +bt becomes −bt), every y is kept, and the arc angles are changed to match, so
+	''' change both routines together.
+	''' </summary>
+	Private Sub DrawFlippedEdges(ByVal bh As Object, ByVal bw As Object, ByVal bt As Object, ByVal Moto4 As Object, ByVal Moto5 As Object, ByVal Moto3 As Object, ByVal Moto2 As Object)
+		'角が右の場合の通常
+		SharedState.CurrentPen = New Pen(SharedState.NormalLineColor, 1)
+		SharedState.EntityKind = "直線"
+		SharedState.StartX = (SharedState.OriginX + Moto5) * SharedState.ReservedDoubleH
+		SharedState.EndX = SharedState.StartX
+		SharedState.StartY = (SharedState.OriginY - Moto4) * SharedState.ReservedDoubleH
+		SharedState.EndY = SharedState.StartY * -1
+		Call ApplyHeadMirror()
+		
+		SharedState.StartX = (SharedState.OriginX + Moto5 - bt) * SharedState.ReservedDoubleH
+		SharedState.EndX = SharedState.StartX
+		SharedState.StartY = (SharedState.OriginY + Moto4 - Moto3) * SharedState.ReservedDoubleH
+		SharedState.EndY = (SharedState.OriginY - Moto4 + bt + Moto2) * SharedState.ReservedDoubleH
+		Call ApplyHeadMirror()
+
+		SharedState.StartX = (SharedState.OriginX + Moto5) * SharedState.ReservedDoubleH
+		SharedState.EndX = (SharedState.OriginX + Moto5 - (bt - Moto3)) * SharedState.ReservedDoubleH
+		SharedState.StartY = (SharedState.OriginY + Moto4) * SharedState.ReservedDoubleH
+		SharedState.EndY = SharedState.StartY
+		Call ApplyHeadMirror()
+		
+		SharedState.StartX = (SharedState.OriginX + Moto5 - bt - Moto2) * SharedState.ReservedDoubleH
+		SharedState.EndX = (SharedState.OriginX - Moto5 + Moto3) * SharedState.ReservedDoubleH
+		SharedState.StartY = (SharedState.OriginY - Moto4 + bt) * SharedState.ReservedDoubleH
+		SharedState.EndY = SharedState.StartY
+		Call ApplyHeadMirror()
+		
+		SharedState.StartX = (SharedState.OriginX - Moto5) * SharedState.ReservedDoubleH
+		SharedState.EndX = SharedState.StartX * -1
+		SharedState.StartY = (SharedState.OriginY - Moto4) * SharedState.ReservedDoubleH
+		SharedState.EndY = SharedState.StartY
+		Call ApplyHeadMirror()
+		
+		SharedState.StartX = (SharedState.OriginX - Moto5) * SharedState.ReservedDoubleH
+		SharedState.EndX = SharedState.StartX
+		SharedState.StartY = (SharedState.OriginY - Moto4) * SharedState.ReservedDoubleH
+		SharedState.EndY = (SharedState.OriginY - Moto4 + (bt - Moto3)) * SharedState.ReservedDoubleH
+		Call ApplyHeadMirror()
+		
+		SharedState.EntityKind = "円弧"
+		SharedState.ArcCenterX = (SharedState.OriginX + Moto5 - bt) * SharedState.ReservedDoubleH
+		SharedState.ArcCenterY = (SharedState.OriginY + Moto4) * SharedState.ReservedDoubleH
+		SharedState.ArcRadius = (Moto3 * 2) * SharedState.ReservedDoubleH
+		SharedState.ArcStartAngle = 90
+		SharedState.ArcEndAngle = 90
+		Call AlignPartWithOffset()
+		
+		SharedState.ArcCenterX = (SharedState.OriginX - Moto5) * SharedState.ReservedDoubleH
+		
+		SharedState.ArcCenterY = (SharedState.OriginY - Moto4 + bt) * SharedState.ReservedDoubleH
+		SharedState.ArcRadius = (Moto3 * 2) * SharedState.ReservedDoubleH
+		SharedState.ArcStartAngle = 90
+		SharedState.ArcEndAngle = 90
+		Call AlignPartWithOffset()
+		
+		SharedState.ArcCenterX = (SharedState.OriginX + Moto5 - bt) * SharedState.ReservedDoubleH
+		SharedState.ArcCenterY = (SharedState.OriginY - Moto4 + bt) * SharedState.ReservedDoubleH
+		SharedState.ArcRadius = (Moto2 * 2) * SharedState.ReservedDoubleH
+		SharedState.ArcStartAngle = 270
+		SharedState.ArcEndAngle = 90
+		Call AlignPartWithOffset()
+		
+    End Sub
+
+End Class

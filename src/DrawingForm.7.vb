@@ -1,0 +1,626 @@
+Partial Public Class DrawingForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Button5 As System.Windows.Forms.Button
+
+#Region "Subs"
+    ''' <summary>
+    ''' Copies the command lines Names(1..StatusCode) into JWC_TEMP.txt in the current directory. It
+    ''' also appends layer and colour settings and a footer, writes a finish log, and then ends the
+    ''' application.
+    ''' </summary>
+    Private Sub ExportJwwScript()
+        'jwwファイルを作成する
+        Dim i As Object
+        Dim bf As String = ""
+        ' Defaults that stay in effect when no "lt" or "lc" line is present.
+        Dim unit1 As String = 1
+        SharedState.NoteText = 2
+        Dim ys As String, xs As String, ys1 As String, ls As String
+        Dim lz As Object
+        Dim sk As Object, ts As String, sl As Integer
+        Dim fn As String = "JWC_TEMP.txt"
+        '--------------------------------------
+        '一時jwfileに下記のコマンドを書き込む
+        '--------------------------------------
+        SharedState.FileNumber = FreeFile()
+        FileOpen(SharedState.FileNumber, fn, OpenMode.Output)
+        For i = 1 To SharedState.StatusCode
+            ys = SharedState.Names(i)
+            ' Lines starting with "hq" are the only ones not copied to the script.
+            If Mid(ys, 1, 2) <> "hq" Then PrintLine(SharedState.FileNumber, ys) 'reset では無い時書き込み
+            If Mid(ys, 1, 3) = "hp1" Then
+                ' An "hp1" line must have at least five space-separated fields. Fields 3 and 4
+                ' become the centre point.
+                sk = Split(ys, " ") ' 座標分離
+                xs = sk(0) : ys1 = sk(1) : ls = sk(2)
+                SharedState.CenterX = Val(sk(3)) : SharedState.CenterY = Val(sk(4))
+                lz = UBound(sk)
+            End If
+            If Mid(ys, 1, 2) = "lt" Then
+                ts = Trim(ys)
+                sl = Len(ts)
+                ' Everything after the two-letter prefix of the trimmed line is kept.
+                unit1 = Mid(ts, 3, sl - 2)
+            End If
+            If Mid(ys, 1, 2) = "lc" Then
+                ts = Trim(ys)
+                sl = Len(ts)
+                SharedState.NoteText = Mid(ts, 3, sl - 2)
+            End If
+        Next
+
+        '外部作図用の初期値を代入
+        SharedState.OffsetX = SharedState.BoundsList(SharedState.GroupCount).X
+        SharedState.OffsetY = SharedState.BoundsList(SharedState.GroupCount).Y
+        If CheckBoxTwo.Checked = False Then
+            SharedState.DrawSetting = "作図しない"
+        Else
+            SharedState.DrawSetting = "作図する"
+        End If
+        ' When checked, the values read from the "lt"/"lc" lines are used. Otherwise the two
+        ' combo-box indexes are used.
+        If CheckBoxOne.Checked = True Then
+            SharedState.CenterLayer = unit1
+            SharedState.ColorCode = SharedState.NoteText
+        Else
+            SharedState.CenterLayer = SharedState.ProjectNote
+            SharedState.ColorCode = SharedState.ProjectName
+        End If
+        SharedState.DrawMode = "jww図面"
+        SharedState.ExportCount = 0
+
+        Dim ck As String
+        ' DispatchByCode runs while FileNumber is still open. Closing the file before this call
+        ' would lose whatever it writes.
+        DispatchByCode()
+
+        '---------------------------------------------------
+        '一時jwfileに下記のコマンドを書き込む
+        '---------------------------------------------------
+        ck = "cn0 20 30 0 2" : PrintLine(SharedState.FileNumber, ck)
+        ' A doubled quote inside the literal writes one double-quote character to the script.
+        ck = "cn " & """" & "$<ＭＳ ゴシック>  " : PrintLine(SharedState.FileNumber, ck)
+        ck = "h#---  jww形鋼配置 " & SharedState.SheetCode & " " & " by T.Yamada ---" : PrintLine(SharedState.FileNumber, ck) '文字列
+        FileClose(SharedState.FileNumber)
+
+        '****************************************
+        '実行日時を'繰り返し確認.txt'に書く
+        '****************************************
+        Dim dtb As String = My.Application.Info.DirectoryPath & "\繰り返し確認.txt"
+        Dim fntm = FreeFile()
+        Dim stm As String
+        ' OpenMode.Output overwrites the log, so it only ever holds the most recent run.
+        FileOpen(fntm, dtb, OpenMode.Output) 'ファイルオープン
+        stm = "外部変形の終了　----→　" & DateString & "   " & TimeString
+        PrintLine(fntm, stm)
+
+        stm = "" : PrintLine(fntm, stm)
+        stm = "著作権者　→　山田太郎　2013.01"
+        PrintLine(fntm, stm)
+        FileClose(fntm)
+        ' Both files are closed before exiting, so their contents are flushed.
+        ExitApplication()
+    End Sub
+
+    Private Sub ChooseFive(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles centerStyle1Radio.CheckedChanged
+        SharedState.PrimaryLayer = "5"
+    End Sub
+    Private Sub ChooseSix(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles centerStyle2Radio.CheckedChanged
+        SharedState.PrimaryLayer = "6"
+    End Sub
+    ''' <summary>
+    ''' GroupCount 0..8 is treated as a 3x3 grid, and this moves one step along a row. At the end of
+    ''' a row, "同一面で折り返す" returns to the row start, and "次の面へ移動する" goes to the next row. The last
+    ''' row goes back to 0. Example: 2 becomes 0 in the first mode and 3 in the second.
+    ''' </summary>
+    Private Sub AdvanceFaceNext(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles moveRightButton.Click 'ＢＨ部材位置選択ボタン
+        Select Case SharedState.GroupCount
+            Case 0, 1, 2
+                SharedState.GroupCount = SharedState.GroupCount + 1
+                If SharedState.GroupCount = 3 Then
+                    Select Case SharedState.ReturnMode
+                        Case "同一面で折り返す"
+                            SharedState.GroupCount = 0
+                        Case "次の面へ移動する"
+                            SharedState.GroupCount = 3
+                    End Select
+                End If
+            Case 3, 4, 5
+                SharedState.GroupCount = SharedState.GroupCount + 1
+                If SharedState.GroupCount = 6 Then
+                    Select Case SharedState.ReturnMode
+                        Case "同一面で折り返す"
+                            SharedState.GroupCount = 3
+                        Case "次の面へ移動する"
+                            SharedState.GroupCount = 6
+                    End Select
+                End If
+            Case 6, 7, 8
+                SharedState.GroupCount = SharedState.GroupCount + 1
+                If SharedState.GroupCount = 9 Then
+                    Select Case SharedState.ReturnMode
+                        Case "同一面で折り返す"
+                            SharedState.GroupCount = 6
+                        Case "次の面へ移動する"
+                            SharedState.GroupCount = 0
+                    End Select
+                End If
+        End Select
+        RefreshCanvas()
+
+    End Sub
+    ''' <summary>
+    ''' Moves down a column by three. Past the bottom, it either returns to the top of the same
+    ''' column or starts the next column, with column 2 going back to 0. Example: 7 becomes 10, then
+    ''' 1 or 2.
+    ''' </summary>
+    Private Sub AdvanceFaceOther(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles moveDownButton.Click
+        Select Case SharedState.GroupCount
+            Case 0, 3, 6
+                SharedState.GroupCount = SharedState.GroupCount + 3
+                If SharedState.GroupCount = 9 Then
+                    Select Case SharedState.ReturnMode
+                        Case "同一面で折り返す"
+                            SharedState.GroupCount = 0
+                        Case "次の面へ移動する"
+                            SharedState.GroupCount = 1
+                    End Select
+                End If
+            Case 1, 4, 7
+                SharedState.GroupCount = SharedState.GroupCount + 3
+                If SharedState.GroupCount = 10 Then
+                    Select Case SharedState.ReturnMode
+                        Case "同一面で折り返す"
+                            SharedState.GroupCount = 1
+                        Case "次の面へ移動する"
+                            SharedState.GroupCount = 2
+                    End Select
+                End If
+
+            Case 2, 5, 8
+                SharedState.GroupCount = SharedState.GroupCount + 3
+                If SharedState.GroupCount = 11 Then
+                    Select Case SharedState.ReturnMode
+                        Case "同一面で折り返す"
+                            SharedState.GroupCount = 2
+                        Case "次の面へ移動する"
+                            SharedState.GroupCount = 0
+                    End Select
+                End If
+        End Select
+        RefreshCanvas()
+    End Sub
+    ''' <summary>
+    ''' Tab 0 refreshes the part selection and clears the type list. Tab 2 rebuilds the type list
+    ''' from Pages.
+    ''' </summary>
+    Private Sub OnModeSelectionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainTabControl.SelectedIndexChanged
+
+        Select Case MainTabControl.SelectedIndex
+            Case 0
+                OnPartItemChanged(PrimaryListBox, New System.EventArgs)
+                OnResetClick(ButtonEleven, New System.EventArgs)
+            Case 2
+                RebuildItemList() '項目設定
+            Case 3
+        End Select
+    End Sub
+    Private Sub OnConditionTypeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxOne.CheckedChanged
+        If CheckBoxOne.Checked = True Then
+            SharedState.ProjectTitle = "jww条件"
+        Else
+            SharedState.ProjectTitle = "型鋼条件"
+        End If
+    End Sub
+    Private Sub OnFirstComboChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
+        ' SelectedIndex is -1 when nothing is selected. It is used as ColorCode when CheckBoxOne
+        ' is unchecked.
+        SharedState.ProjectName = ComboBox1.SelectedIndex
+    End Sub
+    Private Sub OnSecondComboChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox2.SelectedIndexChanged
+        SharedState.ProjectNote = ComboBox2.SelectedIndex
+    End Sub
+    Private Sub OnSectionSelected(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ThirdListBox.SelectedIndexChanged
+        '形鋼データの設定
+        Dim su As Integer, sr As String, sk(10) As String
+        ' The list position is used directly as the EntriesSource index.
+        SharedState.TargetIndex = ThirdListBox.SelectedIndex
+        sr = Trim(SharedState.EntriesSource(SharedState.TargetIndex).LineType)
+        ' LineType must split on "x" into at least four parts. They go back to the boxes in the
+        ' same order AddSection joins them.
+        sk = Split(sr, "x")
+        su = UBound(sk)
+        TextBoxFive.Text = sk(0)
+        TextBoxFour.Text = sk(2) : TextBoxThree.Text = sk(1)
+        TextBoxTwo.Text = sk(3)
+        TextBoxOne.Text = SharedState.EntriesSource(SharedState.TargetIndex).StartX
+    End Sub
+    Private Sub ClearInputFields(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles clearButton.Click
+        TextBoxFive.Text = ""
+        TextBoxFour.Text = "" : TextBoxThree.Text = ""
+        TextBoxTwo.Text = "" : TextBoxOne.Text = ""
+    End Sub
+
+    ''' <summary>
+    ''' Adds a section as a new last entry. Layer, colour, weight, caption, StartY and Length are
+    ''' copied from the previous last entry, so at least one entry must already exist.
+    ''' </summary>
+    Private Sub AddSection(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles addButton.Click
+        '追加ボタン
+        Dim sa As String, as1 As String
+        Dim sr As String = "埋まっている"
+        Call ValidateInputs(sr)
+        If sr = "空白" Then Exit Sub
+        SharedState.SourceIndex = SharedState.SourceIndex + 1
+        ReDim Preserve SharedState.EntriesSource(SharedState.SourceIndex)
+        sa = Trim(TextBoxFive.Text) & "x" & Trim(TextBoxThree.Text) & "x" & Trim(TextBoxFour.Text)
+        sa = sa & "x" & Trim(TextBoxTwo.Text)
+        SharedState.EntriesSource(SharedState.SourceIndex).Layer = SharedState.EntriesSource(SharedState.SourceIndex - 1).Layer
+        SharedState.EntriesSource(SharedState.SourceIndex).ColorCode = SharedState.EntriesSource(SharedState.SourceIndex - 1).ColorCode
+        SharedState.EntriesSource(SharedState.SourceIndex).LineType = sa
+        SharedState.EntriesSource(SharedState.SourceIndex).Weight = SharedState.EntriesSource(SharedState.SourceIndex - 1).Weight
+        SharedState.EntriesSource(SharedState.SourceIndex).Caption = SharedState.EntriesSource(SharedState.SourceIndex - 1).Caption
+        SharedState.EntriesSource(SharedState.SourceIndex).StartX = Trim(TextBoxOne.Text)
+        SharedState.EntriesSource(SharedState.SourceIndex).StartY = SharedState.EntriesSource(SharedState.SourceIndex - 1).StartY
+        SharedState.EntriesSource(SharedState.SourceIndex).Length = SharedState.EntriesSource(SharedState.SourceIndex - 1).Length
+        as1 = ""
+        Call BuildSectionKey(as1)
+        SharedState.EntriesSource(SharedState.SourceIndex).Label = as1
+        ' Sort, save, then reload, so the list shows the saved, sorted order.
+        SortSections()
+        SaveSectionData()
+        ThirdListBox.Items.Clear() '一覧入力欄の書き表示
+        LoadRecordFile()
+
+    End Sub
+
+    Private Sub UpdateSection(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles changeButton.Click
+        '変更ボタン
+        Dim sj As Integer, sa As String, as1 As String
+        Dim sr As String = "埋まっている"
+        Call ValidateInputs(sr)
+        If sr = "空白" Then Exit Sub
+        ' Relies on the list position matching the EntriesSource index.
+        sj = ThirdListBox.SelectedIndex
+        ' The bound is unchanged, so this keeps the array as it is.
+        ReDim Preserve SharedState.EntriesSource(SharedState.SourceIndex)
+        sa = Trim(TextBoxFive.Text) & "x" & Trim(TextBoxThree.Text) & "x" & Trim(TextBoxFour.Text)
+        sa = sa & "x" & Trim(TextBoxTwo.Text)
+        SharedState.EntriesSource(sj).LineType = sa
+        SharedState.EntriesSource(sj).StartX = Trim(TextBoxOne.Text)
+        as1 = ""
+        Call BuildSectionKey(as1)
+        SharedState.EntriesSource(sj).Label = as1
+        SortSections()
+        SaveSectionData()
+        ThirdListBox.Items.Clear() '一覧入力欄の書き表示
+        LoadRecordFile()
+    End Sub
+
+    ''' <summary>
+    ''' Requires all boxes filled, just like add and change. Later entries shift down one place, and
+    ''' the array shrinks by one.
+    ''' </summary>
+    Private Sub DeleteSection(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles deleteButton.Click
+        '削除ボタン
+        Dim sm As Integer, st As Integer
+        Dim sr As String = "埋まっている"
+        Call ValidateInputs(sr)
+        If sr = "空白" Then Exit Sub
+        sm = ThirdListBox.SelectedIndex
+        Select Case sm
+            Case SharedState.SourceIndex
+                SharedState.SourceIndex = SharedState.SourceIndex - 1
+            Case Else
+                For st = sm To SharedState.SourceIndex - 1
+                    SharedState.EntriesSource(st) = SharedState.EntriesSource(st + 1)
+                Next st
+                SharedState.SourceIndex = SharedState.SourceIndex - 1
+        End Select
+        ReDim Preserve SharedState.EntriesSource(SharedState.SourceIndex)
+        SortSections() '昇順に並べる
+        SaveSectionData() 'ベンディングマシン用データを作成する
+        ThirdListBox.Items.Clear() '一覧入力欄の書き表示
+        LoadRecordFile() '一覧入力欄の書き表示
+
+    End Sub
+    ''' <summary>
+    ''' Reloads the list and alternates its background between white and light green. Any other
+    ''' colour is left unchanged.
+    ''' </summary>
+    Private Sub ToggleListBackground(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles loadDataButton.Click
+        '一覧入力欄の書き表示
+
+        ThirdListBox.Items.Clear() '一覧入力欄の書き表示
+        LoadRecordFile() '一覧入力欄の書き表示
+        Dim xu As System.Drawing.Color = ThirdListBox.BackColor
+        Select Case xu
+            Case System.Drawing.Color.White
+                ThirdListBox.BackColor = Color.LightGreen
+            Case System.Drawing.Color.LightGreen
+                ThirdListBox.BackColor = Color.White
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' Builds the sort key for a section from the five boxes. Each value is scaled by ten, rounded,
+    ''' and zero-padded to a fixed width: five digits for the first two and four for the rest.
+    ''' Example: 300, 150, 6.5, 9, 13 give "03000", "01500", "0065", "0090", "0130", which join to
+    ''' "0300001500006500900130". The widths keep string order equal to numeric order only while
+    ''' every value fits its width.
+    ''' </summary>
+    Private Sub BuildSectionKey(ByRef as1 As Object)
+        Dim as2 As Integer, as3 As String
+        ' Int(x * 10 + 0.5) rounds to one decimal place, so 6.54 becomes 65.9 and then 65.
+        as3 = Trim(Str(Int(Val(TextBoxFive.Text) * 10 + 0.5)))
+        as2 = Len(as3)
+        If as2 <= 5 Then as3 = New String("0", 5 - as2) & as3
+        as1 = as3
+        as3 = Trim(Str(Int(Val(TextBoxThree.Text) * 10 + 0.5)))
+        as2 = Len(as3)
+        If as2 <= 5 Then as3 = New String("0", 5 - as2) & as3
+        as1 = as1 & as3
+        as3 = Trim(Str(Int(Val(TextBoxFour.Text) * 10 + 0.5)))
+        as2 = Len(as3)
+        If as2 <= 4 Then as3 = New String("0", 4 - as2) & as3
+        as1 = as1 & as3
+        as3 = Trim(Str(Int(Val(TextBoxTwo.Text) * 10 + 0.5)))
+        as2 = Len(as3)
+        If as2 <= 4 Then as3 = New String("0", 4 - as2) & as3
+        as1 = as1 & as3
+        as3 = Trim(Str(Int(Val(TextBoxOne.Text) * 10 + 0.5)))
+        as2 = Len(as3)
+        If as2 <= 4 Then as3 = New String("0", 4 - as2) & as3
+        as1 = as1 & as3
+
+    End Sub
+
+
+    ''' <summary>
+    ''' Rewrites BH.DAT with one line per entry 0..SourceIndex. WriteLine writes the nine fields
+    ''' comma-separated and quoted, in the fixed order shown.
+    ''' </summary>
+    Private Sub SaveSectionData()
+        Dim as2(10) As String, as3(12) As String
+        Dim as5 As Integer, as6 As Integer
+        Dim sq As String, sr As String, ss As String, st As String, su As String, sv As String
+        Dim sw As String, sx As String, sy As String
+        Dim fpu As String = SharedState.TemplateFolder + "\BH.DAT"
+        as5 = FreeFile()
+        FileOpen(as5, fpu, OpenMode.Output)
+        For as6 = 0 To SharedState.SourceIndex
+            sq = SharedState.EntriesSource(as6).Layer : sr = SharedState.EntriesSource(as6).ColorCode : ss = SharedState.EntriesSource(as6).LineType : st = SharedState.EntriesSource(as6).Weight : su = SharedState.EntriesSource(as6).Label : sv = SharedState.EntriesSource(as6).Caption
+            sw = SharedState.EntriesSource(as6).StartX : sx = SharedState.EntriesSource(as6).StartY : sy = SharedState.EntriesSource(as6).Length
+            WriteLine(as5, sq, sr, ss, st, su, sv, sw, sx, sy)
+        Next as6
+        FileClose(as5)
+    End Sub
+
+    ''' <summary>
+    ''' Only ever sets as1 to "空白", never back. The caller must start with another value. It also
+    ''' blocks editing while "BH" is the selected part.
+    ''' </summary>
+    Private Sub ValidateInputs(ByRef as1 As Object)
+        If TextBoxFive.Text = "" Then as1 = "空白"
+        If TextBoxFour.Text = "" Then as1 = "空白"
+        If TextBoxThree.Text = "" Then as1 = "空白"
+        If TextBoxTwo.Text = "" Then as1 = "空白"
+        If TextBoxOne.Text = "" Then as1 = "空白"
+        If as1 = "空白" Then MessageBox.Show("いくつかのデータが空白です、全てのデータを記入して下さい。", _
+                               "ﾃﾞｰﾀが無い", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        If SharedState.FileName = "BH" Then 'BHを選択中の時変更は不可能
+            Dim st As String = ""
+            st = st & "     今選択している部材は『BH』です。   " & vbCrLf
+            st = st & "『BH』選択中はBH部材の編集は不可能です。" & vbCrLf
+            st = st & "      他の部材を選択し編集終了後に      " & vbCrLf
+            st = st & "     選択部材を『BH』に戻して下さい。"
+            MessageBox.Show(st, "4152_BH選択中は操作不可能", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            as1 = "空白"
+        End If
+    End Sub
+    Private Sub ApplyPrimaryColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles backColorDefaultButton.Click
+        Dim an As Single
+
+        ' FromWin32 takes an Integer in blue-green-red byte order, so the Single is converted on
+        ' the call.
+        an = Val("4322629")
+        SharedState.BackColor = System.Drawing.ColorTranslator.FromWin32(an)
+        PreviewPictureBox.BackColor = SharedState.BackColor
+        LastPictureBox.BackColor = SharedState.BackColor
+    End Sub
+    Private Sub ApplySecondaryColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles shapeDefaultButton.Click
+        Dim an As Single
+        an = Val("255")
+        SharedState.NormalLineColor = System.Drawing.ColorTranslator.FromWin32(an)
+        ' Refresh forces an immediate repaint of the preview.
+        LastPictureBox.Refresh()
+    End Sub
+    Private Sub ApplyThirdColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles centerLineDefaultButton.Click
+        Dim an As Single
+        an = Val("0") '黒色
+        SharedState.CenterLineColor = System.Drawing.ColorTranslator.FromWin32(an)
+        LastPictureBox.Refresh()
+    End Sub
+    Private Sub ApplyFourthColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles drawPointDefaultButton.Click
+        Dim an As Single
+        an = Val("1.671168E+07")
+        SharedState.ArcColor = System.Drawing.ColorTranslator.FromWin32(an)
+        LastPictureBox.Refresh()
+    End Sub
+
+    Private Sub PickPrimaryColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles backColorChangeButton.Click
+        ' The dialog opens on the current colour. Cancel leaves every colour unchanged.
+        ColorDialog1.Color = SharedState.BackColor
+        ColorDialog1.FullOpen = True
+        If ColorDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+            LastPictureBox.BackColor = ColorDialog1.Color
+            SharedState.BackColor = ColorDialog1.Color
+            PreviewPictureBox.BackColor = SharedState.BackColor
+            LastPictureBox.BackColor = SharedState.BackColor
+        End If
+    End Sub
+    Private Sub PickSecondaryColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles shapeChangeButton.Click
+        ColorDialog1.Color = SharedState.NormalLineColor
+        ColorDialog1.FullOpen = True
+        If ColorDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+            SharedState.NormalLineColor = ColorDialog1.Color '新しく設定された色
+            LastPictureBox.Refresh()
+        End If
+    End Sub
+
+    Private Sub PickThirdColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles centerLineChangeButton.Click
+        ColorDialog1.Color = SharedState.CenterLineColor
+        ColorDialog1.FullOpen = True
+        If ColorDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+            SharedState.CenterLineColor = ColorDialog1.Color '新しく設定された色
+            LastPictureBox.Refresh()
+        End If
+    End Sub
+    Private Sub PickFourthColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles drawPointChangeButton.Click
+        ColorDialog1.Color = SharedState.ArcColor
+        ColorDialog1.FullOpen = True
+        If ColorDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+            SharedState.ArcColor = ColorDialog1.Color '新しく設定された色
+            LastPictureBox.Refresh()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Sorts EntriesSource(0..SourceIndex) ascending by Label using a gap that starts at half of
+    ''' SourceIndex and halves each round. Each gap repeats passes until a pass records no swap.
+    ''' </summary>
+    Private Sub SortSections()
+        '形鋼LISTの昇順に並び変え
+        Dim bo As Integer, as1, as2, as3, as5, as6 As Integer
+        Dim as4(1) As SharedState.DrawingEntry
+        as1 = 0
+        as2 = SharedState.SourceIndex
+        as3 = as2
+        as5 = as3 \ 2
+        Do While as5 > 0
+            bo = as3 - as5
+            Do
+                as6 = 0
+                For as1 = 0 To bo
+                    ' Labels are compared as strings, so the ordering depends on the fixed-width
+                    ' padding done in BuildSectionKey.
+                    If SharedState.EntriesSource(as1).Label > SharedState.EntriesSource(as1 + as5).Label Then
+                        as4(1) = SharedState.EntriesSource(as1)
+                        SharedState.EntriesSource(as1) = SharedState.EntriesSource(as1 + as5)
+                        SharedState.EntriesSource(as1 + as5) = as4(1)
+                        as6 = as1
+                    End If
+                Next as1
+                ' The next pass only scans up to the last swap position, because the pairs after
+                ' it were already in order.
+                bo = as6 - as5
+            Loop While (as6 <> 0)
+            as5 = as5 \ 2
+        Loop
+    End Sub
+    Private Sub OnRebuildClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles loadListButton.Click
+        RebuildItemList()
+    End Sub
+    ''' <summary>
+    ''' Copies Pages(1..ItemCount) into PagesSource. Both are 1-based, so list index i shows
+    ''' PagesSource(i + 1).
+    ''' </summary>
+    Private Sub RebuildItemList()
+        '型鋼入力 
+
+        Dim as2 As String, as3 As Integer, as4 As Integer
+        SharedState.PageTotal = SharedState.ItemCount
+        ReDim SharedState.PagesSource(SharedState.PageTotal)
+        For as4 = 1 To SharedState.PageTotal
+            SharedState.PagesSource(as4) = SharedState.Pages(as4)
+        Next as4
+
+        FifthListBox.Items.Clear()
+        For as3 = 1 To SharedState.PageTotal
+            as2 = SharedState.Pages(as3).Name
+            FifthListBox.Items.Add(as2)
+        Next as3
+        ' Throws when there are no pages, because index 0 must exist.
+        FifthListBox.SelectedIndex = 0
+        LabelEleven.Text = SharedState.PageTotal & " 種類"
+        SharedState.StatusText = "未実施"
+
+    End Sub
+    Private Sub OnItemIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FifthListBox.SelectedIndexChanged
+        '型鋼種類の選択
+        SharedState.SelectionIndex = FifthListBox.SelectedIndex
+    End Sub
+    Private Sub OnResetClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonEleven.Click
+        ResetItemList()
+    End Sub
+    Private Sub ResetItemList()
+        FifthListBox.Items.Clear()
+
+        SharedState.PageTotal = 0
+        ' PagesSource is left as Nothing until RebuildItemList runs again.
+        SharedState.PagesSource = Nothing
+        MainTabControl.SelectedIndex = 0
+    End Sub
+    ''' <summary>
+    ''' SelectionIndex has already moved up, so as2 is the 1-based slot above the item, and as2 + 1
+    ''' is the item's own slot. Example: list index 2 swaps PagesSource(2) and PagesSource(3).
+    ''' </summary>
+    Private Sub MoveItemUp(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles moveUpOrderButton.Click
+        Dim as1 As String, as2 As Short, as3 As Integer
+        ' PagesCache(1) is only a temporary slot for the swap and is cut back to a single element
+        ' afterwards.
+        ReDim SharedState.PagesCache(1)
+        SharedState.SelectionIndex -= 1
+        ' At the top, the index is restored and a beep plays, with no swap.
+        If SharedState.SelectionIndex = -1 Then
+            SharedState.SelectionIndex += 1
+            FifthListBox.SelectedIndex = SharedState.SelectionIndex
+            System.Media.SystemSounds.Hand.Play()
+        Else
+            as2 = SharedState.SelectionIndex + 1
+            SharedState.PagesCache(1) = SharedState.PagesSource(as2)
+            SharedState.PagesSource(as2) = SharedState.PagesSource(as2 + 1)
+            SharedState.PagesSource(as2 + 1) = SharedState.PagesCache(1)
+            FifthListBox.Items.Clear()
+            For as3 = 1 To SharedState.PageTotal
+                as1 = SharedState.PagesSource(as3).Name
+                FifthListBox.Items.Add(as1)
+            Next as3
+            FifthListBox.SelectedIndex = SharedState.SelectionIndex
+            ' Marks that the order of the types has been changed.
+            SharedState.StatusText = "変更"
+        End If
+        ReDim SharedState.PagesCache(0)
+    End Sub
+    ''' <summary>
+    ''' Mirrors MoveItemUp. Example: list index 2 becomes 3, so PagesSource(4) and PagesSource(3)
+    ''' are swapped.
+    ''' </summary>
+    Private Sub MoveItemDown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles moveDownOrderButton.Click
+        Dim as1 As String, as2 As Short, as3 As Integer
+        ReDim SharedState.PagesCache(1)
+        SharedState.SelectionIndex += 1
+        ' At the bottom, the index is restored and a beep plays, with no swap.
+        If SharedState.SelectionIndex >= FifthListBox.Items.Count Then
+            SharedState.SelectionIndex -= 1
+            FifthListBox.SelectedIndex = SharedState.SelectionIndex
+            System.Media.SystemSounds.Hand.Play()
+        Else
+            as2 = SharedState.SelectionIndex + 1
+            SharedState.PagesCache(1) = SharedState.PagesSource(as2)
+            SharedState.PagesSource(as2) = SharedState.PagesSource(as2 - 1)
+            SharedState.PagesSource(as2 - 1) = SharedState.PagesCache(1)
+            FifthListBox.Items.Clear()
+            For as3 = 1 To SharedState.PageTotal
+                as1 = SharedState.PagesSource(as3).Name
+                FifthListBox.Items.Add(as1)
+            Next as3
+            FifthListBox.SelectedIndex = SharedState.SelectionIndex
+            SharedState.StatusText = "変更"
+        End If
+        ReDim SharedState.PagesCache(0)
+    End Sub
+
+#End Region
+End Class

@@ -1,0 +1,343 @@
+Partial Public Class DrawingForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents RadioButton4 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton3 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton2 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton1 As System.Windows.Forms.RadioButton
+    Friend WithEvents ComboBox2 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
+    Friend WithEvents RadioButton12 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton11 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton10 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton9 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton8 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton7 As System.Windows.Forms.RadioButton
+    Friend WithEvents TextBox6 As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents TextBox8 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox7 As System.Windows.Forms.TextBox
+    Friend WithEvents LinkLabel1 As System.Windows.Forms.LinkLabel
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents ColorDialog1 As System.Windows.Forms.ColorDialog
+
+#Region "終了処理"
+
+    ''' <summary>
+    ''' Cleanup runs only while LastAction still holds the value set at load, so anything that
+    ''' changes LastAction beforehand makes closing skip CleanupAndExit.
+    ''' </summary>
+    Private Sub HandleFormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If SharedState.LastAction = "終了No" Then
+
+            Call CleanupAndExit()
+
+        End If
+    End Sub
+
+#End Region
+
+#Region "初期処理"
+    Private Sub HandleFormLoad(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+        ' Set first so a close right after loading still runs cleanup.
+        SharedState.LastAction = "終了No"
+        ' Based on the working directory, not the executable's folder, so the data files are found
+        ' only when the tool is started from its data folder.
+        SharedState.DataFolder = System.IO.Directory.GetCurrentDirectory
+        SharedState.OutputFolder = SharedState.DataFolder & "\諸設定"
+        SharedState.TemplateFolder = SharedState.DataFolder & "\Mstdr"
+
+        SharedState.SheetCode = "2013年0117版"
+        ' The folders must be set before these loads. SecondaryListBox must be filled here before
+        ' SelectStoredIndexes picks an index in it.
+        Call LoadCategories()
+        Call ExportFilteredTempFile()
+
+        ' PerformClick raises each button's Click handler, so these run the same setup as a user
+        ' click.
+        RadioButton1.PerformClick()
+        RadioButton3.PerformClick()
+
+        For i As Integer = 1 To 9
+            ComboBox1.Items.Add(i)
+        Next
+        For i As Integer = 1 To 9
+            ComboBox2.Items.Add(i)
+        Next
+        CheckBoxTwo.Checked = True
+        Call LoadConditions()
+        Call LoadConditionsTwoAndReset()
+        Call SelectStoredIndexes()
+        Call LoadRecordFile()
+
+        ThirdListBox.BackColor = Color.White
+        Dim intColor As Single
+        intColor = System.Drawing.ColorTranslator.ToWin32(Color.Blue)  '青色
+        LabelEleven.Text = ""
+        SharedState.StartupStatus = "起動完了"        '起動完了
+        SharedState.DefaultCaption = "上動作中"        '上動作中
+        SharedState.DefaultLabel = "上動作中"        '上動作中
+
+        SharedState.ReservedTextJ = "通常"
+        SharedState.ReservedTextI = "通常"
+        Call ShowCopyright()
+        Me.FormBorderStyle = FormBorderStyle.FixedDialog
+    End Sub
+    Private Sub SelectStoredIndexes()
+        ' A RowCount of 0 gives -1, which clears the selection. A RowCount larger than the list
+        ' throws.
+        SecondaryListBox.SelectedIndex = SharedState.RowCount - 1
+        Dim n As Integer = PrimaryListBox.Items.Count
+        ' A stored column beyond the list falls back to the first item.
+        If SharedState.ColumnCount <= n Then
+            PrimaryListBox.SelectedIndex = SharedState.ColumnCount - 1
+        Else
+            PrimaryListBox.SelectedIndex = 0
+        End If
+
+    End Sub
+    ''' <summary>BH.DAT ⇒ EntriesSource()</summary>
+    ''' <remarks></remarks>
+    Private Sub LoadRecordFile()
+
+        ' Reads one record per line into EntriesSource, 0-based, in file order, so ThirdListBox
+        ' index k matches EntriesSource(k).
+        Dim ss As String() = New String(10) {}
+        Dim s As String
+        Dim i, j As Integer
+        Dim myLen As Integer
+        Dim ti As String
+        Dim sr As System.IO.StreamReader
+
+        SharedState.LastMessage = SharedState.TemplateFolder & "\BH.DAT"
+        sr = New System.IO.StreamReader(SharedState.LastMessage, System.Text.Encoding.GetEncoding("Shift_JIS"))
+        ' Room for 501 records (0 to 500). A longer file overruns the array.
+        SharedState.SourceIndex = 500
+        ReDim Preserve SharedState.EntriesSource(SharedState.SourceIndex)
+        i = 0
+        Do Until sr.EndOfStream = True
+            s = sr.ReadLine()
+            ss = Split(s, ",")
+            j = UBound(ss)
+            For k As Integer = 0 To j
+                ti = ss(k)
+                myLen = Len(ti)
+                ' Drops the first and last character of each field, e.g. "ABC" in quotes becomes
+                ' ABC. A field shorter than two characters makes Mid throw.
+                ti = Mid(ti, 2, myLen - 2)
+
+                ' Fields past the ninth are ignored. Missing fields keep their defaults.
+                Select Case k
+                    Case 0
+                        SharedState.EntriesSource(i).Layer = ti
+                    Case 1
+                        SharedState.EntriesSource(i).ColorCode = ti
+                    Case 2
+                        SharedState.EntriesSource(i).LineType = ti
+                    Case 3
+                        ' CSng follows the current culture and throws on text that is not a
+                        ' number.
+                        SharedState.EntriesSource(i).Weight = CSng(ti)
+                    Case 4
+                        SharedState.EntriesSource(i).Label = ti
+                    Case 5
+                        SharedState.EntriesSource(i).Caption = ti
+                    Case 6
+                        SharedState.EntriesSource(i).StartX = CSng(ti)
+                    Case 7
+                        SharedState.EntriesSource(i).StartY = CSng(ti)
+                    Case 8
+                        SharedState.EntriesSource(i).Length = CSng(ti)
+
+                End Select
+
+            Next k
+            i = i + 1
+        Loop
+        sr.Close()
+
+        ' Trims to the lines read. An empty file leaves SourceIndex at -1 and an empty array.
+        SharedState.SourceIndex = i - 1
+        ReDim Preserve SharedState.EntriesSource(SharedState.SourceIndex)       '数を整理
+
+        For k As Integer = 0 To SharedState.SourceIndex
+            s = SharedState.EntriesSource(k).LineType
+            ThirdListBox.Items.Add(s)
+        Next k
+
+    End Sub
+    ''' <summary>ｻﾌﾞﾏｽﾀｰ.DAT ⇒ Pages()
+    '''添え字は１から
+    ''' </summary>
+    ''' <remarks></remarks>
+    Private Sub LoadCategories()
+        Dim ss As String() = New String(10) {}
+        Dim s As String
+        Dim i, j As Integer
+        Dim ti As String
+        Dim sr As System.IO.StreamReader
+
+        Const baseFile As String = "ｻﾌﾞﾏｽﾀｰ.DAT"
+        SharedState.LastMessage = SharedState.OutputFolder & "\" & baseFile
+        sr = New System.IO.StreamReader(SharedState.LastMessage, System.Text.Encoding.GetEncoding("Shift_JIS"))
+        ' Room for 50 categories. Index 0 stays unused because entries start at 1.
+        SharedState.ItemCount = 50
+        ReDim SharedState.Pages(SharedState.ItemCount)        '項目を格納
+        SharedState.ItemCount = 0
+        Do Until sr.EndOfStream = True
+            ' Blank lines are counted too and give an entry with an empty name.
+            SharedState.ItemCount = SharedState.ItemCount + 1
+            s = sr.ReadLine()
+            ss = Split(s, ",")
+            j = UBound(ss)
+            For k As Integer = 0 To j
+                ti = ss(k)
+                ti = Trim(ti)
+
+                Select Case k
+                    Case 0
+                        SharedState.Pages(SharedState.ItemCount).Name = ti
+                    Case 1
+                        SharedState.Pages(SharedState.ItemCount).Description = ti
+                    Case 2
+                        SharedState.Pages(SharedState.ItemCount).Code = ti
+
+                End Select
+
+            Next k
+            ti = ss(0)
+        Loop
+        sr.Close()
+        ' Cuts the array to ItemCount, keeping the unused index 0.
+        ReDim Preserve SharedState.Pages(SharedState.ItemCount)      '項目を格納
+        For i = 1 To SharedState.ItemCount
+            ti = SharedState.Pages(i).Name
+
+            SecondaryListBox.Items.Add(ti)
+        Next i
+        LabelTwo.Text = SharedState.ItemCount.ToString & " 種類"
+
+    End Sub
+
+#End Region
+
+    Private Sub DispatchByCode()
+        Dim m As String
+        m = SharedState.FileName
+        ' Exact, case-sensitive match. The half-width ﾛ codes must match as written. Any other
+        ' code draws nothing.
+        Select Case m
+            Case "C"
+                Call DrawCrossFitting()
+            Case "K["
+                Call DrawElbowFitting()
+            Case "H", "SH", "HB", "BH"
+                Call DrawTeeFitting()
+            Case "ﾛ", "ﾛ_JFE", "ﾛ_J_BCR", "ﾛ_J_BCP"
+                Call DrawFlangeJoint()
+            Case "FB"
+                Call DrawPlateFitting()
+            Case "SGP", "STK"
+                Call DrawCircleFitting()
+            Case "RB"
+                Call DrawSingleCircleFitting()
+            Case "L"
+                Call DrawOutline()
+            Case "I"
+                Call DrawCenterlineSection()
+            Case "["
+                Call DrawOffsetSection()
+
+        End Select
+
+    End Sub
+
+    Private Sub UpdateStatusText()
+        Dim j, pp, pj As String
+        ' Str puts a leading space before non-negative numbers, so Trim is needed. Example: index
+        ' 2 and EntryCount 9 give "3/10". No selection shows "0".
+        j = Trim(Str(SharedState.EntryCount + 1))
+        pp = Trim(Str(PrimaryListBox.SelectedIndex + 1))
+        pj = pp & "/" & j
+        LabelOne.Text = pj
+    End Sub
+    ''' <summary>
+    ''' Ｗa, Ｗb の長方形の四点の設定
+    ''' </summary>
+    ''' <param name="w"></param>
+    ''' <param name="theta"> Ｗa と Ｗb のｘ軸からの角度</param>
+    ''' <param name="r">ラベル交点</param>
+    ''' <param name="h"></param>
+    ''' <remarks></remarks>
+    Public Sub BuildPointTable(ByVal w As Object, ByVal theta As Object, ByVal r As Object, ByVal h As Object)
+        Dim i As Integer
+        ' The Object arguments are evaluated late-bound at run time, so non-numeric values fail
+        ' only when this runs.
+        Dim h2 As Single = h / 2
+        '前方上部点
+        i = 0
+        SharedState.BoundsList(i).n点 = -r * w + h2
+        SharedState.BoundsList(i).l点 = theta * w + h2
+        SharedState.BoundsList(i).r点 = r
+        SharedState.BoundsList(i).時計 = -theta
+
+        i = 1
+
+        SharedState.BoundsList(i).n点 = h2
+        SharedState.BoundsList(i).l点 = theta * w + h2
+        SharedState.BoundsList(i).r点 = 0.0
+        SharedState.BoundsList(i).時計 = -theta
+
+        i = 2      '後上部点
+
+        SharedState.BoundsList(i).n点 = r * w + h2
+        SharedState.BoundsList(i).l点 = theta * w + h2
+        SharedState.BoundsList(i).r点 = -r
+        SharedState.BoundsList(i).時計 = -theta
+
+        i = 3      '前下部点
+
+        SharedState.BoundsList(i).n点 = -r * w + h2
+        SharedState.BoundsList(i).l点 = h2
+        SharedState.BoundsList(i).r点 = r
+        SharedState.BoundsList(i).時計 = 0
+
+        i = 4      '後下部点
+
+        SharedState.BoundsList(i).n点 = h2
+        SharedState.BoundsList(i).l点 = h2
+        SharedState.BoundsList(i).r点 = 0.0
+        SharedState.BoundsList(i).時計 = 0
+
+        i = 5      '後最上部点
+
+        SharedState.BoundsList(i).n点 = r * w + h2
+        SharedState.BoundsList(i).l点 = h2
+        SharedState.BoundsList(i).r点 = -r
+        SharedState.BoundsList(i).時計 = 0
+
+        i = 6      '前左上部点
+
+        SharedState.BoundsList(i).n点 = -r * w + h2
+        SharedState.BoundsList(i).l点 = -theta * w + h2
+        SharedState.BoundsList(i).r点 = r
+        SharedState.BoundsList(i).時計 = theta
+
+        i = 7      '後左上部点
+
+        SharedState.BoundsList(i).n点 = h2
+        SharedState.BoundsList(i).l点 = -theta * w + h2
+        SharedState.BoundsList(i).r点 = 0.0
+        SharedState.BoundsList(i).時計 = theta
+
+        i = 8      '後左最上部点
+
+        SharedState.BoundsList(i).n点 = r * w + h2
+        SharedState.BoundsList(i).l点 = -theta * w + h2
+        SharedState.BoundsList(i).r点 = -r
+        SharedState.BoundsList(i).時計 = theta
+
+    End Sub
+End Class
