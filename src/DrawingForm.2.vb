@@ -347,10 +347,10 @@ Partial Public Class DrawingForm
         branchSize = Val(arrext(1))
         webSize = Val(arrext(2))
         flangeLength = Val(arrext(3))
-        ' cornerRadius comes from the sw field of Entries(ColumnCount), not from HeaderText,
+        ' cornerRadius comes from the StartX field (r1) of Entries(ColumnCount), not from HeaderText,
         ' so that row must belong to the part being drawn. A 0 there makes the web and flange
         ' lines meet at the junctions, and the four fillet arcs get zero size.
-        cornerRadius = SharedState.Entries(SharedState.ColumnCount).sw
+        cornerRadius = SharedState.Entries(SharedState.ColumnCount).StartX
         hx1 = mainSize / 2
         hy1 = branchSize / 2
         halfWeb = webSize / 2

@@ -69,8 +69,8 @@ Partial Public Class DrawingForm
 		End Select
 		moto02 = Val(moziretu(1))
 		Moto1 = Val(moziretu(2))
-		Moto2 = SharedState.Entries(SharedState.ColumnCount).sw
-		Moto3 = SharedState.Entries(SharedState.ColumnCount).sx
+		Moto2 = SharedState.Entries(SharedState.ColumnCount).StartX
+		Moto3 = SharedState.Entries(SharedState.ColumnCount).StartY
 		
 		Moto4 = moto01 / 2
 		Moto5 = moto02 / 2

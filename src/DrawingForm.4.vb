@@ -205,9 +205,9 @@ Partial Public Class DrawingForm
         width = Val(parts(1))
         webThickness = Val(parts(2))
 
-        filletRadius = SharedState.Entries(SharedState.ColumnCount).FilletRadius
-        edgeRadius = SharedState.Entries(SharedState.ColumnCount).EdgeRadius
-        flangeThickness = SharedState.Entries(SharedState.ColumnCount).FlangeThickness
+        filletRadius = SharedState.Entries(SharedState.ColumnCount).StartX
+        edgeRadius = SharedState.Entries(SharedState.ColumnCount).StartY
+        flangeThickness = SharedState.Entries(SharedState.ColumnCount).Length
 
 
         halfHeight = height / 2                  '縦
@@ -499,9 +499,9 @@ Partial Public Class DrawingForm
         width = Val(parts(1))
         webThickness = Val(parts(2))
 
-        filletRadius = SharedState.Entries(SharedState.ColumnCount).FilletRadius
-        edgeRadius = SharedState.Entries(SharedState.ColumnCount).EdgeRadius
-        flangeThickness = SharedState.Entries(SharedState.ColumnCount).FlangeThickness
+        filletRadius = SharedState.Entries(SharedState.ColumnCount).StartX
+        edgeRadius = SharedState.Entries(SharedState.ColumnCount).StartY
+        flangeThickness = SharedState.Entries(SharedState.ColumnCount).Length
 
 
         halfHeight = height / 2                  '縦

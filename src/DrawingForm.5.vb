@@ -384,11 +384,11 @@ Partial Public Class DrawingForm
         ' Pages and Entries are 1-based, and index 0 is not filled.
         l1 = SecondaryListBox.SelectedIndex + 1
         SharedState.RowCount = l1
-        SharedState.FileName = SharedState.Pages(l1).HeadMark
+        SharedState.FileName = SharedState.Pages(l1).Name
         LabelTen.Text = "今選択中の部材の頭ﾏｰｸ=" & SharedState.FileName
 
         'info_Fileのパス
-        path = SharedState.TemplateFolder & "\" & SharedState.Pages(l1).DataFileName
+        path = SharedState.TemplateFolder & "\" & SharedState.Pages(l1).Description
 
         ' Catalog files are read as Shift_JIS text with comma-separated fields.
         sr = New StreamReader(path, System.Text.Encoding.GetEncoding("Shift_JIS"))
@@ -450,7 +450,7 @@ Partial Public Class DrawingForm
 
         ' Returns the saved 1-based row as text. The caller's Short receives the converted value
         ' when the call returns.
-        sss = SharedState.Pages(l1).SelectedIndexText
+        sss = SharedState.Pages(l1).Code
 
 
     End Sub
@@ -466,7 +466,7 @@ Partial Public Class DrawingForm
 
         ' The row is stored 1-based as text so SelectStartupIndex can restore it after the part
         ' file is reloaded.
-        SharedState.Pages(l1).SelectedIndexText = CStr(l2)
+        SharedState.Pages(l1).Code = CStr(l2)
         SharedState.ColumnCount = PrimaryListBox.SelectedIndex + 1
         If SharedState.ColumnCount < 0 Then SharedState.ColumnCount = 1
         SharedState.HeaderText = RTrim(SharedState.Entries(SharedState.ColumnCount).LineType)
@@ -486,8 +486,8 @@ Partial Public Class DrawingForm
 
         SharedState.EntityKind = "円弧"
 
-        SharedState.ArcCenterX = SharedState.BoundsList(SharedState.GroupCount).X
-        SharedState.ArcCenterY = SharedState.BoundsList(SharedState.GroupCount).Y
+        SharedState.ArcCenterX = SharedState.BoundsList(SharedState.GroupCount).Left
+        SharedState.ArcCenterY = SharedState.BoundsList(SharedState.GroupCount).Top
 
         SharedState.ArcRadius = SharedState.Spacing
         SharedState.ArcStartAngle = 0

@@ -51,8 +51,8 @@ Partial Public Class DrawingForm
         Next
 
         '外部作図用の初期値を代入
-        SharedState.OffsetX = SharedState.BoundsList(SharedState.GroupCount).X
-        SharedState.OffsetY = SharedState.BoundsList(SharedState.GroupCount).Y
+        SharedState.OffsetX = SharedState.BoundsList(SharedState.GroupCount).Width
+        SharedState.OffsetY = SharedState.BoundsList(SharedState.GroupCount).Height
         If CheckBoxTwo.Checked = False Then
             SharedState.DrawSetting = "作図しない"
         Else

@@ -278,66 +278,66 @@ Partial Public Class DrawingForm
         Dim h2 As Single = h / 2
         '前方上部点
         i = 0
-        SharedState.BoundsList(i).n点 = -r * w + h2
-        SharedState.BoundsList(i).l点 = theta * w + h2
-        SharedState.BoundsList(i).r点 = r
-        SharedState.BoundsList(i).時計 = -theta
+        SharedState.BoundsList(i).Left = -r * w + h2
+        SharedState.BoundsList(i).Top = theta * w + h2
+        SharedState.BoundsList(i).Width = r
+        SharedState.BoundsList(i).Height = -theta
 
         i = 1
 
-        SharedState.BoundsList(i).n点 = h2
-        SharedState.BoundsList(i).l点 = theta * w + h2
-        SharedState.BoundsList(i).r点 = 0.0
-        SharedState.BoundsList(i).時計 = -theta
+        SharedState.BoundsList(i).Left = h2
+        SharedState.BoundsList(i).Top = theta * w + h2
+        SharedState.BoundsList(i).Width = 0.0
+        SharedState.BoundsList(i).Height = -theta
 
         i = 2      '後上部点
 
-        SharedState.BoundsList(i).n点 = r * w + h2
-        SharedState.BoundsList(i).l点 = theta * w + h2
-        SharedState.BoundsList(i).r点 = -r
-        SharedState.BoundsList(i).時計 = -theta
+        SharedState.BoundsList(i).Left = r * w + h2
+        SharedState.BoundsList(i).Top = theta * w + h2
+        SharedState.BoundsList(i).Width = -r
+        SharedState.BoundsList(i).Height = -theta
 
         i = 3      '前下部点
 
-        SharedState.BoundsList(i).n点 = -r * w + h2
-        SharedState.BoundsList(i).l点 = h2
-        SharedState.BoundsList(i).r点 = r
-        SharedState.BoundsList(i).時計 = 0
+        SharedState.BoundsList(i).Left = -r * w + h2
+        SharedState.BoundsList(i).Top = h2
+        SharedState.BoundsList(i).Width = r
+        SharedState.BoundsList(i).Height = 0
 
         i = 4      '後下部点
 
-        SharedState.BoundsList(i).n点 = h2
-        SharedState.BoundsList(i).l点 = h2
-        SharedState.BoundsList(i).r点 = 0.0
-        SharedState.BoundsList(i).時計 = 0
+        SharedState.BoundsList(i).Left = h2
+        SharedState.BoundsList(i).Top = h2
+        SharedState.BoundsList(i).Width = 0.0
+        SharedState.BoundsList(i).Height = 0
 
         i = 5      '後最上部点
 
-        SharedState.BoundsList(i).n点 = r * w + h2
-        SharedState.BoundsList(i).l点 = h2
-        SharedState.BoundsList(i).r点 = -r
-        SharedState.BoundsList(i).時計 = 0
+        SharedState.BoundsList(i).Left = r * w + h2
+        SharedState.BoundsList(i).Top = h2
+        SharedState.BoundsList(i).Width = -r
+        SharedState.BoundsList(i).Height = 0
 
         i = 6      '前左上部点
 
-        SharedState.BoundsList(i).n点 = -r * w + h2
-        SharedState.BoundsList(i).l点 = -theta * w + h2
-        SharedState.BoundsList(i).r点 = r
-        SharedState.BoundsList(i).時計 = theta
+        SharedState.BoundsList(i).Left = -r * w + h2
+        SharedState.BoundsList(i).Top = -theta * w + h2
+        SharedState.BoundsList(i).Width = r
+        SharedState.BoundsList(i).Height = theta
 
         i = 7      '後左上部点
 
-        SharedState.BoundsList(i).n点 = h2
-        SharedState.BoundsList(i).l点 = -theta * w + h2
-        SharedState.BoundsList(i).r点 = 0.0
-        SharedState.BoundsList(i).時計 = theta
+        SharedState.BoundsList(i).Left = h2
+        SharedState.BoundsList(i).Top = -theta * w + h2
+        SharedState.BoundsList(i).Width = 0.0
+        SharedState.BoundsList(i).Height = theta
 
         i = 8      '後左最上部点
 
-        SharedState.BoundsList(i).n点 = r * w + h2
-        SharedState.BoundsList(i).l点 = -theta * w + h2
-        SharedState.BoundsList(i).r点 = -r
-        SharedState.BoundsList(i).時計 = theta
+        SharedState.BoundsList(i).Left = r * w + h2
+        SharedState.BoundsList(i).Top = -theta * w + h2
+        SharedState.BoundsList(i).Width = -r
+        SharedState.BoundsList(i).Height = theta
 
     End Sub
 End Class
