@@ -252,7 +252,7 @@ Partial Public Class DrawingForm
         End If
     End Sub
 
-    Private Sub OnUpperActionStarted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles upDownNormalRadio.CheckedChanged
+    Private Sub OnUpperActionStarted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1.CheckedChanged
         ' DefaultLabel is the only guard for this radio pair; Checked is not read, so the
         ' label must be switched below for the pair to alternate.
         If SharedState.DefaultLabel = "下動作中" Then
@@ -273,7 +273,7 @@ Partial Public Class DrawingForm
         End If
     End Sub
 
-    Private Sub OnLowerActionStarted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles upDownFlipRadio.CheckedChanged
+    Private Sub OnLowerActionStarted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton2.CheckedChanged
         If SharedState.DefaultLabel = "上動作中" Then
             SharedState.ReservedTextI = "反転"
 
@@ -288,7 +288,7 @@ Partial Public Class DrawingForm
         End If
     End Sub
 
-    Private Sub OnSecondUpperActionStarted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles leftRightNormalRadio.CheckedChanged
+    Private Sub OnSecondUpperActionStarted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton3.CheckedChanged
         ' Same pattern as the up/down pair, guarded by DefaultCaption instead of DefaultLabel.
         If SharedState.DefaultCaption = "下動作中" Then
             SharedState.ReservedTextJ = "通常"
@@ -305,7 +305,7 @@ Partial Public Class DrawingForm
         End If
     End Sub
 
-    Private Sub OnSecondLowerActionStarted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles leftRightFlipRadio.CheckedChanged
+    Private Sub OnSecondLowerActionStarted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton4.CheckedChanged
         If SharedState.DefaultCaption = "上動作中" Then
             SharedState.ReservedTextJ = "反転"
 
@@ -565,7 +565,7 @@ SALOOP:
         buf2 = Mid(buf, 2, bfl - 2)
     End Sub
 
-    Private Sub OnSaveClicked(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles placeJwwButton.Click
+    Private Sub OnSaveClicked(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles ButtonThree.Click
         ' The combo box text is copied into SharedState before exit, so the export sees what
         ' is on screen.
         Call SaveTextValues()

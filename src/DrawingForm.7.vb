@@ -103,10 +103,10 @@ Partial Public Class DrawingForm
         ExitApplication()
     End Sub
 
-    Private Sub ChooseFive(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles centerStyle1Radio.CheckedChanged
+    Private Sub ChooseFive(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton7.CheckedChanged
         SharedState.PrimaryLayer = "5"
     End Sub
-    Private Sub ChooseSix(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles centerStyle2Radio.CheckedChanged
+    Private Sub ChooseSix(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton8.CheckedChanged
         SharedState.PrimaryLayer = "6"
     End Sub
     ''' <summary>
@@ -114,7 +114,7 @@ Partial Public Class DrawingForm
     ''' a row, "同一面で折り返す" returns to the row start, and "次の面へ移動する" goes to the next row. The last
     ''' row goes back to 0. Example: 2 becomes 0 in the first mode and 3 in the second.
     ''' </summary>
-    Private Sub AdvanceFaceNext(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles moveRightButton.Click 'ＢＨ部材位置選択ボタン
+    Private Sub AdvanceFaceNext(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonOne.Click 'ＢＨ部材位置選択ボタン
         Select Case SharedState.GroupCount
             Case 0, 1, 2
                 SharedState.GroupCount = SharedState.GroupCount + 1
@@ -155,7 +155,7 @@ Partial Public Class DrawingForm
     ''' column or starts the next column, with column 2 going back to 0. Example: 7 becomes 10, then
     ''' 1 or 2.
     ''' </summary>
-    Private Sub AdvanceFaceOther(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles moveDownButton.Click
+    Private Sub AdvanceFaceOther(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonTwo.Click
         Select Case SharedState.GroupCount
             Case 0, 3, 6
                 SharedState.GroupCount = SharedState.GroupCount + 3
@@ -236,7 +236,7 @@ Partial Public Class DrawingForm
         TextBoxTwo.Text = sk(3)
         TextBoxOne.Text = SharedState.EntriesSource(SharedState.TargetIndex).StartX
     End Sub
-    Private Sub ClearInputFields(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles clearButton.Click
+    Private Sub ClearInputFields(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonEight.Click
         TextBoxFive.Text = ""
         TextBoxFour.Text = "" : TextBoxThree.Text = ""
         TextBoxTwo.Text = "" : TextBoxOne.Text = ""
@@ -246,7 +246,7 @@ Partial Public Class DrawingForm
     ''' Adds a section as a new last entry. Layer, colour, weight, caption, StartY and Length are
     ''' copied from the previous last entry, so at least one entry must already exist.
     ''' </summary>
-    Private Sub AddSection(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles addButton.Click
+    Private Sub AddSection(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSix.Click
         '追加ボタン
         Dim sa As String, as1 As String
         Dim sr As String = "埋まっている"
@@ -275,7 +275,7 @@ Partial Public Class DrawingForm
 
     End Sub
 
-    Private Sub UpdateSection(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles changeButton.Click
+    Private Sub UpdateSection(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSeven.Click
         '変更ボタン
         Dim sj As Integer, sa As String, as1 As String
         Dim sr As String = "埋まっている"
@@ -302,7 +302,7 @@ Partial Public Class DrawingForm
     ''' Requires all boxes filled, just like add and change. Later entries shift down one place, and
     ''' the array shrinks by one.
     ''' </summary>
-    Private Sub DeleteSection(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles deleteButton.Click
+    Private Sub DeleteSection(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonFive.Click
         '削除ボタン
         Dim sm As Integer, st As Integer
         Dim sr As String = "埋まっている"
@@ -329,7 +329,7 @@ Partial Public Class DrawingForm
     ''' Reloads the list and alternates its background between white and light green. Any other
     ''' colour is left unchanged.
     ''' </summary>
-    Private Sub ToggleListBackground(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles loadDataButton.Click
+    Private Sub ToggleListBackground(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonNine.Click
         '一覧入力欄の書き表示
 
         ThirdListBox.Items.Clear() '一覧入力欄の書き表示
@@ -419,7 +419,7 @@ Partial Public Class DrawingForm
             as1 = "空白"
         End If
     End Sub
-    Private Sub ApplyPrimaryColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles backColorDefaultButton.Click
+    Private Sub ApplyPrimaryColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonFourteen.Click
         Dim an As Single
 
         ' FromWin32 takes an Integer in blue-green-red byte order, so the Single is converted on
@@ -429,27 +429,27 @@ Partial Public Class DrawingForm
         PreviewPictureBox.BackColor = SharedState.BackColor
         LastPictureBox.BackColor = SharedState.BackColor
     End Sub
-    Private Sub ApplySecondaryColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles shapeDefaultButton.Click
+    Private Sub ApplySecondaryColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonTwentyOne.Click
         Dim an As Single
         an = Val("255")
         SharedState.NormalLineColor = System.Drawing.ColorTranslator.FromWin32(an)
         ' Refresh forces an immediate repaint of the preview.
         LastPictureBox.Refresh()
     End Sub
-    Private Sub ApplyThirdColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles centerLineDefaultButton.Click
+    Private Sub ApplyThirdColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonNineteen.Click
         Dim an As Single
         an = Val("0") '黒色
         SharedState.CenterLineColor = System.Drawing.ColorTranslator.FromWin32(an)
         LastPictureBox.Refresh()
     End Sub
-    Private Sub ApplyFourthColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles drawPointDefaultButton.Click
+    Private Sub ApplyFourthColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonTwentyFour.Click
         Dim an As Single
         an = Val("1.671168E+07")
         SharedState.ArcColor = System.Drawing.ColorTranslator.FromWin32(an)
         LastPictureBox.Refresh()
     End Sub
 
-    Private Sub PickPrimaryColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles backColorChangeButton.Click
+    Private Sub PickPrimaryColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonFifteen.Click
         ' The dialog opens on the current colour. Cancel leaves every colour unchanged.
         ColorDialog1.Color = SharedState.BackColor
         ColorDialog1.FullOpen = True
@@ -460,7 +460,7 @@ Partial Public Class DrawingForm
             LastPictureBox.BackColor = SharedState.BackColor
         End If
     End Sub
-    Private Sub PickSecondaryColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles shapeChangeButton.Click
+    Private Sub PickSecondaryColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonTwenty.Click
         ColorDialog1.Color = SharedState.NormalLineColor
         ColorDialog1.FullOpen = True
         If ColorDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
@@ -469,7 +469,7 @@ Partial Public Class DrawingForm
         End If
     End Sub
 
-    Private Sub PickThirdColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles centerLineChangeButton.Click
+    Private Sub PickThirdColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonEighteen.Click
         ColorDialog1.Color = SharedState.CenterLineColor
         ColorDialog1.FullOpen = True
         If ColorDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
@@ -477,7 +477,7 @@ Partial Public Class DrawingForm
             LastPictureBox.Refresh()
         End If
     End Sub
-    Private Sub PickFourthColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles drawPointChangeButton.Click
+    Private Sub PickFourthColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonTwentyThree.Click
         ColorDialog1.Color = SharedState.ArcColor
         ColorDialog1.FullOpen = True
         If ColorDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
@@ -519,7 +519,7 @@ Partial Public Class DrawingForm
             as5 = as5 \ 2
         Loop
     End Sub
-    Private Sub OnRebuildClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles loadListButton.Click
+    Private Sub OnRebuildClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonTen.Click
         RebuildItemList()
     End Sub
     ''' <summary>
@@ -566,7 +566,7 @@ Partial Public Class DrawingForm
     ''' SelectionIndex has already moved up, so as2 is the 1-based slot above the item, and as2 + 1
     ''' is the item's own slot. Example: list index 2 swaps PagesSource(2) and PagesSource(3).
     ''' </summary>
-    Private Sub MoveItemUp(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles moveUpOrderButton.Click
+    Private Sub MoveItemUp(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonThirteen.Click
         Dim as1 As String, as2 As Short, as3 As Integer
         ' PagesCache(1) is only a temporary slot for the swap and is cut back to a single element
         ' afterwards.
@@ -597,7 +597,7 @@ Partial Public Class DrawingForm
     ''' Mirrors MoveItemUp. Example: list index 2 becomes 3, so PagesSource(4) and PagesSource(3)
     ''' are swapped.
     ''' </summary>
-    Private Sub MoveItemDown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles moveDownOrderButton.Click
+    Private Sub MoveItemDown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonTwelve.Click
         Dim as1 As String, as2 As Short, as3 As Integer
         ReDim SharedState.PagesCache(1)
         SharedState.SelectionIndex += 1

@@ -1,7 +1,7 @@
 Partial Public Class DrawingForm
     Inherits System.Windows.Forms.Form
 
-    Private Sub OnReorderClicked(sender As Object, e As EventArgs) Handles saveOrderButton.Click
+    Private Sub OnReorderClicked(sender As Object, e As EventArgs) Handles ButtonTwentyTwo.Click
         Dim str1 As String = "部材ﾘｽﾄの順番を入替えます、よろしいですか？"
         Dim str2 As String
         ' With an empty list there is nothing to reorder, so this beeps, returns to the first tab
@@ -98,11 +98,11 @@ Partial Public Class DrawingForm
     ''' CheckedChanged fires when a button is cleared as well as when it is set. InvertMode holds
     ''' this exact text, not a flag.
     ''' </summary>
-    Private Sub OnInvertWithProductClicked(sender As Object, e As EventArgs) Handles flipWithProductRadio.CheckedChanged
+    Private Sub OnInvertWithProductClicked(sender As Object, e As EventArgs) Handles RadioButton9.CheckedChanged
         InvertMode = "製品と同時に反転"
     End Sub
 
-    Private Sub OnInvertProductOnlyClicked(sender As Object, e As EventArgs) Handles flipProductOnlyRadio.CheckedChanged
+    Private Sub OnInvertProductOnlyClicked(sender As Object, e As EventArgs) Handles RadioButton10.CheckedChanged
         InvertMode = "製品のみ反転"
     End Sub
 
@@ -110,11 +110,11 @@ Partial Public Class DrawingForm
     ''' <summary>
     ''' ReturnMode holds this exact text, not a flag.
     ''' </summary>
-    Private Sub OnReturnSameFaceClicked(sender As Object, e As EventArgs) Handles wrapSameFaceRadio.CheckedChanged
+    Private Sub OnReturnSameFaceClicked(sender As Object, e As EventArgs) Handles RadioButton11.CheckedChanged
         ReturnMode = "同一面で折り返す"
     End Sub
 
-    Private Sub OnReturnNextFaceClicked(sender As Object, e As EventArgs) Handles wrapNextFaceRadio.CheckedChanged
+    Private Sub OnReturnNextFaceClicked(sender As Object, e As EventArgs) Handles RadioButton12.CheckedChanged
         ReturnMode = "次の面へ移動する"
     End Sub
 
@@ -208,7 +208,7 @@ Partial Public Class DrawingForm
         Call DrawSelectedArc()
     End Sub
 
-    Private Sub OnCopyrightClicked(sender As Object, e As EventArgs) Handles installButton.Click
+    Private Sub OnCopyrightClicked(sender As Object, e As EventArgs) Handles ButtonSeventeen.Click
         Call ShowCopyright()
     End Sub
 
@@ -228,7 +228,7 @@ Partial Public Class DrawingForm
         End Try
     End Sub
 
-    Private Sub OnChangelogClicked(sender As Object, e As EventArgs) Handles historyButton.Click
+    Private Sub OnChangelogClicked(sender As Object, e As EventArgs) Handles ButtonSixteen.Click
         Call ShowChangelog()
     End Sub
 

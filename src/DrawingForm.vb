@@ -26,12 +26,13 @@ Partial Public Class DrawingForm
 
     ''' <summary>
     ''' Cleanup runs only while LastAction still holds the value set at load, so anything that
-    ''' changes LastAction beforehand makes closing skip CleanupAndExit.
+    ''' changes LastAction beforehand makes closing skip CleanupAndExit. Closing takes the combo
+    ''' box texts first, as 配置せずに終了 does, so the 線色 and 線種 shown are what is saved.
     ''' </summary>
     Private Sub HandleFormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If SharedState.LastAction = "終了No" Then
 
-            Call CleanupAndExit()
+            Call SaveTextInputs(sender, e)
 
         End If
     End Sub
