@@ -161,3 +161,32 @@ Module X11
         XCloseDisplay(d)
     End Sub
 End Module
+
+''' <summary>Message boxes, answered as a user does.</summary>
+Module Messages
+    ''' <summary>
+    ''' Runs the action, which shows a message box, and answers it with the keys; returns the
+    ''' titles of the windows then shown.
+    ''' </summary>
+    Public Function Answer(ByVal keys As String, ByVal action As Action) As String
+        Dim titles As String = ""
+        Dim user As New Threading.Thread(
+            Sub()
+                Threading.Thread.Sleep(1500)
+                For Each id As String In XDoTool("search --onlyvisible --name .").Split(ChrW(10))
+                    If id <> "" Then titles &= XDoTool("getwindowname " & id)
+                Next
+                Process.Start("xdotool", "key " & keys).WaitForExit()
+            End Sub)
+        user.Start()
+        action()
+        user.Join()
+        Return titles
+    End Function
+
+    Private Function XDoTool(ByVal args As String) As String
+        Dim info As New ProcessStartInfo("xdotool", args) With {
+            .UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = Encoding.UTF8}
+        Return Process.Start(info).StandardOutput.ReadToEnd()
+    End Function
+End Module
