@@ -111,9 +111,13 @@ Module Observe
         Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "AppDrawing.exe")
         Dim app As Process = Process.Start(New ProcessStartInfo("mono", """" & exe & """") With {.UseShellExecute = False})
         Try
-            For i As Integer = 1 To 60
-                If app.WaitForExit(1000) Then Exit For
-                If i >= 3 Then userAction()
+            For i As Integer = 1 To 30
+                If XDoTool("search --name 2013") <> "" OrElse app.WaitForExit(1000) Then Exit For
+            Next
+            Threading.Thread.Sleep(1000)
+            For i As Integer = 1 To 30
+                If app.HasExited OrElse app.WaitForExit(1000) Then Exit For
+                userAction()
             Next
             Assert.True(app.HasExited, "the program did not end")
         Finally
@@ -127,8 +131,7 @@ Module Observe
 
     ''' <summary>Asks the main window to close, as its close box does.</summary>
     Public Sub CloseWindow()
-        Dim search As New ProcessStartInfo("xdotool", "search --name 2013") With {.UseShellExecute = False, .RedirectStandardOutput = True}
-        Dim ids As String() = Process.Start(search).StandardOutput.ReadToEnd().Split(New Char() {ChrW(10)}, StringSplitOptions.RemoveEmptyEntries)
+        Dim ids As String() = XDoTool("search --name 2013").Split(New Char() {ChrW(10)}, StringSplitOptions.RemoveEmptyEntries)
         If ids.Length > 0 Then X11.SendDeleteWindow(New IntPtr(Long.Parse(ids(0))))
     End Sub
 End Module
@@ -184,7 +187,7 @@ Module Messages
         Return titles
     End Function
 
-    Private Function XDoTool(ByVal args As String) As String
+    Public Function XDoTool(ByVal args As String) As String
         Dim info As New ProcessStartInfo("xdotool", args) With {
             .UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = Encoding.UTF8}
         Return Process.Start(info).StandardOutput.ReadToEnd()
