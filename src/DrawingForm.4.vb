@@ -392,7 +392,7 @@ Partial Public Class DrawingForm
         SharedState.ArcCenterY = (SharedState.OriginY - halfHeight + flangeThickness + e1 + c1 - filletRadius) * SharedState.ReservedDoubleH
         SharedState.ArcRadius = filletRadius * 2 * SharedState.ReservedDoubleH
         SharedState.ArcStartAngle = 270 + SharedState.LineWidth
-        SharedState.ArcEndAngle = 88
+        SharedState.ArcEndAngle = 82
         AlignPartWithQuadrants()
 
         '右上

@@ -251,8 +251,8 @@ Partial Public Class DrawingForm
         Dim joined As String
         Dim i As Object
         Dim hm As Integer = 300
-        ' Names is read from index 1 and has room for 300 lines, so a longer file overflows the
-        ' array.
+        ' Names is read from index 1 and has room for 300 lines, grown by one for each line past
+        ' them.
         ReDim SharedState.Names(hm)
         Dim a1 As String
         Dim a2 As String
@@ -267,6 +267,7 @@ Partial Public Class DrawingForm
             lineText = s1 & vbCrLf
             FourthListBox.Items.Add(lineText)
             SharedState.StatusCode = SharedState.StatusCode + 1
+            If SharedState.StatusCode > UBound(SharedState.Names) Then ReDim Preserve SharedState.Names(SharedState.StatusCode)
             SharedState.Names(SharedState.StatusCode) = s1
 
         End While
@@ -293,6 +294,7 @@ Partial Public Class DrawingForm
 
             If Mid(rowText, 1, 3) = "hp1" Then
                 jn = Len(rowText)
+                joined = ""
 
                 ' Runs of spaces collapse to one so that Split yields head, X and Y. For example,
                 ' "hp1   12.5  -3" becomes "hp1 12.5 -3", giving CenterX 12.5 and CenterY -3.
@@ -356,7 +358,7 @@ Partial Public Class DrawingForm
 
             Case "起動完了"
 
-                If itemIndex < 0 Then
+                If itemIndex < 1 Then
                     PrimaryListBox.SelectedIndex = 0
                 Else
                     ' The saved value is 1-based, so subtract 1 for the list box.
@@ -393,22 +395,24 @@ Partial Public Class DrawingForm
         ' Catalog files are read as Shift_JIS text with comma-separated fields.
         sr = New StreamReader(path, System.Text.Encoding.GetEncoding("Shift_JIS"))
         SharedState.EntryCount = 500
-        ' There is room for 500 rows; the array is trimmed to the real count after reading.
+        ' There is room for 500 rows, grown by one for each row past them; the array is trimmed
+        ' to the real count after reading.
         ReDim SharedState.Entries(SharedState.EntryCount)
         SharedState.EntryCount = 0
 
         While Not sr.EndOfStream
             SharedState.EntryCount = SharedState.EntryCount + 1
+            If SharedState.EntryCount > UBound(SharedState.Entries) Then ReDim Preserve SharedState.Entries(SharedState.EntryCount)
             s2 = sr.ReadLine
             moc2 = Split(s2, ",")
             j1 = UBound(moc2)
             For index = 0 To j1
                 field = moc2(index)
                 fieldLength = Len(field)
-                ' This drops the first and last character of each field. Every field needs at
-                ' least two characters, or Mid gets a negative length and throws. Split ignores
-                ' quoting, so a comma inside a field splits it.
-                field = Mid(field, 2, fieldLength - 2)
+                ' This drops the first and last character of each field; a field shorter than two
+                ' characters becomes empty. Split ignores quoting, so a comma inside a field
+                ' splits it.
+                field = Mid(field, 2, Math.Max(fieldLength - 2, 0))
 
                 Select Case index
                     Case 0

@@ -224,7 +224,8 @@ Partial Public Class DrawingForm
     Private Sub OnSectionSelected(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ThirdListBox.SelectedIndexChanged
         '形鋼データの設定
         Dim su As Integer, sr As String, sk(10) As String
-        ' The list position is used directly as the EntriesSource index.
+        ' The list position is used directly as the EntriesSource index; no row fills no box.
+        If ThirdListBox.SelectedIndex < 0 Then Exit Sub
         SharedState.TargetIndex = ThirdListBox.SelectedIndex
         sr = Trim(SharedState.EntriesSource(SharedState.TargetIndex).LineType)
         ' LineType must split on "x" into at least four parts. They go back to the boxes in the
@@ -281,8 +282,10 @@ Partial Public Class DrawingForm
         Dim sr As String = "埋まっている"
         Call ValidateInputs(sr)
         If sr = "空白" Then Exit Sub
-        ' Relies on the list position matching the EntriesSource index.
+        ' Relies on the list position matching the EntriesSource index. No row chosen changes
+        ' nothing.
         sj = ThirdListBox.SelectedIndex
+        If sj < 0 Then Exit Sub
         ' The bound is unchanged, so this keeps the array as it is.
         ReDim Preserve SharedState.EntriesSource(SharedState.SourceIndex)
         sa = Trim(TextBoxFive.Text) & "x" & Trim(TextBoxThree.Text) & "x" & Trim(TextBoxFour.Text)
@@ -309,6 +312,7 @@ Partial Public Class DrawingForm
         Call ValidateInputs(sr)
         If sr = "空白" Then Exit Sub
         sm = ThirdListBox.SelectedIndex
+        If sm < 0 Then Exit Sub
         Select Case sm
             Case SharedState.SourceIndex
                 SharedState.SourceIndex = SharedState.SourceIndex - 1
@@ -488,7 +492,7 @@ Partial Public Class DrawingForm
 
     ''' <summary>
     ''' Sorts EntriesSource(0..SourceIndex) ascending by Label using a gap that starts at half of
-    ''' SourceIndex and halves each round. Each gap repeats passes until a pass records no swap.
+    ''' the entry count and halves each round. Each gap repeats passes until a pass records no swap.
     ''' </summary>
     Private Sub SortSections()
         '形鋼LISTの昇順に並び変え
@@ -497,7 +501,7 @@ Partial Public Class DrawingForm
         as1 = 0
         as2 = SharedState.SourceIndex
         as3 = as2
-        as5 = as3 \ 2
+        as5 = (as3 + 1) \ 2
         Do While as5 > 0
             bo = as3 - as5
             Do

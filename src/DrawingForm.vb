@@ -114,11 +114,12 @@ Partial Public Class DrawingForm
 
         SharedState.LastMessage = SharedState.TemplateFolder & "\BH.DAT"
         sr = New System.IO.StreamReader(SharedState.LastMessage, System.Text.Encoding.GetEncoding("Shift_JIS"))
-        ' Room for 501 records (0 to 500). A longer file overruns the array.
+        ' Room for 501 records (0 to 500), grown by one for each record past them.
         SharedState.SourceIndex = 500
         ReDim Preserve SharedState.EntriesSource(SharedState.SourceIndex)
         i = 0
         Do Until sr.EndOfStream = True
+            If i > UBound(SharedState.EntriesSource) Then ReDim Preserve SharedState.EntriesSource(i)
             s = sr.ReadLine()
             ss = Split(s, ",")
             j = UBound(ss)
@@ -126,8 +127,8 @@ Partial Public Class DrawingForm
                 ti = ss(k)
                 myLen = Len(ti)
                 ' Drops the first and last character of each field, e.g. "ABC" in quotes becomes
-                ' ABC. A field shorter than two characters makes Mid throw.
-                ti = Mid(ti, 2, myLen - 2)
+                ' ABC. A field shorter than two characters becomes empty.
+                ti = Mid(ti, 2, Math.Max(myLen - 2, 0))
 
                 ' Fields past the ninth are ignored. Missing fields keep their defaults.
                 Select Case k
@@ -183,13 +184,15 @@ Partial Public Class DrawingForm
         Const baseFile As String = "ｻﾌﾞﾏｽﾀｰ.DAT"
         SharedState.LastMessage = SharedState.OutputFolder & "\" & baseFile
         sr = New System.IO.StreamReader(SharedState.LastMessage, System.Text.Encoding.GetEncoding("Shift_JIS"))
-        ' Room for 50 categories. Index 0 stays unused because entries start at 1.
+        ' Room for 50 categories, grown by one for each past them. Index 0 stays unused because
+        ' entries start at 1.
         SharedState.ItemCount = 50
         ReDim SharedState.Pages(SharedState.ItemCount)        '項目を格納
         SharedState.ItemCount = 0
         Do Until sr.EndOfStream = True
             ' Blank lines are counted too and give an entry with an empty name.
             SharedState.ItemCount = SharedState.ItemCount + 1
+            If SharedState.ItemCount > UBound(SharedState.Pages) Then ReDim Preserve SharedState.Pages(SharedState.ItemCount)
             s = sr.ReadLine()
             ss = Split(s, ",")
             j = UBound(ss)

@@ -71,6 +71,27 @@ Public Class CatalogueTests
         End Try
     End Sub
 
+    ''' <summary>With no row chosen, 変更 and 削除 change nothing; losing the choice fills no box.</summary>
+    <Fact>
+    Public Sub BhChangeAndDeleteWithNoRowChosenChangeNothing()
+        NewDataFolder()
+        Dim f As DrawingForm = StartForm()
+        Dim saved As String() = ReadLines("Mstdr/BH.DAT")
+        Try
+            f.MainTabControl.SelectedIndex = 1
+            Fill(f, "450", "9", "200", "14", "6.5")
+            f.ButtonSeven.PerformClick()
+            f.ButtonFive.PerformClick()
+            Assert.Equal(saved, ReadLines("Mstdr/BH.DAT"))
+            Assert.Equal(3, f.ThirdListBox.Items.Count)
+            f.ThirdListBox.SelectedIndex = 0
+            f.ThirdListBox.SelectedIndex = -1
+            Assert.Equal("400", f.TextBoxFive.Text)
+        Finally
+            CloseForm(f)
+        End Try
+    End Sub
+
     ''' <summary>
     ''' 上へ and 下へ move the chosen category, not past either end; 決定・保存 saves the new order on
     ''' はい, padded in Shift_JIS bytes, and reloads the first tab; いいえ and 編集中止 keep it.

@@ -37,4 +37,30 @@ Public Class StartTests
             CloseForm(f)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' A CAD file of over 300 lines with a second picked point, 52 categories and a BH catalogue
+    ''' of over 501 rows ending in a comma all load; the last picked point is the one taken.
+    ''' </summary>
+    <Fact>
+    Public Sub StartLoadsLongFiles()
+        Dim entities As String = String.Concat(Enumerable.Range(1, 300).Select(Function(i) i & " 0 " & i & " 10" & vbCrLf))
+        NewDataFolder(CadLines & entities & "hp1   300 400" & vbCrLf)
+        File.AppendAllText("諸設定/ｻﾌﾞﾏｽﾀｰ.DAT", String.Concat(Enumerable.Repeat("      FB,        FB.DAT,   1" & vbCrLf, 40)), SJis)
+        Dim row As String = """ビルトH"",""BH"",""700x300x13x24"",""0"",""0700003000013002400130"",""kg/m"",""13"",""0"",""0"","
+        File.AppendAllText("Mstdr/BH.DAT", String.Concat(Enumerable.Repeat(row & vbCrLf, 510)), SJis)
+        Dim f As DrawingForm = StartForm()
+        Try
+            Assert.Equal(304, ReadLines("JWC_TEMP.txt").Length)
+            Assert.Equal(300.0, SharedState.CenterX)
+            Assert.Equal(400.0, SharedState.CenterY)
+            Assert.Equal("52 種類", f.LabelTwo.Text)
+            Assert.Equal(513, f.ThirdListBox.Items.Count)
+            f.SecondaryListBox.SelectedIndex = 1
+            Assert.Equal(513, f.PrimaryListBox.Items.Count)
+            Assert.Equal("BH 700x300x13x24", f.PrimaryListBox.Items(512))
+        Finally
+            CloseForm(f)
+        End Try
+    End Sub
 End Class

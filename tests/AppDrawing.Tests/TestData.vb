@@ -11,7 +11,7 @@ Module TestData
     Public ReadOnly SJis As Encoding = Encoding.GetEncoding("Shift_JIS")
     Public Const CadLines As String = "hq" & vbCrLf & "lt3" & vbCrLf & "lc4" & vbCrLf & "hp1   100 200" & vbCrLf
 
-    Public Function NewDataFolder() As String
+    Public Function NewDataFolder(Optional ByVal cad As String = CadLines) As String
         Dim source As String = AppDomain.CurrentDomain.BaseDirectory
         Dim folder As String = Path.Combine(Path.GetTempPath(), "appdrawing-" & Guid.NewGuid().ToString("N"))
         For Each f As String In Directory.GetFiles(source, "*", SearchOption.AllDirectories)
@@ -22,8 +22,8 @@ Module TestData
             End If
         Next
         ' The program reads the CAD's copy from its own folder and writes the rest to the data folder.
-        File.WriteAllText(Path.Combine(source, "JWC_TEMP_Copy.txt"), CadLines, SJis)
-        File.WriteAllText(Path.Combine(folder, "JWC_TEMP_Copy.txt"), CadLines, SJis)
+        File.WriteAllText(Path.Combine(source, "JWC_TEMP_Copy.txt"), cad, SJis)
+        File.WriteAllText(Path.Combine(folder, "JWC_TEMP_Copy.txt"), cad, SJis)
         Directory.SetCurrentDirectory(folder)
         Return folder
     End Function
