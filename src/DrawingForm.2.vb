@@ -24,7 +24,7 @@ Partial Public Class DrawingForm
         ' Three quarters of the preview height in pixels. The VB2010 scale fits mainSize, the
         ' vertical extent, into this height. The horizontal extent hy1 plays no part in the
         ' scale.
-        previewSize = PreviewPictureBox.Height * 0.75
+        previewSize = previewPicture.Height * 0.75
         Dim hx1 As Single
         Select Case SharedState.DrawMode                                       '縮尺
             Case "jww図面"
@@ -216,7 +216,7 @@ Partial Public Class DrawingForm
         int_num = UBound(arrext)                                               '拡張データの数
         Dim hx2, gug, plate, hy2, branchSize, hy1, previewSize As Single
         Dim mainSize As Single = Val(arrext(0))
-        previewSize = PreviewPictureBox.Height * 0.75
+        previewSize = previewPicture.Height * 0.75
         Dim hx1 As Single
         Select Case SharedState.DrawMode                                       '縮尺
             Case "jww図面"
@@ -334,7 +334,7 @@ Partial Public Class DrawingForm
         int_num = UBound(arrext)                                               '拡張データの数
         Dim gug, branchSize, hy1, previewSize As Single
         Dim mainSize As Single = Val(arrext(0))
-        previewSize = PreviewPictureBox.Height * 0.75
+        previewSize = previewPicture.Height * 0.75
         Dim hx1, webSize, halfWeb, flangeLength As Single
         Select Case SharedState.DrawMode                                       '縮尺
             Case "jww図面"
@@ -480,7 +480,7 @@ Partial Public Class DrawingForm
         int_num = UBound(arrext)                                               '拡張データの数
         Dim gug, plate, branchSize, hy1, previewSize As Single
         Dim mainSize As Single = Val(arrext(0))
-        previewSize = PreviewPictureBox.Height * 0.75
+        previewSize = previewPicture.Height * 0.75
         Dim hx1 As Single
         Select Case SharedState.DrawMode                                       '縮尺
             Case "jww図面"
@@ -628,7 +628,7 @@ Partial Public Class DrawingForm
         int_num = UBound(arrext)                                               '拡張データの数
         Dim gug, plateWidth, hy1, previewSize As Single
         Dim plateLength As Single = Val(arrext(1))
-        previewSize = PreviewPictureBox.Height * 0.75
+        previewSize = previewPicture.Height * 0.75
         Dim hx1 As Single
         Select Case SharedState.DrawMode                                       '縮尺
             Case "jww図面"
@@ -699,7 +699,7 @@ Partial Public Class DrawingForm
         int_num = UBound(arrext)                                               '拡張データの数
         Dim gug, diameterY, hy1, previewSize, thickness As Single
         Dim outerSize As Single = Val(arrext(0))
-        previewSize = PreviewPictureBox.Height * 0.75
+        previewSize = previewPicture.Height * 0.75
         Dim hx1 As Single
         Select Case SharedState.DrawMode                                       '縮尺
             Case "jww図面"
@@ -786,7 +786,7 @@ Partial Public Class DrawingForm
         int_num = UBound(arrext)                                               '拡張データの数
         Dim gug, diameterY, hy1, previewSize As Single
         Dim outerSize As Single = Val(arrext(0))
-        previewSize = PreviewPictureBox.Height * 0.75
+        previewSize = previewPicture.Height * 0.75
         Dim hx1 As Single
         Select Case SharedState.DrawMode                                       '縮尺
             Case "jww図面"

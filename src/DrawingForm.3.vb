@@ -54,7 +54,7 @@ Partial Public Class DrawingForm
 		Dim moto01, moto02, Moto1, Moto2, Moto3, Moto4, Moto5, Moto6 As Single
 		moto01 = Val(moziretu(0))
 		Dim MotoSeni1 As Single
-		MotoSeni1 = PreviewPictureBox.Height * 0.75
+		MotoSeni1 = previewPicture.Height * 0.75
 		Select Case SharedState.DrawMode
 			Case "jww図面" '用紙からの倍率の算出（jww）
 				SharedState.ReservedDoubleH = 1

@@ -184,7 +184,7 @@ Partial Public Class DrawingForm
         lastIndex = UBound(parts)
         height = Val(parts(0))
         ' The section is scaled so that its height fills 75% of the preview box.
-        viewHeight = (PreviewPictureBox.Height * 0.75)
+        viewHeight = (previewPicture.Height * 0.75)
 
         Select Case SharedState.DrawMode
             Case "jww図面"
@@ -485,7 +485,7 @@ Partial Public Class DrawingForm
         lastIndex = UBound(parts)
         height = Val(parts(0))
 
-        viewHeight = (PreviewPictureBox.Height * 0.75)
+        viewHeight = (previewPicture.Height * 0.75)
 
         Select Case SharedState.DrawMode
             Case "jww図面"

@@ -265,7 +265,7 @@ Partial Public Class DrawingForm
         While Not EOF(inFile) ' loop until end of file.
             s1 = LineInput(inFile)
             lineText = s1 & vbCrLf
-            FourthListBox.Items.Add(lineText)
+            testList.Items.Add(lineText)
             SharedState.StatusCode = SharedState.StatusCode + 1
             If SharedState.StatusCode > UBound(SharedState.Names) Then ReDim Preserve SharedState.Names(SharedState.StatusCode)
             SharedState.Names(SharedState.StatusCode) = s1
@@ -346,7 +346,7 @@ Partial Public Class DrawingForm
 
     End Sub
 
-    Private Sub SelectStartupIndex(sender As System.Object, e As System.EventArgs) Handles SecondaryListBox.SelectedIndexChanged
+    Private Sub SelectStartupIndex(sender As System.Object, e As System.EventArgs) Handles categoryList.SelectedIndexChanged
 
         Dim itemIndex As Short
         LoadPartFile(itemIndex)
@@ -359,10 +359,10 @@ Partial Public Class DrawingForm
             Case "起動完了"
 
                 If itemIndex < 1 Then
-                    PrimaryListBox.SelectedIndex = 0
+                    sectionList.SelectedIndex = 0
                 Else
                     ' The saved value is 1-based, so subtract 1 for the list box.
-                    PrimaryListBox.SelectedIndex = itemIndex - 1
+                    sectionList.SelectedIndex = itemIndex - 1
                 End If
                 SharedState.PaintFlag = SharedState.PaintFlag
 
@@ -384,10 +384,10 @@ Partial Public Class DrawingForm
         Dim sr As StreamReader
 
         ' Pages and Entries are 1-based, and index 0 is not filled.
-        l1 = SecondaryListBox.SelectedIndex + 1
+        l1 = categoryList.SelectedIndex + 1
         SharedState.RowCount = l1
         SharedState.FileName = SharedState.Pages(l1).Name
-        LabelTen.Text = "今選択中の部材の頭ﾏｰｸ=" & SharedState.FileName
+        headMarkLabel.Text = "今選択中の部材の頭ﾏｰｸ=" & SharedState.FileName
 
         'info_Fileのパス
         path = SharedState.TemplateFolder & "\" & SharedState.Pages(l1).Description
@@ -445,11 +445,11 @@ Partial Public Class DrawingForm
         End While
         sr.Close()
         ReDim Preserve SharedState.Entries(SharedState.EntryCount)
-        PrimaryListBox.Items.Clear()
+        sectionList.Items.Clear()
 
         For index = 1 To SharedState.EntryCount
             field = SharedState.Entries(index).ColorCode & " " & SharedState.Entries(index).LineType
-            PrimaryListBox.Items.Add(field)
+            sectionList.Items.Add(field)
         Next index
 
         ' Returns the saved 1-based row as text. The caller's Short receives the converted value
@@ -459,19 +459,19 @@ Partial Public Class DrawingForm
 
     End Sub
 
-    Private Sub OnPartItemChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrimaryListBox.SelectedIndexChanged
+    Private Sub OnPartItemChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sectionList.SelectedIndexChanged
         Dim l1 As Short
         Dim l2 As Short
 
 
-        l1 = SecondaryListBox.SelectedIndex + 1
-        l2 = PrimaryListBox.SelectedIndex + 1
+        l1 = categoryList.SelectedIndex + 1
+        l2 = sectionList.SelectedIndex + 1
 
 
         ' The row is stored 1-based as text so SelectStartupIndex can restore it after the part
         ' file is reloaded.
         SharedState.Pages(l1).Code = CStr(l2)
-        SharedState.ColumnCount = PrimaryListBox.SelectedIndex + 1
+        SharedState.ColumnCount = sectionList.SelectedIndex + 1
         If SharedState.ColumnCount < 0 Then SharedState.ColumnCount = 1
         SharedState.HeaderText = RTrim(SharedState.Entries(SharedState.ColumnCount).LineType)
 
@@ -483,7 +483,7 @@ Partial Public Class DrawingForm
     End Sub
 
     Private Sub RefreshCanvas()
-        PreviewPictureBox.Refresh()
+        previewPicture.Refresh()
     End Sub
 
     Private Sub DrawSelectedArc()
@@ -503,11 +503,11 @@ Partial Public Class DrawingForm
 
     End Sub
 
-    Private Sub SaveTextInputs(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonFour.Click
+    Private Sub SaveTextInputs(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles exitButton.Click
 
         ' The combo box texts are taken before cleanup, since the form is disposed on exit.
-        SharedState.ProjectNote = ComboBox2.Text
-        SharedState.ProjectName = ComboBox1.Text
+        SharedState.ProjectNote = lineTypeCombo.Text
+        SharedState.ProjectName = lineColorCombo.Text
         CleanupAndExit()
 
     End Sub

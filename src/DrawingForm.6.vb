@@ -172,7 +172,7 @@ Partial Public Class DrawingForm
                     Case 6
                         str3 = CStr(scol)
                     Case 7
-                        str3 = Trim(Str(MainTabControl.SelectedIndex))
+                        str3 = Trim(Str(tabControl.SelectedIndex))
                     Case 8
                         str3 = SharedState.ProjectCode
                     Case 9
@@ -244,15 +244,15 @@ Partial Public Class DrawingForm
         FileClose(fn3)
     End Sub
 
-    Private Sub OnYesNoCheckedChanged(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxTwo.CheckedChanged
-        If CheckBoxTwo.Checked = True Then
+    Private Sub OnYesNoCheckedChanged(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles centerCheck.CheckedChanged
+        If centerCheck.Checked = True Then
             SharedState.ProjectCode = "有り"
         Else
             SharedState.ProjectCode = "無し"
         End If
     End Sub
 
-    Private Sub OnUpperActionStarted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1.CheckedChanged
+    Private Sub OnUpperActionStarted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles upDownNormalRadio.CheckedChanged
         ' DefaultLabel is the only guard for this radio pair; Checked is not read, so the
         ' label must be switched below for the pair to alternate.
         If SharedState.DefaultLabel = "下動作中" Then
@@ -273,7 +273,7 @@ Partial Public Class DrawingForm
         End If
     End Sub
 
-    Private Sub OnLowerActionStarted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton2.CheckedChanged
+    Private Sub OnLowerActionStarted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles upDownFlipRadio.CheckedChanged
         If SharedState.DefaultLabel = "上動作中" Then
             SharedState.ReservedTextI = "反転"
 
@@ -288,7 +288,7 @@ Partial Public Class DrawingForm
         End If
     End Sub
 
-    Private Sub OnSecondUpperActionStarted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton3.CheckedChanged
+    Private Sub OnSecondUpperActionStarted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles leftRightNormalRadio.CheckedChanged
         ' Same pattern as the up/down pair, guarded by DefaultCaption instead of DefaultLabel.
         If SharedState.DefaultCaption = "下動作中" Then
             SharedState.ReservedTextJ = "通常"
@@ -305,7 +305,7 @@ Partial Public Class DrawingForm
         End If
     End Sub
 
-    Private Sub OnSecondLowerActionStarted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton4.CheckedChanged
+    Private Sub OnSecondLowerActionStarted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles leftRightFlipRadio.CheckedChanged
         If SharedState.DefaultCaption = "上動作中" Then
             SharedState.ReservedTextJ = "反転"
 
@@ -404,20 +404,20 @@ SALOOP:
         ' The comparison is an exact string match; any difference resets colours and options
         ' to their defaults below.
         If SharedState.InstallFolder = SharedState.DataFolder Then GoTo SALOOP1 '同一なら処理のぞく
-        Call ApplyPrimaryColor(ButtonFourteen, New System.EventArgs())
-        Call ApplyThirdColor(ButtonNineteen, New System.EventArgs())
-        Call ApplySecondaryColor(ButtonSeven, New System.EventArgs())
-        Call ApplyFourthColor(ButtonTwentyFour, New System.EventArgs())
+        Call ApplyPrimaryColor(backColorDefaultButton, New System.EventArgs())
+        Call ApplyThirdColor(centerLineDefaultButton, New System.EventArgs())
+        Call ApplySecondaryColor(changeButton, New System.EventArgs())
+        Call ApplyFourthColor(drawPointDefaultButton, New System.EventArgs())
         ' Setting Checked raises OnYesNoCheckedChanged, which sets ProjectCode to "有り".
-        CheckBoxTwo.Checked = True
-        CheckBoxOne.Checked = True 'JWCADの表示条件を優先にする
-        RadioButton7.Checked = True
-        RadioButton9.Checked = True
-        RadioButton12.Checked = True '反転後の折り返し条件
+        centerCheck.Checked = True
+        useJwwLineAttrCheck.Checked = True 'JWCADの表示条件を優先にする
+        centerStyle1Radio.Checked = True
+        flipWithProductRadio.Checked = True
+        wrapNextFaceRadio.Checked = True '反転後の折り返し条件
         SharedState.ProjectName = CStr(6)
-        ComboBox1.Text = SharedState.ProjectName
+        lineColorCombo.Text = SharedState.ProjectName
         SharedState.ProjectNote = CStr(1)
-        ComboBox2.Text = SharedState.ProjectNote
+        lineTypeCombo.Text = SharedState.ProjectNote
         SharedState.PaintFlag = SharedState.PaintFlag
 SALOOP1:
     End Sub
@@ -472,7 +472,7 @@ SALOOP1:
                 Case 6
                     scol = CSng(Val(AL))
                 Case 7
-                    MainTabControl.SelectedIndex = CInt(Val(AL))
+                    tabControl.SelectedIndex = CInt(Val(AL))
                 Case 8
                     SharedState.ProjectCode = AL
                 Case 9
@@ -505,50 +505,50 @@ SALOOP:
         SharedState.CenterLineColor = ColorTranslator.FromWin32(CInt(icol))
         SharedState.NormalLineColor = ColorTranslator.FromWin32(CInt(ccol))
         SharedState.ArcColor = ColorTranslator.FromWin32(CInt(scol))
-        PreviewPictureBox.BackColor = SharedState.BackColor
-        LastPictureBox.BackColor = SharedState.BackColor
+        previewPicture.BackColor = SharedState.BackColor
+        settingsPicture.BackColor = SharedState.BackColor
         ' Each text setting must be exactly one of the listed values; any other value reaches
         ' Stop.
         Select Case SharedState.ProjectCode
             Case "有り"
-                CheckBoxTwo.Checked = True
+                centerCheck.Checked = True
             Case "無し"
-                CheckBoxTwo.Checked = False
+                centerCheck.Checked = False
             Case Else
                 Stop
         End Select
-        ComboBox1.Text = SharedState.ProjectName
-        ComboBox2.Text = SharedState.ProjectNote
+        lineColorCombo.Text = SharedState.ProjectName
+        lineTypeCombo.Text = SharedState.ProjectNote
         SharedState.PaintFlag = SharedState.PaintFlag
         Select Case SharedState.ProjectTitle
             Case "jww条件"
-                CheckBoxOne.Checked = True
+                useJwwLineAttrCheck.Checked = True
             Case "型鋼条件"
-                CheckBoxOne.Checked = False
+                useJwwLineAttrCheck.Checked = False
             Case Else
                 Stop
         End Select
         Select Case SharedState.PrimaryLayer
             Case "5"
-                RadioButton7.Checked = True
+                centerStyle1Radio.Checked = True
             Case "6"
-                RadioButton8.Checked = True
+                centerStyle2Radio.Checked = True
             Case Else
                 Stop
         End Select
         Select Case SharedState.InvertMode
             Case "製品と同時に反転"
-                RadioButton9.Checked = True
+                flipWithProductRadio.Checked = True
             Case "製品のみ反転"
-                RadioButton10.Checked = True
+                flipProductOnlyRadio.Checked = True
             Case Else
                 Stop
         End Select
         Select Case SharedState.ReturnMode
             Case "同一面で折り返す"
-                RadioButton11.Checked = True
+                wrapSameFaceRadio.Checked = True
             Case "次の面へ移動する"
-                RadioButton12.Checked = True
+                wrapNextFaceRadio.Checked = True
             Case Else
                 Stop
         End Select
@@ -565,7 +565,7 @@ SALOOP:
         buf2 = Mid(buf, 2, bfl - 2)
     End Sub
 
-    Private Sub OnSaveClicked(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles ButtonThree.Click
+    Private Sub OnSaveClicked(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles placeJwwButton.Click
         ' The combo box text is copied into SharedState before exit, so the export sees what
         ' is on screen.
         Call SaveTextValues()
@@ -573,8 +573,8 @@ SALOOP:
     End Sub
 
     Private Sub SaveTextValues()
-        SharedState.ProjectNote = ComboBox2.Text
-        SharedState.ProjectName = ComboBox1.Text
+        SharedState.ProjectNote = lineTypeCombo.Text
+        SharedState.ProjectName = lineColorCombo.Text
         Call ExportJwwScript()
     End Sub
 End Class

@@ -53,14 +53,14 @@ Partial Public Class DrawingForm
         '外部作図用の初期値を代入
         SharedState.OffsetX = SharedState.BoundsList(SharedState.GroupCount).Width
         SharedState.OffsetY = SharedState.BoundsList(SharedState.GroupCount).Height
-        If CheckBoxTwo.Checked = False Then
+        If centerCheck.Checked = False Then
             SharedState.DrawSetting = "作図しない"
         Else
             SharedState.DrawSetting = "作図する"
         End If
         ' When checked, the values read from the "lt"/"lc" lines are used. Otherwise the two
         ' combo-box indexes are used.
-        If CheckBoxOne.Checked = True Then
+        If useJwwLineAttrCheck.Checked = True Then
             SharedState.CenterLayer = unit1
             SharedState.ColorCode = SharedState.NoteText
         Else
@@ -103,10 +103,10 @@ Partial Public Class DrawingForm
         ExitApplication()
     End Sub
 
-    Private Sub ChooseFive(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton7.CheckedChanged
+    Private Sub ChooseFive(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles centerStyle1Radio.CheckedChanged
         SharedState.PrimaryLayer = "5"
     End Sub
-    Private Sub ChooseSix(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton8.CheckedChanged
+    Private Sub ChooseSix(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles centerStyle2Radio.CheckedChanged
         SharedState.PrimaryLayer = "6"
     End Sub
     ''' <summary>
@@ -114,7 +114,7 @@ Partial Public Class DrawingForm
     ''' a row, "同一面で折り返す" returns to the row start, and "次の面へ移動する" goes to the next row. The last
     ''' row goes back to 0. Example: 2 becomes 0 in the first mode and 3 in the second.
     ''' </summary>
-    Private Sub AdvanceFaceNext(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonOne.Click 'ＢＨ部材位置選択ボタン
+    Private Sub AdvanceFaceNext(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles moveRightButton.Click 'ＢＨ部材位置選択ボタン
         Select Case SharedState.GroupCount
             Case 0, 1, 2
                 SharedState.GroupCount = SharedState.GroupCount + 1
@@ -155,7 +155,7 @@ Partial Public Class DrawingForm
     ''' column or starts the next column, with column 2 going back to 0. Example: 7 becomes 10, then
     ''' 1 or 2.
     ''' </summary>
-    Private Sub AdvanceFaceOther(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonTwo.Click
+    Private Sub AdvanceFaceOther(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles moveDownButton.Click
         Select Case SharedState.GroupCount
             Case 0, 3, 6
                 SharedState.GroupCount = SharedState.GroupCount + 3
@@ -195,59 +195,59 @@ Partial Public Class DrawingForm
     ''' Tab 0 refreshes the part selection and clears the type list. Tab 2 rebuilds the type list
     ''' from Pages.
     ''' </summary>
-    Private Sub OnModeSelectionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainTabControl.SelectedIndexChanged
+    Private Sub OnModeSelectionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tabControl.SelectedIndexChanged
 
-        Select Case MainTabControl.SelectedIndex
+        Select Case tabControl.SelectedIndex
             Case 0
-                OnPartItemChanged(PrimaryListBox, New System.EventArgs)
-                OnResetClick(ButtonEleven, New System.EventArgs)
+                OnPartItemChanged(sectionList, New System.EventArgs)
+                OnResetClick(cancelEditButton, New System.EventArgs)
             Case 2
                 RebuildItemList() '項目設定
             Case 3
         End Select
     End Sub
-    Private Sub OnConditionTypeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxOne.CheckedChanged
-        If CheckBoxOne.Checked = True Then
+    Private Sub OnConditionTypeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles useJwwLineAttrCheck.CheckedChanged
+        If useJwwLineAttrCheck.Checked = True Then
             SharedState.ProjectTitle = "jww条件"
         Else
             SharedState.ProjectTitle = "型鋼条件"
         End If
     End Sub
-    Private Sub OnFirstComboChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
-        ' SelectedIndex is -1 when nothing is selected. It is used as ColorCode when CheckBoxOne
+    Private Sub OnFirstComboChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lineColorCombo.SelectedIndexChanged
+        ' SelectedIndex is -1 when nothing is selected. It is used as ColorCode when useJwwLineAttrCheck
         ' is unchecked.
-        SharedState.ProjectName = ComboBox1.SelectedIndex
+        SharedState.ProjectName = lineColorCombo.SelectedIndex
     End Sub
-    Private Sub OnSecondComboChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox2.SelectedIndexChanged
-        SharedState.ProjectNote = ComboBox2.SelectedIndex
+    Private Sub OnSecondComboChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lineTypeCombo.SelectedIndexChanged
+        SharedState.ProjectNote = lineTypeCombo.SelectedIndex
     End Sub
-    Private Sub OnSectionSelected(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ThirdListBox.SelectedIndexChanged
+    Private Sub OnSectionSelected(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bhList.SelectedIndexChanged
         '形鋼データの設定
         Dim su As Integer, sr As String, sk(10) As String
         ' The list position is used directly as the EntriesSource index; no row fills no box.
-        If ThirdListBox.SelectedIndex < 0 Then Exit Sub
-        SharedState.TargetIndex = ThirdListBox.SelectedIndex
+        If bhList.SelectedIndex < 0 Then Exit Sub
+        SharedState.TargetIndex = bhList.SelectedIndex
         sr = Trim(SharedState.EntriesSource(SharedState.TargetIndex).LineType)
         ' LineType must split on "x" into at least four parts. They go back to the boxes in the
         ' same order AddSection joins them.
         sk = Split(sr, "x")
         su = UBound(sk)
-        TextBoxFive.Text = sk(0)
-        TextBoxFour.Text = sk(2) : TextBoxThree.Text = sk(1)
-        TextBoxTwo.Text = sk(3)
-        TextBoxOne.Text = SharedState.EntriesSource(SharedState.TargetIndex).StartX
+        webHeightBox.Text = sk(0)
+        webThicknessBox.Text = sk(2) : flangeWidthBox.Text = sk(1)
+        flangeThicknessBox.Text = sk(3)
+        cornerRadiusBox.Text = SharedState.EntriesSource(SharedState.TargetIndex).StartX
     End Sub
-    Private Sub ClearInputFields(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonEight.Click
-        TextBoxFive.Text = ""
-        TextBoxFour.Text = "" : TextBoxThree.Text = ""
-        TextBoxTwo.Text = "" : TextBoxOne.Text = ""
+    Private Sub ClearInputFields(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles clearButton.Click
+        webHeightBox.Text = ""
+        webThicknessBox.Text = "" : flangeWidthBox.Text = ""
+        flangeThicknessBox.Text = "" : cornerRadiusBox.Text = ""
     End Sub
 
     ''' <summary>
     ''' Adds a section as a new last entry. Layer, colour, weight, caption, StartY and Length are
     ''' copied from the previous last entry, so at least one entry must already exist.
     ''' </summary>
-    Private Sub AddSection(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSix.Click
+    Private Sub AddSection(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles addButton.Click
         '追加ボタン
         Dim sa As String, as1 As String
         Dim sr As String = "埋まっている"
@@ -255,14 +255,14 @@ Partial Public Class DrawingForm
         If sr = "空白" Then Exit Sub
         SharedState.SourceIndex = SharedState.SourceIndex + 1
         ReDim Preserve SharedState.EntriesSource(SharedState.SourceIndex)
-        sa = Trim(TextBoxFive.Text) & "x" & Trim(TextBoxThree.Text) & "x" & Trim(TextBoxFour.Text)
-        sa = sa & "x" & Trim(TextBoxTwo.Text)
+        sa = Trim(webHeightBox.Text) & "x" & Trim(flangeWidthBox.Text) & "x" & Trim(webThicknessBox.Text)
+        sa = sa & "x" & Trim(flangeThicknessBox.Text)
         SharedState.EntriesSource(SharedState.SourceIndex).Layer = SharedState.EntriesSource(SharedState.SourceIndex - 1).Layer
         SharedState.EntriesSource(SharedState.SourceIndex).ColorCode = SharedState.EntriesSource(SharedState.SourceIndex - 1).ColorCode
         SharedState.EntriesSource(SharedState.SourceIndex).LineType = sa
         SharedState.EntriesSource(SharedState.SourceIndex).Weight = SharedState.EntriesSource(SharedState.SourceIndex - 1).Weight
         SharedState.EntriesSource(SharedState.SourceIndex).Caption = SharedState.EntriesSource(SharedState.SourceIndex - 1).Caption
-        SharedState.EntriesSource(SharedState.SourceIndex).StartX = Trim(TextBoxOne.Text)
+        SharedState.EntriesSource(SharedState.SourceIndex).StartX = Trim(cornerRadiusBox.Text)
         SharedState.EntriesSource(SharedState.SourceIndex).StartY = SharedState.EntriesSource(SharedState.SourceIndex - 1).StartY
         SharedState.EntriesSource(SharedState.SourceIndex).Length = SharedState.EntriesSource(SharedState.SourceIndex - 1).Length
         as1 = ""
@@ -271,12 +271,12 @@ Partial Public Class DrawingForm
         ' Sort, save, then reload, so the list shows the saved, sorted order.
         SortSections()
         SaveSectionData()
-        ThirdListBox.Items.Clear() '一覧入力欄の書き表示
+        bhList.Items.Clear() '一覧入力欄の書き表示
         LoadRecordFile()
 
     End Sub
 
-    Private Sub UpdateSection(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSeven.Click
+    Private Sub UpdateSection(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles changeButton.Click
         '変更ボタン
         Dim sj As Integer, sa As String, as1 As String
         Dim sr As String = "埋まっている"
@@ -284,20 +284,20 @@ Partial Public Class DrawingForm
         If sr = "空白" Then Exit Sub
         ' Relies on the list position matching the EntriesSource index. No row chosen changes
         ' nothing.
-        sj = ThirdListBox.SelectedIndex
+        sj = bhList.SelectedIndex
         If sj < 0 Then Exit Sub
         ' The bound is unchanged, so this keeps the array as it is.
         ReDim Preserve SharedState.EntriesSource(SharedState.SourceIndex)
-        sa = Trim(TextBoxFive.Text) & "x" & Trim(TextBoxThree.Text) & "x" & Trim(TextBoxFour.Text)
-        sa = sa & "x" & Trim(TextBoxTwo.Text)
+        sa = Trim(webHeightBox.Text) & "x" & Trim(flangeWidthBox.Text) & "x" & Trim(webThicknessBox.Text)
+        sa = sa & "x" & Trim(flangeThicknessBox.Text)
         SharedState.EntriesSource(sj).LineType = sa
-        SharedState.EntriesSource(sj).StartX = Trim(TextBoxOne.Text)
+        SharedState.EntriesSource(sj).StartX = Trim(cornerRadiusBox.Text)
         as1 = ""
         Call BuildSectionKey(as1)
         SharedState.EntriesSource(sj).Label = as1
         SortSections()
         SaveSectionData()
-        ThirdListBox.Items.Clear() '一覧入力欄の書き表示
+        bhList.Items.Clear() '一覧入力欄の書き表示
         LoadRecordFile()
     End Sub
 
@@ -305,13 +305,13 @@ Partial Public Class DrawingForm
     ''' Requires all boxes filled, just like add and change. Later entries shift down one place, and
     ''' the array shrinks by one.
     ''' </summary>
-    Private Sub DeleteSection(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonFive.Click
+    Private Sub DeleteSection(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles deleteButton.Click
         '削除ボタン
         Dim sm As Integer, st As Integer
         Dim sr As String = "埋まっている"
         Call ValidateInputs(sr)
         If sr = "空白" Then Exit Sub
-        sm = ThirdListBox.SelectedIndex
+        sm = bhList.SelectedIndex
         If sm < 0 Then Exit Sub
         Select Case sm
             Case SharedState.SourceIndex
@@ -325,7 +325,7 @@ Partial Public Class DrawingForm
         ReDim Preserve SharedState.EntriesSource(SharedState.SourceIndex)
         SortSections() '昇順に並べる
         SaveSectionData() 'ベンディングマシン用データを作成する
-        ThirdListBox.Items.Clear() '一覧入力欄の書き表示
+        bhList.Items.Clear() '一覧入力欄の書き表示
         LoadRecordFile() '一覧入力欄の書き表示
 
     End Sub
@@ -333,17 +333,17 @@ Partial Public Class DrawingForm
     ''' Reloads the list and alternates its background between white and light green. Any other
     ''' colour is left unchanged.
     ''' </summary>
-    Private Sub ToggleListBackground(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonNine.Click
+    Private Sub ToggleListBackground(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles loadDataButton.Click
         '一覧入力欄の書き表示
 
-        ThirdListBox.Items.Clear() '一覧入力欄の書き表示
+        bhList.Items.Clear() '一覧入力欄の書き表示
         LoadRecordFile() '一覧入力欄の書き表示
-        Dim xu As System.Drawing.Color = ThirdListBox.BackColor
+        Dim xu As System.Drawing.Color = bhList.BackColor
         Select Case xu
             Case System.Drawing.Color.White
-                ThirdListBox.BackColor = Color.LightGreen
+                bhList.BackColor = Color.LightGreen
             Case System.Drawing.Color.LightGreen
-                ThirdListBox.BackColor = Color.White
+                bhList.BackColor = Color.White
         End Select
     End Sub
 
@@ -357,23 +357,23 @@ Partial Public Class DrawingForm
     Private Sub BuildSectionKey(ByRef as1 As Object)
         Dim as2 As Integer, as3 As String
         ' Int(x * 10 + 0.5) rounds to one decimal place, so 6.54 becomes 65.9 and then 65.
-        as3 = Trim(Str(Int(Val(TextBoxFive.Text) * 10 + 0.5)))
+        as3 = Trim(Str(Int(Val(webHeightBox.Text) * 10 + 0.5)))
         as2 = Len(as3)
         If as2 <= 5 Then as3 = New String("0", 5 - as2) & as3
         as1 = as3
-        as3 = Trim(Str(Int(Val(TextBoxThree.Text) * 10 + 0.5)))
+        as3 = Trim(Str(Int(Val(flangeWidthBox.Text) * 10 + 0.5)))
         as2 = Len(as3)
         If as2 <= 5 Then as3 = New String("0", 5 - as2) & as3
         as1 = as1 & as3
-        as3 = Trim(Str(Int(Val(TextBoxFour.Text) * 10 + 0.5)))
+        as3 = Trim(Str(Int(Val(webThicknessBox.Text) * 10 + 0.5)))
         as2 = Len(as3)
         If as2 <= 4 Then as3 = New String("0", 4 - as2) & as3
         as1 = as1 & as3
-        as3 = Trim(Str(Int(Val(TextBoxTwo.Text) * 10 + 0.5)))
+        as3 = Trim(Str(Int(Val(flangeThicknessBox.Text) * 10 + 0.5)))
         as2 = Len(as3)
         If as2 <= 4 Then as3 = New String("0", 4 - as2) & as3
         as1 = as1 & as3
-        as3 = Trim(Str(Int(Val(TextBoxOne.Text) * 10 + 0.5)))
+        as3 = Trim(Str(Int(Val(cornerRadiusBox.Text) * 10 + 0.5)))
         as2 = Len(as3)
         If as2 <= 4 Then as3 = New String("0", 4 - as2) & as3
         as1 = as1 & as3
@@ -406,11 +406,11 @@ Partial Public Class DrawingForm
     ''' blocks editing while "BH" is the selected part.
     ''' </summary>
     Private Sub ValidateInputs(ByRef as1 As Object)
-        If TextBoxFive.Text = "" Then as1 = "空白"
-        If TextBoxFour.Text = "" Then as1 = "空白"
-        If TextBoxThree.Text = "" Then as1 = "空白"
-        If TextBoxTwo.Text = "" Then as1 = "空白"
-        If TextBoxOne.Text = "" Then as1 = "空白"
+        If webHeightBox.Text = "" Then as1 = "空白"
+        If webThicknessBox.Text = "" Then as1 = "空白"
+        If flangeWidthBox.Text = "" Then as1 = "空白"
+        If flangeThicknessBox.Text = "" Then as1 = "空白"
+        If cornerRadiusBox.Text = "" Then as1 = "空白"
         If as1 = "空白" Then MessageBox.Show("いくつかのデータが空白です、全てのデータを記入して下さい。", _
                                "ﾃﾞｰﾀが無い", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         If SharedState.FileName = "BH" Then 'BHを選択中の時変更は不可能
@@ -423,70 +423,70 @@ Partial Public Class DrawingForm
             as1 = "空白"
         End If
     End Sub
-    Private Sub ApplyPrimaryColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonFourteen.Click
+    Private Sub ApplyPrimaryColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles backColorDefaultButton.Click
         Dim an As Single
 
         ' FromWin32 takes an Integer in blue-green-red byte order, so the Single is converted on
         ' the call.
         an = Val("4322629")
         SharedState.BackColor = System.Drawing.ColorTranslator.FromWin32(an)
-        PreviewPictureBox.BackColor = SharedState.BackColor
-        LastPictureBox.BackColor = SharedState.BackColor
+        previewPicture.BackColor = SharedState.BackColor
+        settingsPicture.BackColor = SharedState.BackColor
     End Sub
-    Private Sub ApplySecondaryColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonTwentyOne.Click
+    Private Sub ApplySecondaryColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles shapeDefaultButton.Click
         Dim an As Single
         an = Val("255")
         SharedState.NormalLineColor = System.Drawing.ColorTranslator.FromWin32(an)
         ' Refresh forces an immediate repaint of the preview.
-        LastPictureBox.Refresh()
+        settingsPicture.Refresh()
     End Sub
-    Private Sub ApplyThirdColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonNineteen.Click
+    Private Sub ApplyThirdColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles centerLineDefaultButton.Click
         Dim an As Single
         an = Val("0") '黒色
         SharedState.CenterLineColor = System.Drawing.ColorTranslator.FromWin32(an)
-        LastPictureBox.Refresh()
+        settingsPicture.Refresh()
     End Sub
-    Private Sub ApplyFourthColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonTwentyFour.Click
+    Private Sub ApplyFourthColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles drawPointDefaultButton.Click
         Dim an As Single
         an = Val("1.671168E+07")
         SharedState.ArcColor = System.Drawing.ColorTranslator.FromWin32(an)
-        LastPictureBox.Refresh()
+        settingsPicture.Refresh()
     End Sub
 
-    Private Sub PickPrimaryColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonFifteen.Click
+    Private Sub PickPrimaryColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles backColorChangeButton.Click
         ' The dialog opens on the current colour. Cancel leaves every colour unchanged.
-        ColorDialog1.Color = SharedState.BackColor
-        ColorDialog1.FullOpen = True
-        If ColorDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            LastPictureBox.BackColor = ColorDialog1.Color
-            SharedState.BackColor = ColorDialog1.Color
-            PreviewPictureBox.BackColor = SharedState.BackColor
-            LastPictureBox.BackColor = SharedState.BackColor
+        colorDialog.Color = SharedState.BackColor
+        colorDialog.FullOpen = True
+        If colorDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+            settingsPicture.BackColor = colorDialog.Color
+            SharedState.BackColor = colorDialog.Color
+            previewPicture.BackColor = SharedState.BackColor
+            settingsPicture.BackColor = SharedState.BackColor
         End If
     End Sub
-    Private Sub PickSecondaryColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonTwenty.Click
-        ColorDialog1.Color = SharedState.NormalLineColor
-        ColorDialog1.FullOpen = True
-        If ColorDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            SharedState.NormalLineColor = ColorDialog1.Color '新しく設定された色
-            LastPictureBox.Refresh()
+    Private Sub PickSecondaryColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles shapeChangeButton.Click
+        colorDialog.Color = SharedState.NormalLineColor
+        colorDialog.FullOpen = True
+        If colorDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+            SharedState.NormalLineColor = colorDialog.Color '新しく設定された色
+            settingsPicture.Refresh()
         End If
     End Sub
 
-    Private Sub PickThirdColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonEighteen.Click
-        ColorDialog1.Color = SharedState.CenterLineColor
-        ColorDialog1.FullOpen = True
-        If ColorDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            SharedState.CenterLineColor = ColorDialog1.Color '新しく設定された色
-            LastPictureBox.Refresh()
+    Private Sub PickThirdColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles centerLineChangeButton.Click
+        colorDialog.Color = SharedState.CenterLineColor
+        colorDialog.FullOpen = True
+        If colorDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+            SharedState.CenterLineColor = colorDialog.Color '新しく設定された色
+            settingsPicture.Refresh()
         End If
     End Sub
-    Private Sub PickFourthColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonTwentyThree.Click
-        ColorDialog1.Color = SharedState.ArcColor
-        ColorDialog1.FullOpen = True
-        If ColorDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            SharedState.ArcColor = ColorDialog1.Color '新しく設定された色
-            LastPictureBox.Refresh()
+    Private Sub PickFourthColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles drawPointChangeButton.Click
+        colorDialog.Color = SharedState.ArcColor
+        colorDialog.FullOpen = True
+        If colorDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+            SharedState.ArcColor = colorDialog.Color '新しく設定された色
+            settingsPicture.Refresh()
         End If
     End Sub
 
@@ -523,7 +523,7 @@ Partial Public Class DrawingForm
             as5 = as5 \ 2
         Loop
     End Sub
-    Private Sub OnRebuildClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonTen.Click
+    Private Sub OnRebuildClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles loadListButton.Click
         RebuildItemList()
     End Sub
     ''' <summary>
@@ -540,37 +540,37 @@ Partial Public Class DrawingForm
             SharedState.PagesSource(as4) = SharedState.Pages(as4)
         Next as4
 
-        FifthListBox.Items.Clear()
+        orderList.Items.Clear()
         For as3 = 1 To SharedState.PageTotal
             as2 = SharedState.Pages(as3).Name
-            FifthListBox.Items.Add(as2)
+            orderList.Items.Add(as2)
         Next as3
         ' Throws when there are no pages, because index 0 must exist.
-        FifthListBox.SelectedIndex = 0
-        LabelEleven.Text = SharedState.PageTotal & " 種類"
+        orderList.SelectedIndex = 0
+        orderCountLabel.Text = SharedState.PageTotal & " 種類"
         SharedState.StatusText = "未実施"
 
     End Sub
-    Private Sub OnItemIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FifthListBox.SelectedIndexChanged
+    Private Sub OnItemIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles orderList.SelectedIndexChanged
         '型鋼種類の選択
-        SharedState.SelectionIndex = FifthListBox.SelectedIndex
+        SharedState.SelectionIndex = orderList.SelectedIndex
     End Sub
-    Private Sub OnResetClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonEleven.Click
+    Private Sub OnResetClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cancelEditButton.Click
         ResetItemList()
     End Sub
     Private Sub ResetItemList()
-        FifthListBox.Items.Clear()
+        orderList.Items.Clear()
 
         SharedState.PageTotal = 0
         ' PagesSource is left as Nothing until RebuildItemList runs again.
         SharedState.PagesSource = Nothing
-        MainTabControl.SelectedIndex = 0
+        tabControl.SelectedIndex = 0
     End Sub
     ''' <summary>
     ''' SelectionIndex has already moved up, so as2 is the 1-based slot above the item, and as2 + 1
     ''' is the item's own slot. Example: list index 2 swaps PagesSource(2) and PagesSource(3).
     ''' </summary>
-    Private Sub MoveItemUp(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonThirteen.Click
+    Private Sub MoveItemUp(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles moveUpOrderButton.Click
         Dim as1 As String, as2 As Short, as3 As Integer
         ' PagesCache(1) is only a temporary slot for the swap and is cut back to a single element
         ' afterwards.
@@ -579,19 +579,19 @@ Partial Public Class DrawingForm
         ' At the top, the index is restored and a beep plays, with no swap.
         If SharedState.SelectionIndex = -1 Then
             SharedState.SelectionIndex += 1
-            FifthListBox.SelectedIndex = SharedState.SelectionIndex
+            orderList.SelectedIndex = SharedState.SelectionIndex
             System.Media.SystemSounds.Hand.Play()
         Else
             as2 = SharedState.SelectionIndex + 1
             SharedState.PagesCache(1) = SharedState.PagesSource(as2)
             SharedState.PagesSource(as2) = SharedState.PagesSource(as2 + 1)
             SharedState.PagesSource(as2 + 1) = SharedState.PagesCache(1)
-            FifthListBox.Items.Clear()
+            orderList.Items.Clear()
             For as3 = 1 To SharedState.PageTotal
                 as1 = SharedState.PagesSource(as3).Name
-                FifthListBox.Items.Add(as1)
+                orderList.Items.Add(as1)
             Next as3
-            FifthListBox.SelectedIndex = SharedState.SelectionIndex
+            orderList.SelectedIndex = SharedState.SelectionIndex
             ' Marks that the order of the types has been changed.
             SharedState.StatusText = "変更"
         End If
@@ -601,26 +601,26 @@ Partial Public Class DrawingForm
     ''' Mirrors MoveItemUp. Example: list index 2 becomes 3, so PagesSource(4) and PagesSource(3)
     ''' are swapped.
     ''' </summary>
-    Private Sub MoveItemDown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonTwelve.Click
+    Private Sub MoveItemDown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles moveDownOrderButton.Click
         Dim as1 As String, as2 As Short, as3 As Integer
         ReDim SharedState.PagesCache(1)
         SharedState.SelectionIndex += 1
         ' At the bottom, the index is restored and a beep plays, with no swap.
-        If SharedState.SelectionIndex >= FifthListBox.Items.Count Then
+        If SharedState.SelectionIndex >= orderList.Items.Count Then
             SharedState.SelectionIndex -= 1
-            FifthListBox.SelectedIndex = SharedState.SelectionIndex
+            orderList.SelectedIndex = SharedState.SelectionIndex
             System.Media.SystemSounds.Hand.Play()
         Else
             as2 = SharedState.SelectionIndex + 1
             SharedState.PagesCache(1) = SharedState.PagesSource(as2)
             SharedState.PagesSource(as2) = SharedState.PagesSource(as2 - 1)
             SharedState.PagesSource(as2 - 1) = SharedState.PagesCache(1)
-            FifthListBox.Items.Clear()
+            orderList.Items.Clear()
             For as3 = 1 To SharedState.PageTotal
                 as1 = SharedState.PagesSource(as3).Name
-                FifthListBox.Items.Add(as1)
+                orderList.Items.Add(as1)
             Next as3
-            FifthListBox.SelectedIndex = SharedState.SelectionIndex
+            orderList.SelectedIndex = SharedState.SelectionIndex
             SharedState.StatusText = "変更"
         End If
         ReDim SharedState.PagesCache(0)

@@ -1,14 +1,14 @@
 Partial Public Class DrawingForm
     Inherits System.Windows.Forms.Form
 
-    Private Sub OnReorderClicked(sender As Object, e As EventArgs) Handles ButtonTwentyTwo.Click
+    Private Sub OnReorderClicked(sender As Object, e As EventArgs) Handles saveOrderButton.Click
         Dim str1 As String = "部材ﾘｽﾄの順番を入替えます、よろしいですか？"
         Dim str2 As String
         ' With an empty list there is nothing to reorder, so this beeps, returns to the first tab
         ' and saves nothing.
-        If FifthListBox.Items.Count = 0 Then
+        If orderList.Items.Count = 0 Then
             System.Media.SystemSounds.Hand.Play()
-            MainTabControl.SelectedIndex = 0
+            tabControl.SelectedIndex = 0
             Exit Sub
         End If
         ' The dialog result is kept as text and compared with vbYes below. Only Yes copies and
@@ -35,9 +35,9 @@ Partial Public Class DrawingForm
     ''' </summary>
     Private Sub SaveAndReload()
         WriteSubMasterFile()
-        SecondaryListBox.Items.Clear()
+        categoryList.Items.Clear()
         LoadCategories()
-        SecondaryListBox.SelectedIndex = 0
+        categoryList.SelectedIndex = 0
         ResetItemList()
     End Sub
 
@@ -98,11 +98,11 @@ Partial Public Class DrawingForm
     ''' CheckedChanged fires when a button is cleared as well as when it is set. InvertMode holds
     ''' this exact text, not a flag.
     ''' </summary>
-    Private Sub OnInvertWithProductClicked(sender As Object, e As EventArgs) Handles RadioButton9.CheckedChanged
+    Private Sub OnInvertWithProductClicked(sender As Object, e As EventArgs) Handles flipWithProductRadio.CheckedChanged
         InvertMode = "製品と同時に反転"
     End Sub
 
-    Private Sub OnInvertProductOnlyClicked(sender As Object, e As EventArgs) Handles RadioButton10.CheckedChanged
+    Private Sub OnInvertProductOnlyClicked(sender As Object, e As EventArgs) Handles flipProductOnlyRadio.CheckedChanged
         InvertMode = "製品のみ反転"
     End Sub
 
@@ -110,11 +110,11 @@ Partial Public Class DrawingForm
     ''' <summary>
     ''' ReturnMode holds this exact text, not a flag.
     ''' </summary>
-    Private Sub OnReturnSameFaceClicked(sender As Object, e As EventArgs) Handles RadioButton11.CheckedChanged
+    Private Sub OnReturnSameFaceClicked(sender As Object, e As EventArgs) Handles wrapSameFaceRadio.CheckedChanged
         ReturnMode = "同一面で折り返す"
     End Sub
 
-    Private Sub OnReturnNextFaceClicked(sender As Object, e As EventArgs) Handles RadioButton12.CheckedChanged
+    Private Sub OnReturnNextFaceClicked(sender As Object, e As EventArgs) Handles wrapNextFaceRadio.CheckedChanged
         ReturnMode = "次の面へ移動する"
     End Sub
 
@@ -122,7 +122,7 @@ Partial Public Class DrawingForm
     ''' Draws the fixed preview: two dash-dot centre lines, a rectangle inset 15 pixels from the box
     ''' edges, and a 15-pixel circle at the centre.
     ''' </summary>
-    Private Sub OnPaintPreview(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles LastPictureBox.Paint
+    Private Sub OnPaintPreview(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles settingsPicture.Paint
         'EventArgs から Graphics オブジェクトを取得
         Dim m_txb99 As New System.Drawing.Drawing2D.Matrix()
         PaintGraphics = e.Graphics
@@ -130,10 +130,10 @@ Partial Public Class DrawingForm
         CurrentPen = New System.Drawing.Pen(System.Drawing.Color.Black, 1)
 
         'グラフィック原点（0,0）をピクチャーボックスの中央に変更
-        Dim px_txb99 As Long = (LastPictureBox.Width) / 2
+        Dim px_txb99 As Long = (settingsPicture.Width) / 2
         ' The division gives a Double, and assigning it to Long rounds half to even. A width of
         ' 201 gives 100, and a width of 203 gives 102.
-        Dim py_txb99 As Long = (LastPictureBox.Height) / 2
+        Dim py_txb99 As Long = (settingsPicture.Height) / 2
         m_txb99.Translate(px_txb99, py_txb99)
         ' The matrix prepends the scale, so points are flipped first and then moved. The origin
         ' ends up at the box centre with positive y pointing up.
@@ -148,8 +148,8 @@ Partial Public Class DrawingForm
         Dim c12_x_max As Single
         Dim w_txb1box As Single
         Dim h_txb1box As Single
-        w_txb1box = LastPictureBox.Width
-        h_txb1box = LastPictureBox.Height
+        w_txb1box = settingsPicture.Width
+        h_txb1box = settingsPicture.Height
         c12_x_max = (w_txb1box) / 2 - 15
         ' This holds the half-height of the rectangle here. It is reused at 145 as the circle's
         ' corner.
@@ -190,14 +190,14 @@ Partial Public Class DrawingForm
         PaintGraphics.DrawArc(CurrentPen, c12_x_cent, c12_y_cent, t12_t, t12_t, txb99_rad, txb99_angle)
     End Sub
 
-    Private Sub OnStartupPaint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles PreviewPictureBox.Paint
+    Private Sub OnStartupPaint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles previewPicture.Paint
         Dim m_txb2 As New System.Drawing.Drawing2D.Matrix()
         Canvas = e.Graphics
         CurrentPen = New System.Drawing.Pen(System.Drawing.Color.Black, 1)
 
         'グラフィック原点（0,0）をピクチャーボックスの中央に変更
-        Dim px_txb2 As Long = (PreviewPictureBox.Width) / 2
-        Dim py_txb2 As Long = (PreviewPictureBox.Height) / 2
+        Dim px_txb2 As Long = (previewPicture.Width) / 2
+        Dim py_txb2 As Long = (previewPicture.Height) / 2
         m_txb2.Translate(px_txb2, py_txb2)
         m_txb2.Scale(1.0F, -1.0F)
         Canvas.Transform = m_txb2
@@ -208,7 +208,7 @@ Partial Public Class DrawingForm
         Call DrawSelectedArc()
     End Sub
 
-    Private Sub OnCopyrightClicked(sender As Object, e As EventArgs) Handles ButtonSeventeen.Click
+    Private Sub OnCopyrightClicked(sender As Object, e As EventArgs) Handles copyrightButton.Click
         Call ShowCopyright()
     End Sub
 
@@ -218,17 +218,17 @@ Partial Public Class DrawingForm
         outfl = FreeFile()
         filename = DataFolder + "\著作権など.dat"
         ' The whole file is read with the system default code page. On failure the message is
-        ' shown and TextBox6 keeps its old text.
+        ' shown and historyBox keeps its old text.
         Try
             ' ファイル全体を読み込む
-            TextBox6.Text = My.Computer.FileSystem.ReadAllText(filename, System.Text.Encoding.[Default])
+            historyBox.Text = My.Computer.FileSystem.ReadAllText(filename, System.Text.Encoding.[Default])
         Catch ex As Exception
             MessageBox.Show(ex.Message, "エラー")
             Return
         End Try
     End Sub
 
-    Private Sub OnChangelogClicked(sender As Object, e As EventArgs) Handles ButtonSixteen.Click
+    Private Sub OnChangelogClicked(sender As Object, e As EventArgs) Handles historyButton.Click
         Call ShowChangelog()
     End Sub
 
@@ -239,26 +239,26 @@ Partial Public Class DrawingForm
         filename = DataFolder + "\改善・不具合修正.txt"
         Try
             ' ファイル全体を読み込む
-            TextBox6.Text = My.Computer.FileSystem.ReadAllText(filename, System.Text.Encoding.[Default])
+            historyBox.Text = My.Computer.FileSystem.ReadAllText(filename, System.Text.Encoding.[Default])
         Catch ex As Exception
             MessageBox.Show(ex.Message, "エラー")
             Return
         End Try
     End Sub
 
-    Private Sub OnMailLinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
+    Private Sub OnMailLinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles authorLink.LinkClicked
         Const sMailTo As String = "support@mail.example"
         ' LinkVisited is set only when starting the mail handler succeeds.
         Try
             Process.Start("mailto:" & sMailTo)
-            LinkLabel1.LinkVisited = True
+            authorLink.LinkVisited = True
         Catch ex As Exception
             MessageBox.Show("ﾒｰﾙｿﾌﾄが起動出来ませんでした。" & vbCrLf &
                             "ｴﾗｰの内容：" & ex.Message)
         End Try
     End Sub
 
-    Private Sub OnFormShown(sender As Object, e As EventArgs) Handles PreviewPictureBox.Click
+    Private Sub OnFormShown(sender As Object, e As EventArgs) Handles previewPicture.Click
 
     End Sub
 End Class

@@ -23,14 +23,14 @@ Partial Class DrawingForm
     Private _components As System.ComponentModel.IContainer
 
     Friend WithEvents tabControl As System.Windows.Forms.TabControl
-    Friend WithEvents configTab As System.Windows.Forms.TabPage
-    Friend WithEvents beManageTab As System.Windows.Forms.TabPage
+    Friend WithEvents placementTab As System.Windows.Forms.TabPage
+    Friend WithEvents bhTab As System.Windows.Forms.TabPage
     Friend WithEvents orderTab As System.Windows.Forms.TabPage
     Friend WithEvents settingsTab As System.Windows.Forms.TabPage
     Friend WithEvents testTab As System.Windows.Forms.TabPage
-    Friend WithEvents installTab As System.Windows.Forms.TabPage
-    Friend WithEvents partList2 As System.Windows.Forms.ListBox
-    Friend WithEvents partList1 As System.Windows.Forms.ListBox
+    Friend WithEvents aboutTab As System.Windows.Forms.TabPage
+    Friend WithEvents sectionList As System.Windows.Forms.ListBox
+    Friend WithEvents categoryList As System.Windows.Forms.ListBox
     Friend WithEvents previewPicture As System.Windows.Forms.PictureBox
     Friend WithEvents moveRightButton As System.Windows.Forms.Button
     Friend WithEvents moveDownButton As System.Windows.Forms.Button
@@ -42,11 +42,11 @@ Partial Class DrawingForm
     Friend WithEvents centerGroup As System.Windows.Forms.GroupBox
     Friend WithEvents useJwwLineAttrCheck As System.Windows.Forms.CheckBox
     Friend WithEvents centerCheck As System.Windows.Forms.CheckBox
-    Friend WithEvents centerLabelHeader As System.Windows.Forms.Label
-    Friend WithEvents hintLabel As System.Windows.Forms.Label
+    Friend WithEvents sectionNumberLabel As System.Windows.Forms.Label
+    Friend WithEvents categoryCountLabel As System.Windows.Forms.Label
     Friend WithEvents centerPresenceLabel As System.Windows.Forms.Label
     Friend WithEvents webHeightLabel As System.Windows.Forms.Label
-    Friend WithEvents beList As System.Windows.Forms.ListBox
+    Friend WithEvents bhList As System.Windows.Forms.ListBox
     Friend WithEvents testList As System.Windows.Forms.ListBox
     Friend WithEvents cornerRadiusBox As System.Windows.Forms.TextBox
     Friend WithEvents flangeThicknessBox As System.Windows.Forms.TextBox
@@ -58,7 +58,7 @@ Partial Class DrawingForm
     Friend WithEvents flangeWidthLabel As System.Windows.Forms.Label
     Friend WithEvents webThicknessLabel As System.Windows.Forms.Label
     Friend WithEvents testFileLabel As System.Windows.Forms.Label
-    Friend WithEvents beLabel As System.Windows.Forms.Label
+    Friend WithEvents headMarkLabel As System.Windows.Forms.Label
     Friend WithEvents deleteButton As System.Windows.Forms.Button
     Friend WithEvents addButton As System.Windows.Forms.Button
     Friend WithEvents changeButton As System.Windows.Forms.Button
@@ -68,7 +68,7 @@ Partial Class DrawingForm
     Friend WithEvents cancelEditButton As System.Windows.Forms.Button
     Friend WithEvents moveDownOrderButton As System.Windows.Forms.Button
     Friend WithEvents moveUpOrderButton As System.Windows.Forms.Button
-    Friend WithEvents orderHintLabel As System.Windows.Forms.Label
+    Friend WithEvents orderCountLabel As System.Windows.Forms.Label
     Friend WithEvents orderTitleLabel As System.Windows.Forms.Label
     Friend WithEvents orderList As System.Windows.Forms.ListBox
     Friend WithEvents centerLineStyleGroup As System.Windows.Forms.GroupBox
@@ -81,7 +81,7 @@ Partial Class DrawingForm
     Friend WithEvents centerLineColorGroup As System.Windows.Forms.GroupBox
     Friend WithEvents shapeColorGroup As System.Windows.Forms.GroupBox
     Friend WithEvents historyButton As System.Windows.Forms.Button
-    Friend WithEvents installButton As System.Windows.Forms.Button
+    Friend WithEvents copyrightButton As System.Windows.Forms.Button
     Friend WithEvents centerLineChangeButton As System.Windows.Forms.Button
     Friend WithEvents centerLineDefaultButton As System.Windows.Forms.Button
     Friend WithEvents shapeChangeButton As System.Windows.Forms.Button

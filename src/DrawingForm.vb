@@ -1,27 +1,6 @@
 Partial Public Class DrawingForm
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents RadioButton4 As System.Windows.Forms.RadioButton
-    Friend WithEvents RadioButton3 As System.Windows.Forms.RadioButton
-    Friend WithEvents RadioButton2 As System.Windows.Forms.RadioButton
-    Friend WithEvents RadioButton1 As System.Windows.Forms.RadioButton
-    Friend WithEvents ComboBox2 As System.Windows.Forms.ComboBox
-    Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
-    Friend WithEvents RadioButton12 As System.Windows.Forms.RadioButton
-    Friend WithEvents RadioButton11 As System.Windows.Forms.RadioButton
-    Friend WithEvents RadioButton10 As System.Windows.Forms.RadioButton
-    Friend WithEvents RadioButton9 As System.Windows.Forms.RadioButton
-    Friend WithEvents RadioButton8 As System.Windows.Forms.RadioButton
-    Friend WithEvents RadioButton7 As System.Windows.Forms.RadioButton
-    Friend WithEvents TextBox6 As System.Windows.Forms.TextBox
-    Friend WithEvents Label6 As System.Windows.Forms.Label
-    Friend WithEvents Label5 As System.Windows.Forms.Label
-    Friend WithEvents TextBox8 As System.Windows.Forms.TextBox
-    Friend WithEvents TextBox7 As System.Windows.Forms.TextBox
-    Friend WithEvents LinkLabel1 As System.Windows.Forms.LinkLabel
-    Friend WithEvents Label15 As System.Windows.Forms.Label
-    Friend WithEvents ColorDialog1 As System.Windows.Forms.ColorDialog
-
 #Region "終了処理"
 
     ''' <summary>
@@ -51,32 +30,32 @@ Partial Public Class DrawingForm
         SharedState.TemplateFolder = SharedState.DataFolder & "\Mstdr"
 
         SharedState.SheetCode = "2013年0117版"
-        ' The folders must be set before these loads. SecondaryListBox must be filled here before
+        ' The folders must be set before these loads. categoryList must be filled here before
         ' SelectStoredIndexes picks an index in it.
         Call LoadCategories()
         Call ExportFilteredTempFile()
 
         ' PerformClick raises each button's Click handler, so these run the same setup as a user
         ' click.
-        RadioButton1.PerformClick()
-        RadioButton3.PerformClick()
+        upDownNormalRadio.PerformClick()
+        leftRightNormalRadio.PerformClick()
 
         For i As Integer = 1 To 9
-            ComboBox1.Items.Add(i)
+            lineColorCombo.Items.Add(i)
         Next
         For i As Integer = 1 To 9
-            ComboBox2.Items.Add(i)
+            lineTypeCombo.Items.Add(i)
         Next
-        CheckBoxTwo.Checked = True
+        centerCheck.Checked = True
         Call LoadConditions()
         Call LoadConditionsTwoAndReset()
         Call SelectStoredIndexes()
         Call LoadRecordFile()
 
-        ThirdListBox.BackColor = Color.White
+        bhList.BackColor = Color.White
         Dim intColor As Single
         intColor = System.Drawing.ColorTranslator.ToWin32(Color.Blue)  '青色
-        LabelEleven.Text = ""
+        orderCountLabel.Text = ""
         SharedState.StartupStatus = "起動完了"        '起動完了
         SharedState.DefaultCaption = "上動作中"        '上動作中
         SharedState.DefaultLabel = "上動作中"        '上動作中
@@ -89,13 +68,13 @@ Partial Public Class DrawingForm
     Private Sub SelectStoredIndexes()
         ' A RowCount of 0 gives -1, which clears the selection. A RowCount larger than the list
         ' throws.
-        SecondaryListBox.SelectedIndex = SharedState.RowCount - 1
-        Dim n As Integer = PrimaryListBox.Items.Count
+        categoryList.SelectedIndex = SharedState.RowCount - 1
+        Dim n As Integer = sectionList.Items.Count
         ' A stored column beyond the list falls back to the first item.
         If SharedState.ColumnCount <= n Then
-            PrimaryListBox.SelectedIndex = SharedState.ColumnCount - 1
+            sectionList.SelectedIndex = SharedState.ColumnCount - 1
         Else
-            PrimaryListBox.SelectedIndex = 0
+            sectionList.SelectedIndex = 0
         End If
 
     End Sub
@@ -103,7 +82,7 @@ Partial Public Class DrawingForm
     ''' <remarks></remarks>
     Private Sub LoadRecordFile()
 
-        ' Reads one record per line into EntriesSource, 0-based, in file order, so ThirdListBox
+        ' Reads one record per line into EntriesSource, 0-based, in file order, so bhList
         ' index k matches EntriesSource(k).
         Dim ss As String() = New String(10) {}
         Dim s As String
@@ -166,7 +145,7 @@ Partial Public Class DrawingForm
 
         For k As Integer = 0 To SharedState.SourceIndex
             s = SharedState.EntriesSource(k).LineType
-            ThirdListBox.Items.Add(s)
+            bhList.Items.Add(s)
         Next k
 
     End Sub
@@ -219,9 +198,9 @@ Partial Public Class DrawingForm
         For i = 1 To SharedState.ItemCount
             ti = SharedState.Pages(i).Name
 
-            SecondaryListBox.Items.Add(ti)
+            categoryList.Items.Add(ti)
         Next i
-        LabelTwo.Text = SharedState.ItemCount.ToString & " 種類"
+        categoryCountLabel.Text = SharedState.ItemCount.ToString & " 種類"
 
     End Sub
 
@@ -263,9 +242,9 @@ Partial Public Class DrawingForm
         ' Str puts a leading space before non-negative numbers, so Trim is needed. Example: index
         ' 2 and EntryCount 9 give "3/10". No selection shows "0".
         j = Trim(Str(SharedState.EntryCount + 1))
-        pp = Trim(Str(PrimaryListBox.SelectedIndex + 1))
+        pp = Trim(Str(sectionList.SelectedIndex + 1))
         pj = pp & "/" & j
-        LabelOne.Text = pj
+        sectionNumberLabel.Text = pj
     End Sub
     ''' <summary>
     ''' Ｗa, Ｗb の長方形の四点の設定

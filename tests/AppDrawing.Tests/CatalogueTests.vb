@@ -6,8 +6,8 @@ Public Class CatalogueTests
 
     Private Sub Fill(ByVal f As DrawingForm, ByVal webHeight As String, ByVal webThickness As String,
                      ByVal flangeWidth As String, ByVal flangeThickness As String, ByVal cornerRadius As String)
-        f.TextBoxFive.Text = webHeight : f.TextBoxFour.Text = webThickness : f.TextBoxThree.Text = flangeWidth
-        f.TextBoxTwo.Text = flangeThickness : f.TextBoxOne.Text = cornerRadius
+        f.webHeightBox.Text = webHeight : f.webThicknessBox.Text = webThickness : f.flangeWidthBox.Text = flangeWidth
+        f.flangeThicknessBox.Text = flangeThickness : f.cornerRadiusBox.Text = cornerRadius
     End Sub
 
     ''' <summary>
@@ -19,30 +19,30 @@ Public Class CatalogueTests
         NewDataFolder()
         Dim f As DrawingForm = StartForm()
         Try
-            f.MainTabControl.SelectedIndex = 1
-            f.ButtonNine.PerformClick()
-            Assert.Equal(Color.LightGreen, f.ThirdListBox.BackColor)
-            f.ButtonNine.PerformClick()
-            Assert.Equal(Color.White, f.ThirdListBox.BackColor)
-            f.ThirdListBox.SelectedIndex = 1
-            Assert.Equal({"500", "9", "200", "16", "6"}, {f.TextBoxFive.Text, f.TextBoxFour.Text, f.TextBoxThree.Text, f.TextBoxTwo.Text, f.TextBoxOne.Text})
+            f.tabControl.SelectedIndex = 1
+            f.loadDataButton.PerformClick()
+            Assert.Equal(Color.LightGreen, f.bhList.BackColor)
+            f.loadDataButton.PerformClick()
+            Assert.Equal(Color.White, f.bhList.BackColor)
+            f.bhList.SelectedIndex = 1
+            Assert.Equal({"500", "9", "200", "16", "6"}, {f.webHeightBox.Text, f.webThicknessBox.Text, f.flangeWidthBox.Text, f.flangeThicknessBox.Text, f.cornerRadiusBox.Text})
             Fill(f, "450", "9", "200", "14", "6.5")
-            f.ButtonSix.PerformClick()
-            Assert.Equal({"400x200x9x12", "450x200x9x14", "500x200x9x16", "600x250x12x22"}, Items(f.ThirdListBox))
+            f.addButton.PerformClick()
+            Assert.Equal({"400x200x9x12", "450x200x9x14", "500x200x9x16", "600x250x12x22"}, Items(f.bhList))
             Assert.Equal("""ビルトH"",""BH"",""450x200x9x14"",""0"",""0450002000009001400065"",""kg/m"",""6.5"",""0"",""0""", ReadLines("Mstdr/BH.DAT")(1))
-            f.ThirdListBox.SelectedIndex = 3
-            f.TextBoxFive.Text = "350"
-            f.ButtonSeven.PerformClick()
-            Assert.Equal({"350x250x12x22", "400x200x9x12", "450x200x9x14", "500x200x9x16"}, Items(f.ThirdListBox))
-            f.ThirdListBox.SelectedIndex = 2
-            f.ButtonFive.PerformClick()
-            Assert.Equal({"350x250x12x22", "400x200x9x12", "500x200x9x16"}, Items(f.ThirdListBox))
+            f.bhList.SelectedIndex = 3
+            f.webHeightBox.Text = "350"
+            f.changeButton.PerformClick()
+            Assert.Equal({"350x250x12x22", "400x200x9x12", "450x200x9x14", "500x200x9x16"}, Items(f.bhList))
+            f.bhList.SelectedIndex = 2
+            f.deleteButton.PerformClick()
+            Assert.Equal({"350x250x12x22", "400x200x9x12", "500x200x9x16"}, Items(f.bhList))
             Assert.Equal(3, ReadLines("Mstdr/BH.DAT").Length)
-            f.ButtonEight.PerformClick()
-            Assert.Equal("", f.TextBoxFive.Text & f.TextBoxFour.Text & f.TextBoxThree.Text & f.TextBoxTwo.Text & f.TextBoxOne.Text)
-            f.MainTabControl.SelectedIndex = 0
-            f.SecondaryListBox.SelectedIndex = 1
-            Assert.Equal({"BH 350x250x12x22", "BH 400x200x9x12", "BH 500x200x9x16"}, Items(f.PrimaryListBox))
+            f.clearButton.PerformClick()
+            Assert.Equal("", f.webHeightBox.Text & f.webThicknessBox.Text & f.flangeWidthBox.Text & f.flangeThicknessBox.Text & f.cornerRadiusBox.Text)
+            f.tabControl.SelectedIndex = 0
+            f.categoryList.SelectedIndex = 1
+            Assert.Equal({"BH 350x250x12x22", "BH 400x200x9x12", "BH 500x200x9x16"}, Items(f.sectionList))
         Finally
             CloseForm(f)
         End Try
@@ -55,16 +55,16 @@ Public Class CatalogueTests
         Dim f As DrawingForm = StartForm()
         Dim saved As String() = ReadLines("Mstdr/BH.DAT")
         Try
-            f.MainTabControl.SelectedIndex = 1
-            f.ThirdListBox.SelectedIndex = 0
-            f.TextBoxTwo.Text = ""
-            Assert.Contains("ﾃﾞｰﾀが無い", Answer("Return", AddressOf f.ButtonSix.PerformClick))
-            f.MainTabControl.SelectedIndex = 0
-            f.SecondaryListBox.SelectedIndex = 1
-            f.MainTabControl.SelectedIndex = 1
-            f.ThirdListBox.SelectedIndex = 1
-            Assert.Contains("4152_BH選択中は操作不可能", Answer("Return", AddressOf f.ButtonFive.PerformClick))
-            Assert.Equal(3, f.ThirdListBox.Items.Count)
+            f.tabControl.SelectedIndex = 1
+            f.bhList.SelectedIndex = 0
+            f.flangeThicknessBox.Text = ""
+            Assert.Contains("ﾃﾞｰﾀが無い", Answer("Return", AddressOf f.addButton.PerformClick))
+            f.tabControl.SelectedIndex = 0
+            f.categoryList.SelectedIndex = 1
+            f.tabControl.SelectedIndex = 1
+            f.bhList.SelectedIndex = 1
+            Assert.Contains("4152_BH選択中は操作不可能", Answer("Return", AddressOf f.deleteButton.PerformClick))
+            Assert.Equal(3, f.bhList.Items.Count)
             Assert.Equal(saved, ReadLines("Mstdr/BH.DAT"))
         Finally
             CloseForm(f)
@@ -78,15 +78,15 @@ Public Class CatalogueTests
         Dim f As DrawingForm = StartForm()
         Dim saved As String() = ReadLines("Mstdr/BH.DAT")
         Try
-            f.MainTabControl.SelectedIndex = 1
+            f.tabControl.SelectedIndex = 1
             Fill(f, "450", "9", "200", "14", "6.5")
-            f.ButtonSeven.PerformClick()
-            f.ButtonFive.PerformClick()
+            f.changeButton.PerformClick()
+            f.deleteButton.PerformClick()
             Assert.Equal(saved, ReadLines("Mstdr/BH.DAT"))
-            Assert.Equal(3, f.ThirdListBox.Items.Count)
-            f.ThirdListBox.SelectedIndex = 0
-            f.ThirdListBox.SelectedIndex = -1
-            Assert.Equal("400", f.TextBoxFive.Text)
+            Assert.Equal(3, f.bhList.Items.Count)
+            f.bhList.SelectedIndex = 0
+            f.bhList.SelectedIndex = -1
+            Assert.Equal("400", f.webHeightBox.Text)
         Finally
             CloseForm(f)
         End Try
@@ -100,39 +100,39 @@ Public Class CatalogueTests
     Public Sub CategoryOrderIsMovedAndSavedOnYes()
         NewDataFolder()
         Dim f As DrawingForm = StartForm()
-        Dim categories As String() = Items(f.SecondaryListBox)
+        Dim categories As String() = Items(f.categoryList)
         Dim saved As String() = ReadLines("諸設定/ｻﾌﾞﾏｽﾀｰ.DAT")
         Try
-            f.MainTabControl.SelectedIndex = 2
-            Assert.Equal(categories, Items(f.FifthListBox))
-            Assert.Equal("12 種類", f.LabelEleven.Text)
-            f.FifthListBox.SelectedIndex = 0
-            f.ButtonThirteen.PerformClick()
-            f.FifthListBox.SelectedIndex = 11
-            f.ButtonTwelve.PerformClick()
-            Assert.Equal(categories, Items(f.FifthListBox))
-            f.FifthListBox.SelectedIndex = 3
-            f.ButtonThirteen.PerformClick()
-            Assert.Equal({"H", "BH", "ﾛ_J_BCP", "ﾛ"}, Items(f.FifthListBox).Take(4).ToArray())
-            Assert.Equal(2, f.FifthListBox.SelectedIndex)
-            Answer("Tab Return", AddressOf f.ButtonTwentyTwo.PerformClick)
-            Assert.Equal(categories, Items(f.SecondaryListBox))
+            f.tabControl.SelectedIndex = 2
+            Assert.Equal(categories, Items(f.orderList))
+            Assert.Equal("12 種類", f.orderCountLabel.Text)
+            f.orderList.SelectedIndex = 0
+            f.moveUpOrderButton.PerformClick()
+            f.orderList.SelectedIndex = 11
+            f.moveDownOrderButton.PerformClick()
+            Assert.Equal(categories, Items(f.orderList))
+            f.orderList.SelectedIndex = 3
+            f.moveUpOrderButton.PerformClick()
+            Assert.Equal({"H", "BH", "ﾛ_J_BCP", "ﾛ"}, Items(f.orderList).Take(4).ToArray())
+            Assert.Equal(2, f.orderList.SelectedIndex)
+            Answer("Tab Return", AddressOf f.saveOrderButton.PerformClick)
+            Assert.Equal(categories, Items(f.categoryList))
             Assert.Equal(saved, ReadLines("諸設定/ｻﾌﾞﾏｽﾀｰ.DAT"))
-            f.ButtonTwelve.PerformClick()
-            f.ButtonTwelve.PerformClick()
-            Assert.Equal({"H", "BH", "ﾛ", "C", "ﾛ_J_BCP"}, Items(f.FifthListBox).Take(5).ToArray())
-            Assert.Contains("保存確認", Answer("Return", AddressOf f.ButtonTwentyTwo.PerformClick))
-            Assert.Equal({"H", "BH", "ﾛ", "C", "ﾛ_J_BCP"}, Items(f.SecondaryListBox).Take(5).ToArray())
-            Assert.Equal(0, f.MainTabControl.SelectedIndex)
+            f.moveDownOrderButton.PerformClick()
+            f.moveDownOrderButton.PerformClick()
+            Assert.Equal({"H", "BH", "ﾛ", "C", "ﾛ_J_BCP"}, Items(f.orderList).Take(5).ToArray())
+            Assert.Contains("保存確認", Answer("Return", AddressOf f.saveOrderButton.PerformClick))
+            Assert.Equal({"H", "BH", "ﾛ", "C", "ﾛ_J_BCP"}, Items(f.categoryList).Take(5).ToArray())
+            Assert.Equal(0, f.tabControl.SelectedIndex)
             Dim lines As String() = ReadLines("諸設定/ｻﾌﾞﾏｽﾀｰ.DAT")
             Assert.Equal(" ﾛ_J_BCP,       BCP.DAT,   1", lines(4))
             Assert.Equal(8 + 1 + 14 + 1 + 4, SJis.GetByteCount(lines(4)))
-            f.MainTabControl.SelectedIndex = 2
-            f.FifthListBox.SelectedIndex = 1
-            f.ButtonTwelve.PerformClick()
-            f.ButtonEleven.PerformClick()
-            Assert.Equal(0, f.MainTabControl.SelectedIndex)
-            Assert.Equal(0, f.FifthListBox.Items.Count)
+            f.tabControl.SelectedIndex = 2
+            f.orderList.SelectedIndex = 1
+            f.moveDownOrderButton.PerformClick()
+            f.cancelEditButton.PerformClick()
+            Assert.Equal(0, f.tabControl.SelectedIndex)
+            Assert.Equal(0, f.orderList.Items.Count)
             Assert.Equal(lines, ReadLines("諸設定/ｻﾌﾞﾏｽﾀｰ.DAT"))
         Finally
             CloseForm(f)
@@ -145,7 +145,7 @@ Public Class CatalogueTests
         NewDataFolder()
         Dim f As DrawingForm = StartForm()
         Try
-            Assert.Equal({"hq", "lt3", "lc4", "hp1   100 200"}, Items(f.FourthListBox).Select(Function(s) s.TrimEnd()).ToArray())
+            Assert.Equal({"hq", "lt3", "lc4", "hp1   100 200"}, Items(f.testList).Select(Function(s) s.TrimEnd()).ToArray())
         Finally
             CloseForm(f)
         End Try
@@ -157,14 +157,14 @@ Public Class CatalogueTests
         Dim folder As String = NewDataFolder()
         Dim f As DrawingForm = StartForm()
         Try
-            f.MainTabControl.SelectedIndex = 5
-            f.ButtonSixteen.PerformClick()
-            Assert.StartsWith("改変履歴", f.TextBox6.Text)
-            f.ButtonSeventeen.PerformClick()
-            Assert.StartsWith("jww型鋼配置", f.TextBox6.Text)
+            f.tabControl.SelectedIndex = 5
+            f.historyButton.PerformClick()
+            Assert.StartsWith("改変履歴", f.historyBox.Text)
+            f.copyrightButton.PerformClick()
+            Assert.StartsWith("jww型鋼配置", f.historyBox.Text)
             File.Delete(Path.Combine(folder, "改善・不具合修正.txt"))
-            Assert.Contains("エラー", Answer("Return", AddressOf f.ButtonSixteen.PerformClick))
-            Assert.StartsWith("jww型鋼配置", f.TextBox6.Text)
+            Assert.Contains("エラー", Answer("Return", AddressOf f.historyButton.PerformClick))
+            Assert.StartsWith("jww型鋼配置", f.historyBox.Text)
         Finally
             CloseForm(f)
         End Try

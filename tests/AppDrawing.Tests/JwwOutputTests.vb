@@ -55,8 +55,8 @@ Public Class JwwOutputTests
         Dim f As DrawingForm = StartForm()
         Try
             For c As Integer = 0 To 11
-                f.SecondaryListBox.SelectedIndex = c
-                f.PrimaryListBox.SelectedIndex = 0
+                f.categoryList.SelectedIndex = c
+                f.sectionList.SelectedIndex = 0
                 Dim arcs As Integer
                 Dim lines As String() = Export(f, "作図しない")
                 Dim e As Double() = Extent(lines, arcs)
@@ -81,7 +81,7 @@ Public Class JwwOutputTests
         NewDataFolder()
         Dim f As DrawingForm = StartForm()
         Try
-            f.RadioButton8.PerformClick()
+            f.centerStyle2Radio.PerformClick()
             Dim arcs As Integer
             Dim lines As String() = Export(f, "作図する")
             Assert.Equal("lt6", lines(0))

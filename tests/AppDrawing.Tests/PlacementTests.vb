@@ -9,11 +9,11 @@ Public Class PlacementTests
         NewDataFolder()
         Dim f As DrawingForm = StartForm()
         Try
-            For c As Integer = 0 To f.SecondaryListBox.Items.Count - 1
-                f.SecondaryListBox.SelectedIndex = c
-                f.PrimaryListBox.SelectedIndex = 1
+            For c As Integer = 0 To f.categoryList.Items.Count - 1
+                f.categoryList.SelectedIndex = c
+                f.sectionList.SelectedIndex = 1
                 Dim b As Bitmap = Preview(f)
-                Dim name As String = CStr(f.SecondaryListBox.SelectedItem)
+                Dim name As String = CStr(f.categoryList.SelectedItem)
                 Assert.True(Pixels(b, SharedState.NormalLineColor) > 100, name & " outline")
                 Assert.True(Pixels(b, SharedState.CenterLineColor) > 50, name & " centre lines")
                 Dim outline As Rectangle = Bounds(b, SharedState.NormalLineColor)
@@ -35,18 +35,18 @@ Public Class PlacementTests
         NewDataFolder()
         Dim f As DrawingForm = StartForm()
         Try
-            f.SecondaryListBox.SelectedIndex = 8
+            f.categoryList.SelectedIndex = 8
             Dim normal As Bitmap = Preview(f)
-            f.RadioButton2.PerformClick()
+            f.upDownFlipRadio.PerformClick()
             Dim upDown As Bitmap = Preview(f)
             Assert.False(Same(normal, upDown))
             Assert.Equal(6, SharedState.GroupCount)
-            f.RadioButton4.PerformClick()
+            f.leftRightFlipRadio.PerformClick()
             Assert.False(Same(upDown, Preview(f)))
             Assert.Equal(8, SharedState.GroupCount)
-            f.RadioButton10.PerformClick()
-            f.RadioButton1.PerformClick()
-            f.RadioButton3.PerformClick()
+            f.flipProductOnlyRadio.PerformClick()
+            f.upDownNormalRadio.PerformClick()
+            f.leftRightNormalRadio.PerformClick()
             Assert.Equal(8, SharedState.GroupCount)
             Assert.Equal("通常", SharedState.ReservedTextI)
             Assert.Equal("通常", SharedState.ReservedTextJ)
@@ -62,23 +62,23 @@ Public Class PlacementTests
         Dim f As DrawingForm = StartForm()
         Try
             Dim before As Bitmap = Preview(f)
-            f.RadioButton12.PerformClick()
-            f.ButtonOne.PerformClick()
+            f.wrapNextFaceRadio.PerformClick()
+            f.moveRightButton.PerformClick()
             Assert.Equal(1, SharedState.GroupCount)
             Assert.False(Same(before, Preview(f)))
-            f.ButtonOne.PerformClick()
-            f.ButtonOne.PerformClick()
+            f.moveRightButton.PerformClick()
+            f.moveRightButton.PerformClick()
             Assert.Equal(3, SharedState.GroupCount)
-            f.ButtonTwo.PerformClick()
-            f.ButtonTwo.PerformClick()
+            f.moveDownButton.PerformClick()
+            f.moveDownButton.PerformClick()
             Assert.Equal(1, SharedState.GroupCount)
-            f.RadioButton11.PerformClick()
-            f.ButtonTwo.PerformClick()
-            f.ButtonTwo.PerformClick()
-            f.ButtonTwo.PerformClick()
+            f.wrapSameFaceRadio.PerformClick()
+            f.moveDownButton.PerformClick()
+            f.moveDownButton.PerformClick()
+            f.moveDownButton.PerformClick()
             Assert.Equal(1, SharedState.GroupCount)
-            f.ButtonOne.PerformClick()
-            f.ButtonOne.PerformClick()
+            f.moveRightButton.PerformClick()
+            f.moveRightButton.PerformClick()
             Assert.Equal(0, SharedState.GroupCount)
         Finally
             CloseForm(f)
@@ -117,10 +117,10 @@ Public Class PlacementTests
         Assert.Equal("       ﾛ,      KAKU.DAT,   1", ReadLines("諸設定/ｻﾌﾞﾏｽﾀｰ.DAT")(2))
         Dim f As DrawingForm = StartForm()
         Try
-            Assert.Equal(1, f.PrimaryListBox.SelectedIndex)
-            Assert.True(f.RadioButton8.Checked)
-            Assert.True(f.RadioButton10.Checked)
-            Assert.True(f.RadioButton11.Checked)
+            Assert.Equal(1, f.sectionList.SelectedIndex)
+            Assert.True(f.centerStyle2Radio.Checked)
+            Assert.True(f.flipProductOnlyRadio.Checked)
+            Assert.True(f.wrapSameFaceRadio.Checked)
         Finally
             CloseForm(f)
         End Try

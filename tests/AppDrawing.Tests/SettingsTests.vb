@@ -10,16 +10,16 @@ Public Class SettingsTests
         Next
         Dim f As DrawingForm = StartForm()
         Try
-            f.MainTabControl.SelectedIndex = 3
-            f.ButtonFourteen.PerformClick()
-            f.ButtonNineteen.PerformClick()
-            f.ButtonTwentyOne.PerformClick()
-            f.ButtonTwentyFour.PerformClick()
+            f.tabControl.SelectedIndex = 3
+            f.backColorDefaultButton.PerformClick()
+            f.centerLineDefaultButton.PerformClick()
+            f.shapeDefaultButton.PerformClick()
+            f.drawPointDefaultButton.PerformClick()
             Dim back As Color = ColorTranslator.FromWin32(4322629)
-            Assert.Equal(back, f.PreviewPictureBox.BackColor)
-            Assert.Equal(back, f.LastPictureBox.BackColor)
-            Dim settings As Bitmap = Preview(f, f.LastPictureBox)
-            f.MainTabControl.SelectedIndex = 0
+            Assert.Equal(back, f.previewPicture.BackColor)
+            Assert.Equal(back, f.settingsPicture.BackColor)
+            Dim settings As Bitmap = Preview(f, f.settingsPicture)
+            f.tabControl.SelectedIndex = 0
             Dim section As Bitmap = Preview(f)
             For Each c As Color In {Color.Black, Color.Red, Color.Blue}
                 Assert.True(Pixels(settings, c) > 10, c.ToString())

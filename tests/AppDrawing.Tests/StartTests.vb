@@ -9,12 +9,12 @@ Public Class StartTests
         SetCondition("諸条件.DAT", "線属性", "型鋼条件")
         Dim f As DrawingForm = StartForm()
         Try
-            Assert.Equal("12 種類", f.LabelTwo.Text)
-            Assert.Equal("L", f.SecondaryListBox.SelectedItem)
-            Assert.Equal(1, f.PrimaryListBox.SelectedIndex)
+            Assert.Equal("12 種類", f.categoryCountLabel.Text)
+            Assert.Equal("L", f.categoryList.SelectedItem)
+            Assert.Equal(1, f.sectionList.SelectedIndex)
             Assert.Equal("65x65x6", SharedState.HeaderText)
-            Assert.Equal(Color.Red.ToArgb(), f.PreviewPictureBox.BackColor.ToArgb())
-            Assert.False(f.CheckBoxOne.Checked)
+            Assert.Equal(Color.Red.ToArgb(), f.previewPicture.BackColor.ToArgb())
+            Assert.False(f.useJwwLineAttrCheck.Checked)
             Assert.Equal(New String() {"lt3", "lc4", "hp1   100 200"}, ReadLines("JWC_TEMP.txt"))
             Assert.Equal(100.0, SharedState.CenterX)
             Assert.Equal(200.0, SharedState.CenterY)
@@ -30,9 +30,9 @@ Public Class StartTests
         SetCondition("諸条件.DAT", "線色", "3")
         Dim f As DrawingForm = StartForm()
         Try
-            Assert.Equal(ColorTranslator.FromWin32(4322629).ToArgb(), f.PreviewPictureBox.BackColor.ToArgb())
-            Assert.Equal("6", f.ComboBox1.Text)
-            Assert.True(f.CheckBoxOne.Checked)
+            Assert.Equal(ColorTranslator.FromWin32(4322629).ToArgb(), f.previewPicture.BackColor.ToArgb())
+            Assert.Equal("6", f.lineColorCombo.Text)
+            Assert.True(f.useJwwLineAttrCheck.Checked)
         Finally
             CloseForm(f)
         End Try
@@ -54,11 +54,11 @@ Public Class StartTests
             Assert.Equal(304, ReadLines("JWC_TEMP.txt").Length)
             Assert.Equal(300.0, SharedState.CenterX)
             Assert.Equal(400.0, SharedState.CenterY)
-            Assert.Equal("52 種類", f.LabelTwo.Text)
-            Assert.Equal(513, f.ThirdListBox.Items.Count)
-            f.SecondaryListBox.SelectedIndex = 1
-            Assert.Equal(513, f.PrimaryListBox.Items.Count)
-            Assert.Equal("BH 700x300x13x24", f.PrimaryListBox.Items(512))
+            Assert.Equal("52 種類", f.categoryCountLabel.Text)
+            Assert.Equal(513, f.bhList.Items.Count)
+            f.categoryList.SelectedIndex = 1
+            Assert.Equal(513, f.sectionList.Items.Count)
+            Assert.Equal("BH 700x300x13x24", f.sectionList.Items(512))
         Finally
             CloseForm(f)
         End Try

@@ -65,7 +65,7 @@ End Module
 Module Observe
     Public Function Preview(ByVal f As DrawingForm, Optional ByVal p As PictureBox = Nothing) As Bitmap
         Application.DoEvents()
-        If p Is Nothing Then p = f.PreviewPictureBox
+        If p Is Nothing Then p = f.previewPicture
         Dim b As New Bitmap(p.Width, p.Height)
         p.DrawToBitmap(b, New Rectangle(0, 0, p.Width, p.Height))
         Return b
