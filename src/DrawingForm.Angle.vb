@@ -5,7 +5,7 @@ Partial Public Class DrawingForm
 
 	Friend WithEvents coordinateLabel As System.Windows.Forms.Label
 
-	Private Sub PrintSummaryLine()
+	Private Sub PrintArcLine()
 		
 		' The arc routines store Moto3 * 2 or Moto2 * 2 times the scale in ArcRadius. It is halved
 		' in place here, so the shared value stays halved afterwards and each further call halves
@@ -40,7 +40,7 @@ Partial Public Class DrawingForm
 		PrintLine(SharedState.FileNumber, anata2)
 		
 	End Sub
-	Private Sub DrawOutline()
+	Private Sub DrawAngle()
 		
 		Dim moziretu() As String
 		ReDim moziretu(10)
@@ -57,14 +57,14 @@ Partial Public Class DrawingForm
 		MotoSeni1 = previewPicture.Height * 0.75
 		Select Case SharedState.DrawMode
 			Case "jww図面" '用紙からの倍率の算出（jww）
-				SharedState.ReservedDoubleH = 1
+				SharedState.DrawingScale = 1
 			Case "VB2010"
 				' The scale fits the first dimension into three quarters of the preview height,
 				' rounded half up to two decimals. For example, a height of 400 gives 300, and a
 				' first dimension of 250 gives 300 / 250 = 1.2.
-				SharedState.ReservedDoubleH = Int(MotoSeni1 / moto01 * 100 + 0.5) / 100 'VB2010
+				SharedState.DrawingScale = Int(MotoSeni1 / moto01 * 100 + 0.5) / 100 'VB2010
 			Case Else
-				' For any other mode, ReservedDoubleH keeps its previous value.
+				' For any other mode, DrawingScale keeps its previous value.
 				Diagnostics.Debugger.Break()
 		End Select
 		moto02 = Val(moziretu(1))
@@ -78,7 +78,7 @@ Partial Public Class DrawingForm
 		SharedState.Spacing = 15
 		
 		' This call comes after the scale and Spacing are set, since it receives both.
-		Call BuildPointTable(SharedState.ReservedDoubleH, Moto4, Moto5, SharedState.Spacing)
+		Call BuildPointTable(SharedState.DrawingScale, Moto4, Moto5, SharedState.Spacing)
 		
 		' The drawing code mirrors with "* -1", which reflects about zero, not about OriginX or
 		' OriginY. Lines and outline stay centred only while both are 0.
@@ -93,12 +93,12 @@ Partial Public Class DrawingForm
 		SharedState.CurrentPen.DashStyle = System.Drawing.Drawing2D.DashStyle.DashDot
 		SharedState.StartX = SharedState.OriginX
 		SharedState.EndX = SharedState.StartX
-		SharedState.StartY = (SharedState.OriginY - Moto4 - Moto6) * SharedState.ReservedDoubleH
+		SharedState.StartY = (SharedState.OriginY - Moto4 - Moto6) * SharedState.DrawingScale
 		SharedState.EndY = SharedState.StartY * -1
 		Call ApplyHeadMirror()
 		
 		SharedState.LineLabel = "中心線の2本目"
-		SharedState.StartX = (SharedState.OriginX - Moto5 - Moto6) * SharedState.ReservedDoubleH
+		SharedState.StartX = (SharedState.OriginX - Moto5 - Moto6) * SharedState.DrawingScale
 		SharedState.EndX = SharedState.StartX * -1
 		SharedState.StartY = SharedState.OriginY
 		SharedState.EndY = SharedState.StartY
@@ -106,11 +106,11 @@ Partial Public Class DrawingForm
 		
 		SharedState.LineLabel = "普通の線"
 		
-		' Only "通常" and "反転" are matched. Any other value in ReservedTextI or ReservedTextJ leaves
+		' Only "通常" and "反転" are matched. Any other value in UpDownMode or LeftRightMode leaves
 		' only the two centre lines drawn.
-		Select Case SharedState.ReservedTextI
+		Select Case SharedState.UpDownMode
 			Case "通常" '段落ちの種類（通常なら１、反転で２）
-				Select Case SharedState.ReservedTextJ
+				Select Case SharedState.LeftRightMode
 					Case "通常" '段落ちの種類（通常なら１、反転で２）
 						Call DrawStandardEdges(moto01, moto02, Moto1, Moto4, Moto5, Moto3, Moto2) '通常
 						
@@ -118,7 +118,7 @@ Partial Public Class DrawingForm
 						Call DrawFlippedEdges(moto01, moto02, Moto1, Moto4, Moto5, Moto3, Moto2) '段落ちの鋼管の位置が幅に関係しない場合
 				End Select
 			Case "反転" '段落ちの種類（通常なら１、反転で２）
-				Select Case SharedState.ReservedTextJ
+				Select Case SharedState.LeftRightMode
 					Case "通常" '段落ちの種類（通常なら１、反転で２）
 						Call DrawBendLeft(moto01, moto02, Moto1, Moto4, Moto5, Moto3, Moto2) '通常
 						
@@ -131,66 +131,66 @@ Partial Public Class DrawingForm
 	End Sub
 	''' <summary>
 	''' Draws six straight edges and three arcs around OriginX and OriginY. Each value is scaled by
-	''' ReservedDoubleH before ApplyHeadMirror or AlignPartWithOffset receives it.
+	''' DrawingScale before ApplyHeadMirror or AlignPartWithOffset receives it.
 	''' </summary>
 	Private Sub DrawStandardEdges(ByVal bh As Object, ByVal bw As Object, ByVal bt As Object, ByVal Moto4 As Object, ByVal Moto5 As Object, ByVal Moto3 As Object, ByVal Moto2 As Object)
 		'角が右の場合の通常
 		SharedState.CurrentPen = New Pen(SharedState.NormalLineColor, 1)
 		SharedState.EntityKind = "直線"
-		SharedState.StartX = (SharedState.OriginX - Moto5) * SharedState.ReservedDoubleH
+		SharedState.StartX = (SharedState.OriginX - Moto5) * SharedState.DrawingScale
 		SharedState.EndX = SharedState.StartX
-		SharedState.StartY = (SharedState.OriginY - Moto4) * SharedState.ReservedDoubleH
+		SharedState.StartY = (SharedState.OriginY - Moto4) * SharedState.DrawingScale
 		SharedState.EndY = SharedState.StartY * -1
 		Call ApplyHeadMirror()
 		
-		SharedState.StartX = (SharedState.OriginX - Moto5 + bt) * SharedState.ReservedDoubleH
+		SharedState.StartX = (SharedState.OriginX - Moto5 + bt) * SharedState.DrawingScale
 		SharedState.EndX = SharedState.StartX
-		SharedState.StartY = (SharedState.OriginY + Moto4 - Moto3) * SharedState.ReservedDoubleH
-		SharedState.EndY = (SharedState.OriginY - Moto4 + bt + Moto2) * SharedState.ReservedDoubleH
+		SharedState.StartY = (SharedState.OriginY + Moto4 - Moto3) * SharedState.DrawingScale
+		SharedState.EndY = (SharedState.OriginY - Moto4 + bt + Moto2) * SharedState.DrawingScale
 		Call ApplyHeadMirror()
 		
-		SharedState.StartX = (SharedState.OriginX - Moto5) * SharedState.ReservedDoubleH
-		SharedState.EndX = (SharedState.OriginX - Moto5 + (bt - Moto3)) * SharedState.ReservedDoubleH
-		SharedState.StartY = (SharedState.OriginY + Moto4) * SharedState.ReservedDoubleH
+		SharedState.StartX = (SharedState.OriginX - Moto5) * SharedState.DrawingScale
+		SharedState.EndX = (SharedState.OriginX - Moto5 + (bt - Moto3)) * SharedState.DrawingScale
+		SharedState.StartY = (SharedState.OriginY + Moto4) * SharedState.DrawingScale
 		SharedState.EndY = SharedState.StartY
 		Call ApplyHeadMirror()
 		
-		SharedState.StartX = (SharedState.OriginX - Moto5 + bt + Moto2) * SharedState.ReservedDoubleH
-		SharedState.EndX = (SharedState.OriginX + Moto5 - Moto3) * SharedState.ReservedDoubleH
-		SharedState.StartY = (SharedState.OriginY - Moto4 + bt) * SharedState.ReservedDoubleH
+		SharedState.StartX = (SharedState.OriginX - Moto5 + bt + Moto2) * SharedState.DrawingScale
+		SharedState.EndX = (SharedState.OriginX + Moto5 - Moto3) * SharedState.DrawingScale
+		SharedState.StartY = (SharedState.OriginY - Moto4 + bt) * SharedState.DrawingScale
 		SharedState.EndY = SharedState.StartY
 		Call ApplyHeadMirror()
 		
-		SharedState.StartX = (SharedState.OriginX - Moto5) * SharedState.ReservedDoubleH
+		SharedState.StartX = (SharedState.OriginX - Moto5) * SharedState.DrawingScale
 		SharedState.EndX = SharedState.StartX * -1
-		SharedState.StartY = (SharedState.OriginY - Moto4) * SharedState.ReservedDoubleH
+		SharedState.StartY = (SharedState.OriginY - Moto4) * SharedState.DrawingScale
 		SharedState.EndY = SharedState.StartY
 		Call ApplyHeadMirror()
-		SharedState.StartX = (SharedState.OriginX + Moto5) * SharedState.ReservedDoubleH
+		SharedState.StartX = (SharedState.OriginX + Moto5) * SharedState.DrawingScale
 		SharedState.EndX = SharedState.StartX
-		SharedState.StartY = (SharedState.OriginY - Moto4) * SharedState.ReservedDoubleH
-		SharedState.EndY = (SharedState.OriginY - Moto4 + (bt - Moto3)) * SharedState.ReservedDoubleH
+		SharedState.StartY = (SharedState.OriginY - Moto4) * SharedState.DrawingScale
+		SharedState.EndY = (SharedState.OriginY - Moto4 + (bt - Moto3)) * SharedState.DrawingScale
 		Call ApplyHeadMirror()
 		
 		SharedState.EntityKind = "円弧"
-		SharedState.ArcCenterX = (SharedState.OriginX - Moto5 + bt) * SharedState.ReservedDoubleH
-		SharedState.ArcCenterY = (SharedState.OriginY + Moto4) * SharedState.ReservedDoubleH
-		' PrintSummaryLine halves this value before writing it.
-		SharedState.ArcRadius = (Moto3 * 2) * SharedState.ReservedDoubleH
+		SharedState.ArcCenterX = (SharedState.OriginX - Moto5 + bt) * SharedState.DrawingScale
+		SharedState.ArcCenterY = (SharedState.OriginY + Moto4) * SharedState.DrawingScale
+		' PrintArcLine halves this value before writing it.
+		SharedState.ArcRadius = (Moto3 * 2) * SharedState.DrawingScale
 		SharedState.ArcStartAngle = 0
 		SharedState.ArcEndAngle = 90
 		Call AlignPartWithOffset()
 		
-		SharedState.ArcCenterX = (SharedState.OriginX + Moto5) * SharedState.ReservedDoubleH
-		SharedState.ArcCenterY = (SharedState.OriginY - Moto4 + bt) * SharedState.ReservedDoubleH
-		SharedState.ArcRadius = (Moto3 * 2) * SharedState.ReservedDoubleH
+		SharedState.ArcCenterX = (SharedState.OriginX + Moto5) * SharedState.DrawingScale
+		SharedState.ArcCenterY = (SharedState.OriginY - Moto4 + bt) * SharedState.DrawingScale
+		SharedState.ArcRadius = (Moto3 * 2) * SharedState.DrawingScale
 		SharedState.ArcStartAngle = 0
 		SharedState.ArcEndAngle = 90
 		Call AlignPartWithOffset()
 		
-		SharedState.ArcCenterX = (SharedState.OriginX - Moto5 + bt) * SharedState.ReservedDoubleH
-		SharedState.ArcCenterY = (SharedState.OriginY - Moto4 + bt) * SharedState.ReservedDoubleH
-		SharedState.ArcRadius = (Moto2 * 2) * SharedState.ReservedDoubleH
+		SharedState.ArcCenterX = (SharedState.OriginX - Moto5 + bt) * SharedState.DrawingScale
+		SharedState.ArcCenterY = (SharedState.OriginY - Moto4 + bt) * SharedState.DrawingScale
+		SharedState.ArcRadius = (Moto2 * 2) * SharedState.DrawingScale
 		SharedState.ArcStartAngle = 180
 		SharedState.ArcEndAngle = 90
 		Call AlignPartWithOffset()
@@ -205,61 +205,61 @@ Partial Public Class DrawingForm
 		'角が右の場合の通常
 		SharedState.CurrentPen = New Pen(SharedState.NormalLineColor, 1)
 		SharedState.EntityKind = "直線"
-		SharedState.StartX = (SharedState.OriginX + Moto5) * SharedState.ReservedDoubleH
+		SharedState.StartX = (SharedState.OriginX + Moto5) * SharedState.DrawingScale
 		SharedState.EndX = SharedState.StartX
-		SharedState.StartY = (SharedState.OriginY - Moto4) * SharedState.ReservedDoubleH
+		SharedState.StartY = (SharedState.OriginY - Moto4) * SharedState.DrawingScale
 		SharedState.EndY = SharedState.StartY * -1
 		Call ApplyHeadMirror()
 		
-		SharedState.StartX = (SharedState.OriginX + Moto5 - bt) * SharedState.ReservedDoubleH
+		SharedState.StartX = (SharedState.OriginX + Moto5 - bt) * SharedState.DrawingScale
 		SharedState.EndX = SharedState.StartX
-		SharedState.StartY = (SharedState.OriginY + Moto4 - Moto3) * SharedState.ReservedDoubleH
-		SharedState.EndY = (SharedState.OriginY - Moto4 + bt + Moto2) * SharedState.ReservedDoubleH
+		SharedState.StartY = (SharedState.OriginY + Moto4 - Moto3) * SharedState.DrawingScale
+		SharedState.EndY = (SharedState.OriginY - Moto4 + bt + Moto2) * SharedState.DrawingScale
 		Call ApplyHeadMirror()
 
-		SharedState.StartX = (SharedState.OriginX + Moto5) * SharedState.ReservedDoubleH
-		SharedState.EndX = (SharedState.OriginX + Moto5 - (bt - Moto3)) * SharedState.ReservedDoubleH
-		SharedState.StartY = (SharedState.OriginY + Moto4) * SharedState.ReservedDoubleH
+		SharedState.StartX = (SharedState.OriginX + Moto5) * SharedState.DrawingScale
+		SharedState.EndX = (SharedState.OriginX + Moto5 - (bt - Moto3)) * SharedState.DrawingScale
+		SharedState.StartY = (SharedState.OriginY + Moto4) * SharedState.DrawingScale
 		SharedState.EndY = SharedState.StartY
 		Call ApplyHeadMirror()
 		
-		SharedState.StartX = (SharedState.OriginX + Moto5 - bt - Moto2) * SharedState.ReservedDoubleH
-		SharedState.EndX = (SharedState.OriginX - Moto5 + Moto3) * SharedState.ReservedDoubleH
-		SharedState.StartY = (SharedState.OriginY - Moto4 + bt) * SharedState.ReservedDoubleH
+		SharedState.StartX = (SharedState.OriginX + Moto5 - bt - Moto2) * SharedState.DrawingScale
+		SharedState.EndX = (SharedState.OriginX - Moto5 + Moto3) * SharedState.DrawingScale
+		SharedState.StartY = (SharedState.OriginY - Moto4 + bt) * SharedState.DrawingScale
 		SharedState.EndY = SharedState.StartY
 		Call ApplyHeadMirror()
 		
-		SharedState.StartX = (SharedState.OriginX - Moto5) * SharedState.ReservedDoubleH
+		SharedState.StartX = (SharedState.OriginX - Moto5) * SharedState.DrawingScale
 		SharedState.EndX = SharedState.StartX * -1
-		SharedState.StartY = (SharedState.OriginY - Moto4) * SharedState.ReservedDoubleH
+		SharedState.StartY = (SharedState.OriginY - Moto4) * SharedState.DrawingScale
 		SharedState.EndY = SharedState.StartY
 		Call ApplyHeadMirror()
 		
-		SharedState.StartX = (SharedState.OriginX - Moto5) * SharedState.ReservedDoubleH
+		SharedState.StartX = (SharedState.OriginX - Moto5) * SharedState.DrawingScale
 		SharedState.EndX = SharedState.StartX
-		SharedState.StartY = (SharedState.OriginY - Moto4) * SharedState.ReservedDoubleH
-		SharedState.EndY = (SharedState.OriginY - Moto4 + (bt - Moto3)) * SharedState.ReservedDoubleH
+		SharedState.StartY = (SharedState.OriginY - Moto4) * SharedState.DrawingScale
+		SharedState.EndY = (SharedState.OriginY - Moto4 + (bt - Moto3)) * SharedState.DrawingScale
 		Call ApplyHeadMirror()
 		
 		SharedState.EntityKind = "円弧"
-		SharedState.ArcCenterX = (SharedState.OriginX + Moto5 - bt) * SharedState.ReservedDoubleH
-		SharedState.ArcCenterY = (SharedState.OriginY + Moto4) * SharedState.ReservedDoubleH
-		SharedState.ArcRadius = (Moto3 * 2) * SharedState.ReservedDoubleH
+		SharedState.ArcCenterX = (SharedState.OriginX + Moto5 - bt) * SharedState.DrawingScale
+		SharedState.ArcCenterY = (SharedState.OriginY + Moto4) * SharedState.DrawingScale
+		SharedState.ArcRadius = (Moto3 * 2) * SharedState.DrawingScale
 		SharedState.ArcStartAngle = 90
 		SharedState.ArcEndAngle = 90
 		Call AlignPartWithOffset()
 		
-		SharedState.ArcCenterX = (SharedState.OriginX - Moto5) * SharedState.ReservedDoubleH
+		SharedState.ArcCenterX = (SharedState.OriginX - Moto5) * SharedState.DrawingScale
 		
-		SharedState.ArcCenterY = (SharedState.OriginY - Moto4 + bt) * SharedState.ReservedDoubleH
-		SharedState.ArcRadius = (Moto3 * 2) * SharedState.ReservedDoubleH
+		SharedState.ArcCenterY = (SharedState.OriginY - Moto4 + bt) * SharedState.DrawingScale
+		SharedState.ArcRadius = (Moto3 * 2) * SharedState.DrawingScale
 		SharedState.ArcStartAngle = 90
 		SharedState.ArcEndAngle = 90
 		Call AlignPartWithOffset()
 		
-		SharedState.ArcCenterX = (SharedState.OriginX + Moto5 - bt) * SharedState.ReservedDoubleH
-		SharedState.ArcCenterY = (SharedState.OriginY - Moto4 + bt) * SharedState.ReservedDoubleH
-		SharedState.ArcRadius = (Moto2 * 2) * SharedState.ReservedDoubleH
+		SharedState.ArcCenterX = (SharedState.OriginX + Moto5 - bt) * SharedState.DrawingScale
+		SharedState.ArcCenterY = (SharedState.OriginY - Moto4 + bt) * SharedState.DrawingScale
+		SharedState.ArcRadius = (Moto2 * 2) * SharedState.DrawingScale
 		SharedState.ArcStartAngle = 270
 		SharedState.ArcEndAngle = 90
 		Call AlignPartWithOffset()

@@ -4,7 +4,7 @@ Partial Public Class DrawingForm
 	Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Draws the four flange corner arcs. Every coordinate is scaled by ReservedDoubleH. The
+    ''' Draws the four flange corner arcs. Every coordinate is scaled by DrawingScale. The
     ''' arguments are late-bound Objects, so they must convert to numbers.
     ''' </summary>
     Private Sub DrawFlangeArcsA(ByVal xShift As Object, ByVal yShift As Object, ByVal baseX As Object, ByVal outerRadius As Object, ByVal innerRadius As Object, ByVal baseY As Object, ByVal innerStep As Object, ByVal outerStep As Object, ByVal outerDepth As Object, ByVal innerDepth As Object)
@@ -14,20 +14,20 @@ Partial Public Class DrawingForm
 
         ' This point is a corner, not the arc center. AlignPartWithQuadrants moves it by the
         ' radius in a direction set by the start angle.
-        SharedState.ArcCenterX = (SharedState.OriginX - baseX + xShift) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY - yShift + baseY + outerDepth + outerStep - outerRadius) * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX - baseX + xShift) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY - yShift + baseY + outerDepth + outerStep - outerRadius) * SharedState.DrawingScale
 
         ' The radius is doubled on purpose, because AlignPartWithQuadrants halves it again in jww
         ' mode.
-        SharedState.ArcRadius = outerRadius * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcRadius = outerRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 180
         SharedState.ArcEndAngle = 90 - SharedState.LineWidth
 
         AlignPartWithQuadrants()
         '線2
-        SharedState.ArcCenterX = (SharedState.OriginX + baseX) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY - yShift + baseY - innerDepth - innerStep + innerRadius) * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = innerRadius * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX + baseX) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY - yShift + baseY - innerDepth - innerStep + innerRadius) * SharedState.DrawingScale
+        SharedState.ArcRadius = innerRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 0
         SharedState.ArcEndAngle = 90 - SharedState.LineWidth
 
@@ -35,18 +35,18 @@ Partial Public Class DrawingForm
         '線3
         SharedState.EntityKind = "円弧"
 
-        SharedState.ArcCenterX = (SharedState.OriginX - baseX + xShift) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY + yShift - baseY - outerDepth - outerStep + outerRadius) * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = outerRadius * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX - baseX + xShift) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY + yShift - baseY - outerDepth - outerStep + outerRadius) * SharedState.DrawingScale
+        SharedState.ArcRadius = outerRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 90 + SharedState.LineWidth
         SharedState.ArcEndAngle = 82
 
         AlignPartWithQuadrants()
 
         '線4
-        SharedState.ArcCenterX = (SharedState.OriginX + baseX) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY + yShift - baseY + innerDepth + innerStep - innerRadius) * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = innerRadius * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX + baseX) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY + yShift - baseY + innerDepth + innerStep - innerRadius) * SharedState.DrawingScale
+        SharedState.ArcRadius = innerRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 270 + SharedState.LineWidth
         SharedState.ArcEndAngle = 82
 
@@ -61,17 +61,17 @@ Partial Public Class DrawingForm
 
         ' This mirrors DrawFlangeArcsA about OriginX: baseX and xShift change sign, and the start
         ' angles swap sides to match.
-        SharedState.ArcCenterX = (SharedState.OriginX + baseX - xShift) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY - yShift + baseY + outerDepth + outerStep - outerRadius) * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX + baseX - xShift) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY - yShift + baseY + outerDepth + outerStep - outerRadius) * SharedState.DrawingScale
 
-        SharedState.ArcRadius = outerRadius * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcRadius = outerRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 270 + SharedState.LineWidth
         SharedState.ArcEndAngle = 82
         AlignPartWithQuadrants()
         '線2
-        SharedState.ArcCenterX = (SharedState.OriginX - baseX) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY - yShift + baseY - innerDepth - innerStep + innerRadius) * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = innerRadius * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX - baseX) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY - yShift + baseY - innerDepth - innerStep + innerRadius) * SharedState.DrawingScale
+        SharedState.ArcRadius = innerRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 90 + SharedState.LineWidth
         SharedState.ArcEndAngle = 82
 
@@ -79,18 +79,18 @@ Partial Public Class DrawingForm
         '線3
         SharedState.EntityKind = "円弧"
 
-        SharedState.ArcCenterX = (SharedState.OriginX + baseX - xShift) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY + yShift - baseY - outerDepth - outerStep + outerRadius) * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = outerRadius * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX + baseX - xShift) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY + yShift - baseY - outerDepth - outerStep + outerRadius) * SharedState.DrawingScale
+        SharedState.ArcRadius = outerRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 0
         SharedState.ArcEndAngle = 90 - SharedState.LineWidth
 
         AlignPartWithQuadrants()
 
         '線4
-        SharedState.ArcCenterX = (SharedState.OriginX - baseX) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY + yShift - baseY + innerDepth + innerStep - innerRadius) * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = innerRadius * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX - baseX) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY + yShift - baseY + innerDepth + innerStep - innerRadius) * SharedState.DrawingScale
+        SharedState.ArcRadius = innerRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 180
         SharedState.ArcEndAngle = 90 - SharedState.LineWidth
 
@@ -103,9 +103,9 @@ Partial Public Class DrawingForm
         ' Only the channel marks flip X, and only when 反転 is chosen. The other listed marks pass
         ' unchanged. Any other mark reaches Stop, so a new catalog mark must be added to one of
         ' these lists.
-        Select Case SharedState.FileName
+        Select Case SharedState.HeadMark
             Case "C", "K[", "["
-                If SharedState.ReservedTextJ = "反転" Then
+                If SharedState.LeftRightMode = "反転" Then
                     SharedState.StartX = SharedState.StartX * -1
                     SharedState.EndX = SharedState.EndX * -1
                 End If
@@ -178,7 +178,7 @@ Partial Public Class DrawingForm
         Select Case SharedState.DrawMode
             Case "jww図面"
                 ' Callers pass the radius doubled, so jww mode halves it back while VB2010 mode
-                ' keeps the doubled value. For example, outerRadius 8 with ReservedDoubleH 1 gives
+                ' keeps the doubled value. For example, outerRadius 8 with DrawingScale 1 gives
                 ' 16, then 8 here, and a start angle of 0 moves the point 8 left and 8 down.
                 SharedState.ArcRadius = SharedState.ArcRadius / 2
                 Dim ながさ As Integer
@@ -251,9 +251,9 @@ Partial Public Class DrawingForm
         Dim joined As String
         Dim i As Object
         Dim hm As Integer = 300
-        ' Names is read from index 1 and has room for 300 lines, grown by one for each line past
+        ' TempLines is read from index 1 and has room for 300 lines, grown by one for each line past
         ' them.
-        ReDim SharedState.Names(hm)
+        ReDim SharedState.TempLines(hm)
         Dim a1 As String
         Dim a2 As String
         Dim c2 As Object
@@ -261,19 +261,19 @@ Partial Public Class DrawingForm
         inFile = FreeFile()
 
         FileOpen(inFile, wxh, OpenMode.Input)
-        SharedState.StatusCode = 0
+        SharedState.TempLineCount = 0
         While Not EOF(inFile) ' loop until end of file.
             s1 = LineInput(inFile)
             lineText = s1 & vbCrLf
             testList.Items.Add(lineText)
-            SharedState.StatusCode = SharedState.StatusCode + 1
-            If SharedState.StatusCode > UBound(SharedState.Names) Then ReDim Preserve SharedState.Names(SharedState.StatusCode)
-            SharedState.Names(SharedState.StatusCode) = s1
+            SharedState.TempLineCount = SharedState.TempLineCount + 1
+            If SharedState.TempLineCount > UBound(SharedState.TempLines) Then ReDim Preserve SharedState.TempLines(SharedState.TempLineCount)
+            SharedState.TempLines(SharedState.TempLineCount) = s1
 
         End While
         FileClose(inFile)
 
-        ReDim Preserve SharedState.Names(SharedState.StatusCode)
+        ReDim Preserve SharedState.TempLines(SharedState.TempLineCount)
         c1 = 0 'jwc用テキストオープン
         ' This is a relative name, so the output goes to the current directory while the input
         ' came from the application directory.
@@ -285,8 +285,8 @@ Partial Public Class DrawingForm
         rowText = ""
         a2 = ""
         joined = ""
-        For i = 1 To SharedState.StatusCode
-            rowText = SharedState.Names(i)
+        For i = 1 To SharedState.TempLineCount
+            rowText = SharedState.TempLines(i)
             ' Lines starting with hq are dropped. All other lines, hp1 included, are copied.
             If Mid(rowText, 1, 2) <> "hq" Then
                 PrintLine(SharedState.FileNumber, rowText)
@@ -346,7 +346,7 @@ Partial Public Class DrawingForm
 
     End Sub
 
-    Private Sub SelectStartupIndex(sender As System.Object, e As System.EventArgs) Handles categoryList.SelectedIndexChanged
+    Private Sub OnCategorySelected(sender As System.Object, e As System.EventArgs) Handles categoryList.SelectedIndexChanged
 
         Dim itemIndex As Short
         LoadPartFile(itemIndex)
@@ -386,8 +386,8 @@ Partial Public Class DrawingForm
         ' Pages and Entries are 1-based, and index 0 is not filled.
         l1 = categoryList.SelectedIndex + 1
         SharedState.RowCount = l1
-        SharedState.FileName = SharedState.Pages(l1).Name
-        headMarkLabel.Text = "今選択中の部材の頭ﾏｰｸ=" & SharedState.FileName
+        SharedState.HeadMark = SharedState.Pages(l1).Name
+        headMarkLabel.Text = "今選択中の部材の頭ﾏｰｸ=" & SharedState.HeadMark
 
         'info_Fileのパス
         path = SharedState.TemplateFolder & "\" & SharedState.Pages(l1).Description
@@ -468,7 +468,7 @@ Partial Public Class DrawingForm
         l2 = sectionList.SelectedIndex + 1
 
 
-        ' The row is stored 1-based as text so SelectStartupIndex can restore it after the part
+        ' The row is stored 1-based as text so OnCategorySelected can restore it after the part
         ' file is reloaded.
         SharedState.Pages(l1).Code = CStr(l2)
         SharedState.ColumnCount = sectionList.SelectedIndex + 1
@@ -490,8 +490,8 @@ Partial Public Class DrawingForm
 
         SharedState.EntityKind = "円弧"
 
-        SharedState.ArcCenterX = SharedState.BoundsList(SharedState.GroupCount).Left
-        SharedState.ArcCenterY = SharedState.BoundsList(SharedState.GroupCount).Top
+        SharedState.ArcCenterX = SharedState.BoundsList(SharedState.PointIndex).Left
+        SharedState.ArcCenterY = SharedState.BoundsList(SharedState.PointIndex).Top
 
         SharedState.ArcRadius = SharedState.Spacing
         SharedState.ArcStartAngle = 0
@@ -506,8 +506,8 @@ Partial Public Class DrawingForm
     Private Sub SaveTextInputs(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles exitButton.Click
 
         ' The combo box texts are taken before cleanup, since the form is disposed on exit.
-        SharedState.ProjectNote = lineTypeCombo.Text
-        SharedState.ProjectName = lineColorCombo.Text
+        SharedState.ChosenLineType = lineTypeCombo.Text
+        SharedState.ChosenLineColor = lineColorCombo.Text
         CleanupAndExit()
 
     End Sub

@@ -174,21 +174,21 @@ Partial Public Class DrawingForm
                     Case 7
                         str3 = Trim(Str(tabControl.SelectedIndex))
                     Case 8
-                        str3 = SharedState.ProjectCode
+                        str3 = SharedState.CenterLinePresence
                     Case 9
-                        str3 = SharedState.ProjectNote
+                        str3 = SharedState.ChosenLineType
                     Case 10
-                        str3 = SharedState.ProjectName
+                        str3 = SharedState.ChosenLineColor
                     Case 11
-                        str3 = SharedState.ProjectTitle
+                        str3 = SharedState.LineAttributeSource
                     Case 12
-                        str3 = SharedState.PrimaryLayer
+                        str3 = SharedState.CenterLineType
                     Case 13
                         str3 = Trim(Str(SharedState.RowCount))
                     Case 14
                         str3 = Trim(Str(SharedState.ColumnCount))
                     Case 15
-                        str3 = Trim(Str(SharedState.GroupCount))
+                        str3 = Trim(Str(SharedState.PointIndex))
                     Case 16
                         str3 = SharedState.InvertMode
                     Case 17
@@ -244,23 +244,23 @@ Partial Public Class DrawingForm
         FileClose(fn3)
     End Sub
 
-    Private Sub OnYesNoCheckedChanged(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles centerCheck.CheckedChanged
+    Private Sub OnCenterCheckedChanged(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles centerCheck.CheckedChanged
         If centerCheck.Checked = True Then
-            SharedState.ProjectCode = "有り"
+            SharedState.CenterLinePresence = "有り"
         Else
-            SharedState.ProjectCode = "無し"
+            SharedState.CenterLinePresence = "無し"
         End If
     End Sub
 
-    Private Sub OnUpperActionStarted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles upDownNormalRadio.CheckedChanged
-        ' DefaultLabel is the only guard for this radio pair; Checked is not read, so the
+    Private Sub OnUpDownNormalChecked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles upDownNormalRadio.CheckedChanged
+        ' UpDownState is the only guard for this radio pair; Checked is not read, so the
         ' label must be switched below for the pair to alternate.
-        If SharedState.DefaultLabel = "下動作中" Then
-            SharedState.ReservedTextI = "通常"
+        If SharedState.UpDownState = "下動作中" Then
+            SharedState.UpDownMode = "通常"
 
-            ' ReservedTextI was just set, so that part always holds; before startup completes,
+            ' UpDownMode was just set, so that part always holds; before startup completes,
             ' the label is left unchanged and nothing is redrawn.
-            If SharedState.StartupStatus = "起動完了" And SharedState.ReservedTextI = "通常" Then
+            If SharedState.StartupStatus = "起動完了" And SharedState.UpDownMode = "通常" Then
                 ' Only in this mode is the face layout remapped; in the other mode the canvas
                 ' is only redrawn.
                 Select Case SharedState.InvertMode
@@ -268,75 +268,75 @@ Partial Public Class DrawingForm
                         Call SwapFaceMappingA()
                 End Select
                 RefreshCanvas()
-                SharedState.DefaultLabel = "上動作中"
+                SharedState.UpDownState = "上動作中"
             End If
         End If
     End Sub
 
-    Private Sub OnLowerActionStarted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles upDownFlipRadio.CheckedChanged
-        If SharedState.DefaultLabel = "上動作中" Then
-            SharedState.ReservedTextI = "反転"
+    Private Sub OnUpDownFlipChecked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles upDownFlipRadio.CheckedChanged
+        If SharedState.UpDownState = "上動作中" Then
+            SharedState.UpDownMode = "反転"
 
-            If SharedState.StartupStatus = "起動完了" And SharedState.ReservedTextI = "反転" Then
+            If SharedState.StartupStatus = "起動完了" And SharedState.UpDownMode = "反転" Then
                 Select Case SharedState.InvertMode
                     Case "製品と同時に反転"
                         Call SwapFaceMappingA()
                 End Select
                 RefreshCanvas()
-                SharedState.DefaultLabel = "下動作中"
+                SharedState.UpDownState = "下動作中"
             End If
         End If
     End Sub
 
-    Private Sub OnSecondUpperActionStarted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles leftRightNormalRadio.CheckedChanged
-        ' Same pattern as the up/down pair, guarded by DefaultCaption instead of DefaultLabel.
-        If SharedState.DefaultCaption = "下動作中" Then
-            SharedState.ReservedTextJ = "通常"
+    Private Sub OnLeftRightNormalChecked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles leftRightNormalRadio.CheckedChanged
+        ' Same pattern as the up/down pair, guarded by LeftRightState instead of UpDownState.
+        If SharedState.LeftRightState = "下動作中" Then
+            SharedState.LeftRightMode = "通常"
 
-            If SharedState.StartupStatus = "起動完了" And SharedState.ReservedTextJ = "通常" Then
+            If SharedState.StartupStatus = "起動完了" And SharedState.LeftRightMode = "通常" Then
                 Select Case SharedState.InvertMode
                     Case "製品と同時に反転"
                         Call SwapFaceMappingB()
 
                 End Select
                 RefreshCanvas()
-                SharedState.DefaultCaption = "上動作中"
+                SharedState.LeftRightState = "上動作中"
             End If
         End If
     End Sub
 
-    Private Sub OnSecondLowerActionStarted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles leftRightFlipRadio.CheckedChanged
-        If SharedState.DefaultCaption = "上動作中" Then
-            SharedState.ReservedTextJ = "反転"
+    Private Sub OnLeftRightFlipChecked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles leftRightFlipRadio.CheckedChanged
+        If SharedState.LeftRightState = "上動作中" Then
+            SharedState.LeftRightMode = "反転"
 
-            If SharedState.StartupStatus = "起動完了" And SharedState.ReservedTextJ = "反転" Then
+            If SharedState.StartupStatus = "起動完了" And SharedState.LeftRightMode = "反転" Then
                 Select Case SharedState.InvertMode
                     Case "製品と同時に反転"
                         Call SwapFaceMappingB()
                 End Select
                 RefreshCanvas()
-                SharedState.DefaultCaption = "下動作中"
+                SharedState.LeftRightState = "下動作中"
             End If
         End If
     End Sub
     ''' <summary>
-    ''' With GroupCount read as row*3+column on a 3x3 grid, this swaps row 0 and row 2 (for
+    ''' With PointIndex read as row*3+column on a 3x3 grid, this swaps row 0 and row 2 (for
     ''' example 1 becomes 7); 3, 4 and 5 stay put, and two calls restore the value.
     ''' </summary>
     Private Sub SwapFaceMappingA()
-        Select Case SharedState.GroupCount
+        Select Case SharedState.PointIndex
             Case 0
-                SharedState.GroupCount = 6
+                SharedState.PointIndex = 6
             Case 6
-                SharedState.GroupCount = 0
+                SharedState.PointIndex = 0
             Case 1
-                SharedState.GroupCount = 7
+                SharedState.PointIndex = 7
             Case 7
-                SharedState.GroupCount = 1
+                SharedState.PointIndex = 1
             Case 2
-                SharedState.GroupCount = 8
+                SharedState.PointIndex = 8
             Case 8
-                SharedState.GroupCount = 2
+                SharedState.PointIndex = 2
         End Select
     End Sub
 
@@ -345,19 +345,19 @@ Partial Public Class DrawingForm
     ''' stay put, and two calls restore the value.
     ''' </summary>
     Private Sub SwapFaceMappingB()
-        Select Case SharedState.GroupCount
+        Select Case SharedState.PointIndex
             Case 0
-                SharedState.GroupCount = 2
+                SharedState.PointIndex = 2
             Case 2
-                SharedState.GroupCount = 0
+                SharedState.PointIndex = 0
             Case 3
-                SharedState.GroupCount = 5
+                SharedState.PointIndex = 5
             Case 5
-                SharedState.GroupCount = 3
+                SharedState.PointIndex = 3
             Case 6
-                SharedState.GroupCount = 8
+                SharedState.PointIndex = 8
             Case 8
-                SharedState.GroupCount = 6
+                SharedState.PointIndex = 6
         End Select
     End Sub
     '************************************************************************************************************
@@ -404,20 +404,20 @@ SALOOP:
         ' The comparison is an exact string match; any difference resets colours and options
         ' to their defaults below.
         If SharedState.InstallFolder = SharedState.DataFolder Then GoTo SALOOP1 '同一なら処理のぞく
-        Call ApplyPrimaryColor(backColorDefaultButton, New System.EventArgs())
-        Call ApplyThirdColor(centerLineDefaultButton, New System.EventArgs())
-        Call ApplySecondaryColor(changeButton, New System.EventArgs())
-        Call ApplyFourthColor(drawPointDefaultButton, New System.EventArgs())
-        ' Setting Checked raises OnYesNoCheckedChanged, which sets ProjectCode to "有り".
+        Call ApplyDefaultBackColor(backColorDefaultButton, New System.EventArgs())
+        Call ApplyDefaultCenterLineColor(centerLineDefaultButton, New System.EventArgs())
+        Call ApplyDefaultShapeColor(changeButton, New System.EventArgs())
+        Call ApplyDefaultPointColor(drawPointDefaultButton, New System.EventArgs())
+        ' Setting Checked raises OnCenterCheckedChanged, which sets CenterLinePresence to "有り".
         centerCheck.Checked = True
         useJwwLineAttrCheck.Checked = True 'JWCADの表示条件を優先にする
         centerStyle1Radio.Checked = True
         flipWithProductRadio.Checked = True
         wrapNextFaceRadio.Checked = True '反転後の折り返し条件
-        SharedState.ProjectName = CStr(6)
-        lineColorCombo.Text = SharedState.ProjectName
-        SharedState.ProjectNote = CStr(1)
-        lineTypeCombo.Text = SharedState.ProjectNote
+        SharedState.ChosenLineColor = CStr(6)
+        lineColorCombo.Text = SharedState.ChosenLineColor
+        SharedState.ChosenLineType = CStr(1)
+        lineTypeCombo.Text = SharedState.ChosenLineType
         SharedState.PaintFlag = SharedState.PaintFlag
 SALOOP1:
     End Sub
@@ -474,21 +474,21 @@ SALOOP1:
                 Case 7
                     tabControl.SelectedIndex = CInt(Val(AL))
                 Case 8
-                    SharedState.ProjectCode = AL
+                    SharedState.CenterLinePresence = AL
                 Case 9
-                    SharedState.ProjectNote = AL
+                    SharedState.ChosenLineType = AL
                 Case 10
-                    SharedState.ProjectName = AL
+                    SharedState.ChosenLineColor = AL
                 Case 11
-                    SharedState.ProjectTitle = AL
+                    SharedState.LineAttributeSource = AL
                 Case 12
-                    SharedState.PrimaryLayer = AL
+                    SharedState.CenterLineType = AL
                 Case 13
                     SharedState.RowCount = CInt(Val(AL))
                 Case 14
                     SharedState.ColumnCount = CInt(Val(AL))
                 Case 15
-                    SharedState.GroupCount = CInt(Val(AL))
+                    SharedState.PointIndex = CInt(Val(AL))
                 Case 16
                     SharedState.InvertMode = AL
                 Case 17
@@ -509,7 +509,7 @@ SALOOP:
         settingsPicture.BackColor = SharedState.BackColor
         ' Each text setting must be exactly one of the listed values; any other value reaches
         ' Stop.
-        Select Case SharedState.ProjectCode
+        Select Case SharedState.CenterLinePresence
             Case "有り"
                 centerCheck.Checked = True
             Case "無し"
@@ -517,10 +517,10 @@ SALOOP:
             Case Else
                 Stop
         End Select
-        lineColorCombo.Text = SharedState.ProjectName
-        lineTypeCombo.Text = SharedState.ProjectNote
+        lineColorCombo.Text = SharedState.ChosenLineColor
+        lineTypeCombo.Text = SharedState.ChosenLineType
         SharedState.PaintFlag = SharedState.PaintFlag
-        Select Case SharedState.ProjectTitle
+        Select Case SharedState.LineAttributeSource
             Case "jww条件"
                 useJwwLineAttrCheck.Checked = True
             Case "型鋼条件"
@@ -528,7 +528,7 @@ SALOOP:
             Case Else
                 Stop
         End Select
-        Select Case SharedState.PrimaryLayer
+        Select Case SharedState.CenterLineType
             Case "5"
                 centerStyle1Radio.Checked = True
             Case "6"
@@ -565,7 +565,7 @@ SALOOP:
         buf2 = Mid(buf, 2, bfl - 2)
     End Sub
 
-    Private Sub OnSaveClicked(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles placeJwwButton.Click
+    Private Sub OnPlaceClicked(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles placeJwwButton.Click
         ' The combo box text is copied into SharedState before exit, so the export sees what
         ' is on screen.
         Call SaveTextValues()
@@ -573,8 +573,8 @@ SALOOP:
     End Sub
 
     Private Sub SaveTextValues()
-        SharedState.ProjectNote = lineTypeCombo.Text
-        SharedState.ProjectName = lineColorCombo.Text
+        SharedState.ChosenLineType = lineTypeCombo.Text
+        SharedState.ChosenLineColor = lineColorCombo.Text
         Call ExportJwwScript()
     End Sub
 End Class

@@ -122,7 +122,7 @@ Partial Public Class DrawingForm
     ''' Draws the fixed preview: two dash-dot centre lines, a rectangle inset 15 pixels from the box
     ''' edges, and a 15-pixel circle at the centre.
     ''' </summary>
-    Private Sub OnPaintPreview(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles settingsPicture.Paint
+    Private Sub OnPaintSettingsPicture(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles settingsPicture.Paint
         'EventArgs から Graphics オブジェクトを取得
         Dim m_txb99 As New System.Drawing.Drawing2D.Matrix()
         PaintGraphics = e.Graphics
@@ -190,7 +190,7 @@ Partial Public Class DrawingForm
         PaintGraphics.DrawArc(CurrentPen, c12_x_cent, c12_y_cent, t12_t, t12_t, txb99_rad, txb99_angle)
     End Sub
 
-    Private Sub OnStartupPaint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles previewPicture.Paint
+    Private Sub OnPaintPreview(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles previewPicture.Paint
         Dim m_txb2 As New System.Drawing.Drawing2D.Matrix()
         Canvas = e.Graphics
         CurrentPen = New System.Drawing.Pen(System.Drawing.Color.Black, 1)
@@ -258,7 +258,7 @@ Partial Public Class DrawingForm
         End Try
     End Sub
 
-    Private Sub OnFormShown(sender As Object, e As EventArgs) Handles previewPicture.Click
+    Private Sub OnPreviewClicked(sender As Object, e As EventArgs) Handles previewPicture.Click
 
     End Sub
 End Class

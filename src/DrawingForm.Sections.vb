@@ -8,7 +8,7 @@ Partial Public Class DrawingForm
     ''' and has rounded corners. The top and bottom edges have rounded ends at both sides. On
     ''' the right, two stubs of length armLength leave the middle open.
     ''' </summary>
-    Private Sub DrawCrossFitting()
+    Private Sub DrawLipChannel()
         Dim int_num As Integer
         Dim arrext(10) As String                                               '拡張データの分割用
         ' Split replaces the 11-element array, so its bounds follow the number of fields in
@@ -29,13 +29,13 @@ Partial Public Class DrawingForm
         Select Case SharedState.DrawMode                                       '縮尺
             Case "jww図面"
                 ' jww mode draws in drawing units at scale 1, independent of the preview size.
-                SharedState.ReservedDoubleH = 1
+                SharedState.DrawingScale = 1
             Case "VB2010"
                 ' Rounds the scale half-up to two decimals. Height 400 gives previewSize 300;
                 ' mainSize 200 gives 1.5, and mainSize 350 gives 0.857 → 0.86. A mainSize more
                 ' than 200 times previewSize rounds the scale to 0 and collapses every
                 ' coordinate.
-                SharedState.ReservedDoubleH = Int(previewSize / mainSize * 100 + 0.5) / 100
+                SharedState.DrawingScale = Int(previewSize / mainSize * 100 + 0.5) / 100
             Case Else
                 ' Any other DrawMode value reaches Stop, which breaks into the debugger. The
                 ' two mode strings above must match exactly.
@@ -57,7 +57,7 @@ Partial Public Class DrawingForm
         SharedState.Spacing = 15
         ' BuildPointTable receives the final scale and Spacing, so both must be set before
         ' this call.
-        BuildPointTable(SharedState.ReservedDoubleH, hx1, hy1, SharedState.Spacing)
+        BuildPointTable(SharedState.DrawingScale, hx1, hy1, SharedState.Spacing)
         ' Origin is reset to 0 after BuildPointTable and before any coordinate is set. The
         ' "StartX * -1" and "StartY * -1" mirrors below give symmetric lines only while both
         ' origins are 0.
@@ -73,11 +73,11 @@ Partial Public Class DrawingForm
         SharedState.CurrentPen.DashStyle = DashStyle.DashDot
         SharedState.StartX = SharedState.OriginX
         SharedState.EndX = SharedState.StartX
-        SharedState.StartY = (SharedState.OriginY - hx1 - gug) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY - hx1 - gug) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY * -1
         ApplyHeadMirror()
         SharedState.LineLabel = "中心線の2本目"
-        SharedState.StartX = (SharedState.OriginX - hy1 - gug) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - hy1 - gug) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX * -1
         SharedState.StartY = SharedState.OriginY
         SharedState.EndY = SharedState.StartY
@@ -87,118 +87,118 @@ Partial Public Class DrawingForm
         ' Changing only the colour of the old pen would keep the dashes.
         SharedState.CurrentPen = New Pen(SharedState.NormalLineColor, 1)
         SharedState.EntityKind = "直線"
-        SharedState.StartX = (SharedState.OriginX - hy1) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - hy1) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
-        SharedState.StartY = (SharedState.OriginY + hx1 - hy2) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY + hx1 - hy2) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY * -1
         ApplyHeadMirror()
         ' StartY and EndY are not reassigned here. The inner edge reuses the outer edge's Y
         ' range still held in SharedState, so reordering these blocks changes the range it
         ' gets.
-        SharedState.StartX = (SharedState.OriginX - hy1 + plate) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - hy1 + plate) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
         ApplyHeadMirror()
-        SharedState.StartX = (SharedState.OriginX - hy1 + hy2) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - hy1 + hy2) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX * -1
-        SharedState.StartY = (SharedState.OriginY - hx1) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY - hx1) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
-        SharedState.StartY = (SharedState.OriginY - hx1 + plate) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY - hx1 + plate) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
-        SharedState.StartX = (SharedState.OriginX + hy1) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX + hy1) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
-        SharedState.StartY = (SharedState.OriginY - hx1 + hy2) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY - hx1 + hy2) * SharedState.DrawingScale
         ' armLength is measured from the outer edge at y = -hx1. It must exceed hy2, or this
         ' stub runs back into the corner gap.
-        SharedState.EndY = (SharedState.OriginY - hx1 + armLength) * SharedState.ReservedDoubleH
+        SharedState.EndY = (SharedState.OriginY - hx1 + armLength) * SharedState.DrawingScale
         ApplyHeadMirror()
-        SharedState.StartX = (SharedState.OriginX + hy1 - plate) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX + hy1 - plate) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
         ApplyHeadMirror()
-        SharedState.StartX = (SharedState.OriginX + hy1) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX + hy1) * SharedState.DrawingScale
         ' Square cap closing the upper stub, joining the outer and inner edges over a width of
         ' plate.
-        SharedState.EndX = (SharedState.OriginX + hy1 - plate) * SharedState.ReservedDoubleH
-        SharedState.StartY = (SharedState.OriginY - hx1 + armLength) * SharedState.ReservedDoubleH
+        SharedState.EndX = (SharedState.OriginX + hy1 - plate) * SharedState.DrawingScale
+        SharedState.StartY = (SharedState.OriginY - hx1 + armLength) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
         SharedState.EntityKind = "円弧"
-        SharedState.ArcCenterX = (SharedState.OriginX - hy1) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY - hx1) * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX - hy1) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY - hx1) * SharedState.DrawingScale
         ' The value passed is twice the gap the edges leave at this corner: 2 × hy2 for an
         ' outer corner, 2 × hx2 for an inner one. Changing hy2 or hx2 moves the edge ends and
         ' the arcs together.
-        SharedState.ArcRadius = hy2 * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcRadius = hy2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 180
         ' ArcEndAngle stays 90 for all four corners while ArcStartAngle steps through 180,
         ' 270, 90 and 0, so it is used as a sweep, not an end angle. The full circles below
         ' pass 360 the same way.
         SharedState.ArcEndAngle = 90
         AlignPartWithOffset()
-        SharedState.ArcCenterX = (SharedState.OriginX - hy1 + plate) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY - hx1 + plate) * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = hx2 * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX - hy1 + plate) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY - hx1 + plate) * SharedState.DrawingScale
+        SharedState.ArcRadius = hx2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 180
         SharedState.ArcEndAngle = 90
         AlignPartWithOffset()
-        SharedState.ArcCenterX = (SharedState.OriginX + hy1) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY - hx1) * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = hy2 * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX + hy1) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY - hx1) * SharedState.DrawingScale
+        SharedState.ArcRadius = hy2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 270
         SharedState.ArcEndAngle = 90
         AlignPartWithOffset()
-        SharedState.ArcCenterX = (SharedState.OriginX + hy1 - plate) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY - hx1 + plate) * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = hx2 * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX + hy1 - plate) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY - hx1 + plate) * SharedState.DrawingScale
+        SharedState.ArcRadius = hx2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 270
         SharedState.ArcEndAngle = 90
         AlignPartWithOffset()
         SharedState.EntityKind = "直線"
-        SharedState.StartX = (SharedState.OriginX + hy1) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX + hy1) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
-        SharedState.StartY = (SharedState.OriginY + hx1 - hy2) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY + hx1 - hy2) * SharedState.DrawingScale
         ' The lower stubs mirror the upper ones about y = 0 and end at hx1 - armLength.
-        SharedState.EndY = (SharedState.OriginY + hx1 - armLength) * SharedState.ReservedDoubleH
+        SharedState.EndY = (SharedState.OriginY + hx1 - armLength) * SharedState.DrawingScale
         ApplyHeadMirror()
-        SharedState.StartX = (SharedState.OriginX + hy1 - plate) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX + hy1 - plate) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
         ApplyHeadMirror()
-        SharedState.StartX = (SharedState.OriginX + hy1) * SharedState.ReservedDoubleH
-        SharedState.EndX = (SharedState.OriginX + hy1 - plate) * SharedState.ReservedDoubleH
-        SharedState.StartY = (SharedState.OriginY + hx1 - armLength) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX + hy1) * SharedState.DrawingScale
+        SharedState.EndX = (SharedState.OriginX + hy1 - plate) * SharedState.DrawingScale
+        SharedState.StartY = (SharedState.OriginY + hx1 - armLength) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
-        SharedState.StartX = (SharedState.OriginX - hy1 + hy2) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - hy1 + hy2) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX * -1
-        SharedState.StartY = (SharedState.OriginY + hx1) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY + hx1) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
-        SharedState.StartY = (SharedState.OriginY + hx1 - plate) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY + hx1 - plate) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
         SharedState.EntityKind = "円弧"
-        SharedState.ArcCenterX = (SharedState.OriginX - hy1) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY + hx1) * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = hy2 * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX - hy1) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY + hx1) * SharedState.DrawingScale
+        SharedState.ArcRadius = hy2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 90
         SharedState.ArcEndAngle = 90
         AlignPartWithOffset()
-        SharedState.ArcCenterX = (SharedState.OriginX - hy1 + plate) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY + hx1 - plate) * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = hx2 * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX - hy1 + plate) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY + hx1 - plate) * SharedState.DrawingScale
+        SharedState.ArcRadius = hx2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 90
         SharedState.ArcEndAngle = 90
         AlignPartWithOffset()
-        SharedState.ArcCenterX = (SharedState.OriginX + hy1) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY + hx1) * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = hy2 * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX + hy1) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY + hx1) * SharedState.DrawingScale
+        SharedState.ArcRadius = hy2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 0
         SharedState.ArcEndAngle = 90
         AlignPartWithOffset()
-        SharedState.ArcCenterX = (SharedState.OriginX + hy1 - plate) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY + hx1 - plate) * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = hx2 * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX + hy1 - plate) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY + hx1 - plate) * SharedState.DrawingScale
+        SharedState.ArcRadius = hx2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 0
         SharedState.ArcEndAngle = 90
         AlignPartWithOffset()
@@ -209,7 +209,7 @@ Partial Public Class DrawingForm
     ''' in the cross. The top and bottom edges run out to x = hy1 and end in square caps,
     ''' leaving the right side open.
     ''' </summary>
-    Private Sub DrawElbowFitting()
+    Private Sub DrawLightChannel()
         Dim int_num As Integer
         Dim arrext(10) As String                                               '拡張データの分割用
         arrext = Split(SharedState.HeaderText, "x")                            '"x"を区切りに分割
@@ -220,9 +220,9 @@ Partial Public Class DrawingForm
         Dim hx1 As Single
         Select Case SharedState.DrawMode                                       '縮尺
             Case "jww図面"
-                SharedState.ReservedDoubleH = 1
+                SharedState.DrawingScale = 1
             Case "VB2010"
-                SharedState.ReservedDoubleH = Int(previewSize / mainSize * 100 + 0.5) / 100
+                SharedState.DrawingScale = Int(previewSize / mainSize * 100 + 0.5) / 100
             Case Else
                 Stop
         End Select
@@ -233,7 +233,7 @@ Partial Public Class DrawingForm
         hx2 = 1.5 * plate
         hy2 = 1.5 * plate + plate
         SharedState.Spacing = 15
-        BuildPointTable(SharedState.ReservedDoubleH, hx1, hy1, SharedState.Spacing)
+        BuildPointTable(SharedState.DrawingScale, hx1, hy1, SharedState.Spacing)
         SharedState.OriginX = 0
         SharedState.OriginY = 0
         SharedState.LineLabel = "中心線の1本目"
@@ -243,11 +243,11 @@ Partial Public Class DrawingForm
         SharedState.CurrentPen.DashStyle = DashStyle.DashDot
         SharedState.StartX = SharedState.OriginX
         SharedState.EndX = SharedState.StartX
-        SharedState.StartY = (SharedState.OriginY - hx1 - gug) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY - hx1 - gug) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY * -1
         ApplyHeadMirror()
         SharedState.LineLabel = "中心線の2本目"
-        SharedState.StartX = (SharedState.OriginX - hy1 - gug) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - hy1 - gug) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX * -1
         SharedState.StartY = SharedState.OriginY
         SharedState.EndY = SharedState.StartY
@@ -255,68 +255,68 @@ Partial Public Class DrawingForm
         SharedState.LineLabel = "普通の線"
         SharedState.CurrentPen = New Pen(SharedState.NormalLineColor, 1)
         SharedState.EntityKind = "直線"
-        SharedState.StartX = (SharedState.OriginX - hy1) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - hy1) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
-        SharedState.StartY = (SharedState.OriginY - hx1 + hy2) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY - hx1 + hy2) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY * -1
         ApplyHeadMirror()
-        SharedState.StartX = (SharedState.OriginX - hy1 + plate) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - hy1 + plate) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
         ApplyHeadMirror()
-        SharedState.StartX = (SharedState.OriginX - hy1 + hy2) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - hy1 + hy2) * SharedState.DrawingScale
         ' EndX is +hy1, not the mirrored -StartX, because the right end has no arc and needs
         ' no corner gap.
-        SharedState.EndX = (SharedState.OriginX + hy1) * SharedState.ReservedDoubleH
-        SharedState.StartY = (SharedState.OriginY - hx1) * SharedState.ReservedDoubleH
+        SharedState.EndX = (SharedState.OriginX + hy1) * SharedState.DrawingScale
+        SharedState.StartY = (SharedState.OriginY - hx1) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
-        SharedState.StartY = (SharedState.OriginY - hx1 + plate) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY - hx1 + plate) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
-        SharedState.StartX = (SharedState.OriginX + hy1) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX + hy1) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
-        SharedState.StartY = (SharedState.OriginY - hx1) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY - hx1) * SharedState.DrawingScale
         ' Square cap at the open right end, spanning the outer and inner top edges over a
         ' height of plate.
-        SharedState.EndY = (SharedState.OriginY - hx1 + plate) * SharedState.ReservedDoubleH
+        SharedState.EndY = (SharedState.OriginY - hx1 + plate) * SharedState.DrawingScale
         ApplyHeadMirror()
         SharedState.EntityKind = "円弧"
-        SharedState.ArcCenterX = (SharedState.OriginX - hy1) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY - hx1) * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = hy2 * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX - hy1) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY - hx1) * SharedState.DrawingScale
+        SharedState.ArcRadius = hy2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 180
         SharedState.ArcEndAngle = 90
         AlignPartWithOffset()
-        SharedState.ArcCenterX = (SharedState.OriginX - hy1 + plate) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY - hx1 + plate) * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = hx2 * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX - hy1 + plate) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY - hx1 + plate) * SharedState.DrawingScale
+        SharedState.ArcRadius = hx2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 180
         SharedState.ArcEndAngle = 90
         AlignPartWithOffset()
         SharedState.EntityKind = "直線"
-        SharedState.StartX = (SharedState.OriginX - hy1 + hy2) * SharedState.ReservedDoubleH
-        SharedState.EndX = (SharedState.OriginX + hy1) * SharedState.ReservedDoubleH
-        SharedState.StartY = (SharedState.OriginY + hx1) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - hy1 + hy2) * SharedState.DrawingScale
+        SharedState.EndX = (SharedState.OriginX + hy1) * SharedState.DrawingScale
+        SharedState.StartY = (SharedState.OriginY + hx1) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
-        SharedState.StartY = (SharedState.OriginY + hx1 - plate) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY + hx1 - plate) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
-        SharedState.StartX = (SharedState.OriginX + hy1) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX + hy1) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
-        SharedState.StartY = (SharedState.OriginY + hx1) * SharedState.ReservedDoubleH
-        SharedState.EndY = (SharedState.OriginY + hx1 - plate) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY + hx1) * SharedState.DrawingScale
+        SharedState.EndY = (SharedState.OriginY + hx1 - plate) * SharedState.DrawingScale
         ApplyHeadMirror()
         SharedState.EntityKind = "円弧"
-        SharedState.ArcCenterX = (SharedState.OriginX - hy1) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY + hx1) * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = hy2 * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX - hy1) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY + hx1) * SharedState.DrawingScale
+        SharedState.ArcRadius = hy2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 90
         SharedState.ArcEndAngle = 90
         AlignPartWithOffset()
-        SharedState.ArcCenterX = (SharedState.OriginX - hy1 + plate) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY + hx1 - plate) * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = hx2 * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX - hy1 + plate) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY + hx1 - plate) * SharedState.DrawingScale
+        SharedState.ArcRadius = hx2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 90
         SharedState.ArcEndAngle = 90
         AlignPartWithOffset()
@@ -326,7 +326,7 @@ Partial Public Class DrawingForm
     ''' Fields are mainSize x branchSize x webSize x flangeLength. The outline is a web of width
     ''' webSize between two flanges of thickness flangeLength, with fillets where they meet.
     ''' </summary>
-    Private Sub DrawTeeFitting()
+    Private Sub DrawHSection()
         Dim int_num As Integer
         Dim cornerRadius As Single
         Dim arrext(10) As String                                               '拡張データの分割用
@@ -338,9 +338,9 @@ Partial Public Class DrawingForm
         Dim hx1, webSize, halfWeb, flangeLength As Single
         Select Case SharedState.DrawMode                                       '縮尺
             Case "jww図面"
-                SharedState.ReservedDoubleH = 1
+                SharedState.DrawingScale = 1
             Case "VB2010"
-                SharedState.ReservedDoubleH = Int(previewSize / mainSize * 100 + 0.5) / 100
+                SharedState.DrawingScale = Int(previewSize / mainSize * 100 + 0.5) / 100
             Case Else
                 Stop
         End Select
@@ -355,7 +355,7 @@ Partial Public Class DrawingForm
         hy1 = branchSize / 2
         halfWeb = webSize / 2
         SharedState.Spacing = 15
-        BuildPointTable(SharedState.ReservedDoubleH, hx1, hy1, SharedState.Spacing)
+        BuildPointTable(SharedState.DrawingScale, hx1, hy1, SharedState.Spacing)
         SharedState.OriginX = 0
         SharedState.OriginY = 0
         SharedState.LineLabel = "中心線の1本目"
@@ -365,11 +365,11 @@ Partial Public Class DrawingForm
         SharedState.CurrentPen.DashStyle = DashStyle.DashDot
         SharedState.StartX = SharedState.OriginX
         SharedState.EndX = SharedState.StartX
-        SharedState.StartY = (SharedState.OriginY - hx1 - gug) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY - hx1 - gug) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY * -1
         ApplyHeadMirror()
         SharedState.LineLabel = "中心線の2本目"
-        SharedState.StartX = (SharedState.OriginX - hy1 - gug) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - hy1 - gug) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX * -1
         SharedState.StartY = SharedState.OriginY
         SharedState.EndY = SharedState.StartY
@@ -377,92 +377,92 @@ Partial Public Class DrawingForm
         SharedState.LineLabel = "普通の線"
         SharedState.CurrentPen = New Pen(SharedState.NormalLineColor, 1)
         SharedState.EntityKind = "直線"
-        SharedState.StartX = (SharedState.OriginX - halfWeb) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - halfWeb) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
         ' The web lines stop cornerRadius short of the inner flange face at -hx1 +
         ' flangeLength. mainSize 300, flangeLength 9 and cornerRadius 13 run them from -128 to
         ' 128.
-        SharedState.StartY = (SharedState.OriginY - hx1 + flangeLength + cornerRadius) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY - hx1 + flangeLength + cornerRadius) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY * -1
         ApplyHeadMirror()
-        SharedState.StartX = (SharedState.OriginX + halfWeb) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX + halfWeb) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
         ApplyHeadMirror()
-        SharedState.StartX = (SharedState.OriginX - hy1) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - hy1) * SharedState.DrawingScale
         ' The inner flange faces stop cornerRadius short of the web on each side. The four
         ' fillet arcs below close these gaps and the ones left at the web ends.
-        SharedState.EndX = (SharedState.OriginX - halfWeb - cornerRadius) * SharedState.ReservedDoubleH
-        SharedState.StartY = (SharedState.OriginY - hx1 + flangeLength) * SharedState.ReservedDoubleH
+        SharedState.EndX = (SharedState.OriginX - halfWeb - cornerRadius) * SharedState.DrawingScale
+        SharedState.StartY = (SharedState.OriginY - hx1 + flangeLength) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
-        SharedState.StartX = (SharedState.OriginX + hy1) * SharedState.ReservedDoubleH
-        SharedState.EndX = (SharedState.OriginX + halfWeb + cornerRadius) * SharedState.ReservedDoubleH
-        SharedState.StartY = (SharedState.OriginY - hx1 + flangeLength) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX + hy1) * SharedState.DrawingScale
+        SharedState.EndX = (SharedState.OriginX + halfWeb + cornerRadius) * SharedState.DrawingScale
+        SharedState.StartY = (SharedState.OriginY - hx1 + flangeLength) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
-        SharedState.StartX = (SharedState.OriginX - hy1) * SharedState.ReservedDoubleH
-        SharedState.EndX = (SharedState.OriginX + hy1) * SharedState.ReservedDoubleH
-        SharedState.StartY = (SharedState.OriginY - hx1) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - hy1) * SharedState.DrawingScale
+        SharedState.EndX = (SharedState.OriginX + hy1) * SharedState.DrawingScale
+        SharedState.StartY = (SharedState.OriginY - hx1) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
-        SharedState.StartX = (SharedState.OriginX - hy1) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - hy1) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
-        SharedState.StartY = (SharedState.OriginY - hx1) * SharedState.ReservedDoubleH
-        SharedState.EndY = (SharedState.OriginY - hx1 + flangeLength) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY - hx1) * SharedState.DrawingScale
+        SharedState.EndY = (SharedState.OriginY - hx1 + flangeLength) * SharedState.DrawingScale
         ApplyHeadMirror()
-        SharedState.StartX = (SharedState.OriginX + hy1) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX + hy1) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
-        SharedState.StartY = (SharedState.OriginY - hx1) * SharedState.ReservedDoubleH
-        SharedState.EndY = (SharedState.OriginY - hx1 + flangeLength) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY - hx1) * SharedState.DrawingScale
+        SharedState.EndY = (SharedState.OriginY - hx1 + flangeLength) * SharedState.DrawingScale
         ApplyHeadMirror()
-        SharedState.StartX = (SharedState.OriginX - hy1) * SharedState.ReservedDoubleH
-        SharedState.EndX = (SharedState.OriginX - halfWeb - cornerRadius) * SharedState.ReservedDoubleH
-        SharedState.StartY = (SharedState.OriginY + hx1 - flangeLength) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - hy1) * SharedState.DrawingScale
+        SharedState.EndX = (SharedState.OriginX - halfWeb - cornerRadius) * SharedState.DrawingScale
+        SharedState.StartY = (SharedState.OriginY + hx1 - flangeLength) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
-        SharedState.StartX = (SharedState.OriginX + hy1) * SharedState.ReservedDoubleH
-        SharedState.EndX = (SharedState.OriginX + halfWeb + cornerRadius) * SharedState.ReservedDoubleH
-        SharedState.StartY = (SharedState.OriginY + hx1 - flangeLength) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX + hy1) * SharedState.DrawingScale
+        SharedState.EndX = (SharedState.OriginX + halfWeb + cornerRadius) * SharedState.DrawingScale
+        SharedState.StartY = (SharedState.OriginY + hx1 - flangeLength) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
-        SharedState.StartX = (SharedState.OriginX - hy1) * SharedState.ReservedDoubleH
-        SharedState.EndX = (SharedState.OriginX + hy1) * SharedState.ReservedDoubleH
-        SharedState.StartY = (SharedState.OriginY + hx1) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - hy1) * SharedState.DrawingScale
+        SharedState.EndX = (SharedState.OriginX + hy1) * SharedState.DrawingScale
+        SharedState.StartY = (SharedState.OriginY + hx1) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
-        SharedState.StartX = (SharedState.OriginX - hy1) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - hy1) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
-        SharedState.StartY = (SharedState.OriginY + hx1) * SharedState.ReservedDoubleH
-        SharedState.EndY = (SharedState.OriginY + hx1 - flangeLength) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY + hx1) * SharedState.DrawingScale
+        SharedState.EndY = (SharedState.OriginY + hx1 - flangeLength) * SharedState.DrawingScale
         ApplyHeadMirror()
-        SharedState.StartX = (SharedState.OriginX + hy1) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX + hy1) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
-        SharedState.StartY = (SharedState.OriginY + hx1) * SharedState.ReservedDoubleH
-        SharedState.EndY = (SharedState.OriginY + hx1 - flangeLength) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY + hx1) * SharedState.DrawingScale
+        SharedState.EndY = (SharedState.OriginY + hx1 - flangeLength) * SharedState.DrawingScale
         ApplyHeadMirror()
         SharedState.EntityKind = "円弧"
-        SharedState.ArcCenterX = (SharedState.OriginX + halfWeb) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY - hx1 + flangeLength) * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX + halfWeb) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY - hx1 + flangeLength) * SharedState.DrawingScale
         ' As with the plate corners, the value passed is twice the gap, here 2 × cornerRadius.
-        SharedState.ArcRadius = cornerRadius * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcRadius = cornerRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 180
         SharedState.ArcEndAngle = 90
         AlignPartWithOffset()
-        SharedState.ArcCenterX = (SharedState.OriginX - halfWeb) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY - hx1 + flangeLength) * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = cornerRadius * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX - halfWeb) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY - hx1 + flangeLength) * SharedState.DrawingScale
+        SharedState.ArcRadius = cornerRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 270
         SharedState.ArcEndAngle = 90
         AlignPartWithOffset()
-        SharedState.ArcCenterX = (SharedState.OriginX + halfWeb) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY + hx1 - flangeLength) * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = cornerRadius * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX + halfWeb) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY + hx1 - flangeLength) * SharedState.DrawingScale
+        SharedState.ArcRadius = cornerRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 90
         SharedState.ArcEndAngle = 90
         AlignPartWithOffset()
-        SharedState.ArcCenterX = (SharedState.OriginX - halfWeb) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY + hx1 - flangeLength) * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = cornerRadius * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX - halfWeb) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY + hx1 - flangeLength) * SharedState.DrawingScale
+        SharedState.ArcRadius = cornerRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 0
         SharedState.ArcEndAngle = 90
         AlignPartWithOffset()
@@ -470,9 +470,9 @@ Partial Public Class DrawingForm
 
     ''' <summary>
     ''' Fields are mainSize x branchSize x plate. The outline is like the cross, but both sides
-    ''' run the full height and all four corners are rounded. Corner offsets depend on FileName.
+    ''' run the full height and all four corners are rounded. Corner offsets depend on HeadMark.
     ''' </summary>
-    Private Sub DrawFlangeJoint()
+    Private Sub DrawSquareTube()
         Dim hx2, hy2 As Single
         Dim int_num As Integer
         Dim arrext(10) As String                                               '拡張データの分割用
@@ -484,9 +484,9 @@ Partial Public Class DrawingForm
         Dim hx1 As Single
         Select Case SharedState.DrawMode                                       '縮尺
             Case "jww図面"
-                SharedState.ReservedDoubleH = 1
+                SharedState.DrawingScale = 1
             Case "VB2010"
-                SharedState.ReservedDoubleH = Int(previewSize / mainSize * 100 + 0.5) / 100
+                SharedState.DrawingScale = Int(previewSize / mainSize * 100 + 0.5) / 100
             Case Else
                 Stop
         End Select
@@ -494,9 +494,9 @@ Partial Public Class DrawingForm
         plate = Val(arrext(2))                                                 '板厚
         hx1 = mainSize / 2
         hy1 = branchSize / 2
-        ' A FileName not listed here leaves hx2 and hy2 at their default 0. The edges then run
+        ' A HeadMark not listed here leaves hx2 and hy2 at their default 0. The edges then run
         ' into the corners and every corner arc gets a zero size.
-        Select Case SharedState.FileName
+        Select Case SharedState.HeadMark
             Case "ﾛ", "ﾛ_JFE", "ﾛ_J_BCR"
                 hx2 = 1.5 * plate
                 hy2 = 1.5 * plate + plate
@@ -508,7 +508,7 @@ Partial Public Class DrawingForm
                 hx2 = hy2 - plate
         End Select
         SharedState.Spacing = 15
-        BuildPointTable(SharedState.ReservedDoubleH, hx1, hy1, SharedState.Spacing)
+        BuildPointTable(SharedState.DrawingScale, hx1, hy1, SharedState.Spacing)
         SharedState.OriginX = 0
         SharedState.OriginY = 0
         SharedState.LineLabel = "中心線の1本目"
@@ -518,11 +518,11 @@ Partial Public Class DrawingForm
         SharedState.CurrentPen.DashStyle = DashStyle.DashDot
         SharedState.StartX = SharedState.OriginX
         SharedState.EndX = SharedState.StartX
-        SharedState.StartY = (SharedState.OriginY - hx1 - gug) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY - hx1 - gug) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY * -1
         ApplyHeadMirror()
         SharedState.LineLabel = "中心線の2本目"
-        SharedState.StartX = (SharedState.OriginX - hy1 - gug) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - hy1 - gug) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX * -1
         SharedState.StartY = SharedState.OriginY
         SharedState.EndY = SharedState.StartY
@@ -530,88 +530,88 @@ Partial Public Class DrawingForm
         SharedState.LineLabel = "普通の線"
         SharedState.CurrentPen = New Pen(SharedState.NormalLineColor, 1)
         SharedState.EntityKind = "直線"
-        SharedState.StartX = (SharedState.OriginX - hy1) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - hy1) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
-        SharedState.StartY = (SharedState.OriginY + hx1 - hy2) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY + hx1 - hy2) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY * -1
         ApplyHeadMirror()
-        SharedState.StartX = (SharedState.OriginX - hy1 + plate) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - hy1 + plate) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
         ApplyHeadMirror()
-        SharedState.StartX = (SharedState.OriginX - hy1 + hy2) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - hy1 + hy2) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX * -1
-        SharedState.StartY = (SharedState.OriginY - hx1) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY - hx1) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
-        SharedState.StartY = (SharedState.OriginY - hx1 + plate) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY - hx1 + plate) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
-        SharedState.StartX = (SharedState.OriginX + hy1) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX + hy1) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
         ' The right side mirrors the left over the full height, so this shape takes no
         ' armLength field.
-        SharedState.StartY = (SharedState.OriginY + hx1 - hy2) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY + hx1 - hy2) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY * -1
         ApplyHeadMirror()
-        SharedState.StartX = (SharedState.OriginX + hy1 - plate) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX + hy1 - plate) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
         ApplyHeadMirror()
         SharedState.EntityKind = "円弧"
-        SharedState.ArcCenterX = (SharedState.OriginX - hy1) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY - hx1) * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = hy2 * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX - hy1) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY - hx1) * SharedState.DrawingScale
+        SharedState.ArcRadius = hy2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 180
         SharedState.ArcEndAngle = 90
         AlignPartWithOffset()
-        SharedState.ArcCenterX = (SharedState.OriginX - hy1 + plate) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY - hx1 + plate) * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = hx2 * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX - hy1 + plate) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY - hx1 + plate) * SharedState.DrawingScale
+        SharedState.ArcRadius = hx2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 180
         SharedState.ArcEndAngle = 90
         AlignPartWithOffset()
-        SharedState.ArcCenterX = (SharedState.OriginX + hy1) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY - hx1) * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = hy2 * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX + hy1) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY - hx1) * SharedState.DrawingScale
+        SharedState.ArcRadius = hy2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 270
         SharedState.ArcEndAngle = 90
         AlignPartWithOffset()
-        SharedState.ArcCenterX = (SharedState.OriginX + hy1 - plate) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY - hx1 + plate) * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = hx2 * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX + hy1 - plate) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY - hx1 + plate) * SharedState.DrawingScale
+        SharedState.ArcRadius = hx2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 270
         SharedState.ArcEndAngle = 90
         AlignPartWithOffset()
         SharedState.EntityKind = "直線"
-        SharedState.StartX = (SharedState.OriginX - hy1 + hy2) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - hy1 + hy2) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX * -1
-        SharedState.StartY = (SharedState.OriginY + hx1) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY + hx1) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
-        SharedState.StartY = (SharedState.OriginY + hx1 - plate) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY + hx1 - plate) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
         SharedState.EntityKind = "円弧"
-        SharedState.ArcCenterX = (SharedState.OriginX - hy1) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY + hx1) * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = hy2 * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX - hy1) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY + hx1) * SharedState.DrawingScale
+        SharedState.ArcRadius = hy2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 90
         SharedState.ArcEndAngle = 90
         AlignPartWithOffset()
-        SharedState.ArcCenterX = (SharedState.OriginX - hy1 + plate) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY + hx1 - plate) * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = hx2 * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX - hy1 + plate) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY + hx1 - plate) * SharedState.DrawingScale
+        SharedState.ArcRadius = hx2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 90
         SharedState.ArcEndAngle = 90
         AlignPartWithOffset()
-        SharedState.ArcCenterX = (SharedState.OriginX + hy1) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY + hx1) * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = hy2 * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX + hy1) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY + hx1) * SharedState.DrawingScale
+        SharedState.ArcRadius = hy2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 0
         SharedState.ArcEndAngle = 90
         AlignPartWithOffset()
-        SharedState.ArcCenterX = (SharedState.OriginX + hy1 - plate) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY + hx1 - plate) * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = hx2 * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX + hy1 - plate) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY + hx1 - plate) * SharedState.DrawingScale
+        SharedState.ArcRadius = hx2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 0
         SharedState.ArcEndAngle = 90
         AlignPartWithOffset()
@@ -621,7 +621,7 @@ Partial Public Class DrawingForm
     ''' Fields are plateWidth x plateLength, in that order. The length sets the vertical extent
     ''' and the scale, and the width sets the horizontal one. No arcs are drawn.
     ''' </summary>
-    Private Sub DrawPlateFitting()
+    Private Sub DrawFlatBar()
         Dim int_num As Integer
         Dim arrext(10) As String                                               '拡張データの分割用
         arrext = Split(SharedState.HeaderText, "x")                            '"x"を区切りに分割
@@ -632,11 +632,11 @@ Partial Public Class DrawingForm
         Dim hx1 As Single
         Select Case SharedState.DrawMode                                       '縮尺
             Case "jww図面"
-                SharedState.ReservedDoubleH = 1
+                SharedState.DrawingScale = 1
             Case "VB2010"
                 ' The scale divides by plateLength, field 1. Every other shape takes its scale
                 ' from field 0.
-                SharedState.ReservedDoubleH = Int(previewSize / plateLength * 100 + 0.5) / 100
+                SharedState.DrawingScale = Int(previewSize / plateLength * 100 + 0.5) / 100
             Case Else
                 Stop
         End Select
@@ -644,7 +644,7 @@ Partial Public Class DrawingForm
         hx1 = plateLength / 2
         hy1 = plateWidth / 2
         SharedState.Spacing = 15
-        BuildPointTable(SharedState.ReservedDoubleH, hx1, hy1, SharedState.Spacing)
+        BuildPointTable(SharedState.DrawingScale, hx1, hy1, SharedState.Spacing)
         SharedState.OriginX = 0
         SharedState.OriginY = 0
         SharedState.LineLabel = "中心線の1本目"
@@ -654,11 +654,11 @@ Partial Public Class DrawingForm
         SharedState.CurrentPen.DashStyle = DashStyle.DashDot
         SharedState.StartX = SharedState.OriginX
         SharedState.EndX = SharedState.StartX
-        SharedState.StartY = (SharedState.OriginY - hx1 - gug) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY - hx1 - gug) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY * -1
         ApplyHeadMirror()
         SharedState.LineLabel = "中心線の2本目"
-        SharedState.StartX = (SharedState.OriginX - hy1 - gug) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - hy1 - gug) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX * -1
         SharedState.StartY = SharedState.OriginY
         SharedState.EndY = SharedState.StartY
@@ -666,24 +666,24 @@ Partial Public Class DrawingForm
         SharedState.LineLabel = "普通の線"
         SharedState.CurrentPen = New Pen(SharedState.NormalLineColor, 1)
         SharedState.EntityKind = "直線"
-        SharedState.StartX = (SharedState.OriginX - hy1) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - hy1) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
         ' The sides run the full length from +hx1 to -hx1 with no corner gap, because this
         ' outline has no rounded corners.
-        SharedState.StartY = (SharedState.OriginY + hx1) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY + hx1) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY * -1
         ApplyHeadMirror()
-        SharedState.StartX = (SharedState.OriginX + hy1) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX + hy1) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
         ApplyHeadMirror()
-        SharedState.StartX = (SharedState.OriginX - hy1) * SharedState.ReservedDoubleH
-        SharedState.EndX = (SharedState.OriginX + hy1) * SharedState.ReservedDoubleH
-        SharedState.StartY = (SharedState.OriginY + hx1) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - hy1) * SharedState.DrawingScale
+        SharedState.EndX = (SharedState.OriginX + hy1) * SharedState.DrawingScale
+        SharedState.StartY = (SharedState.OriginY + hx1) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
-        SharedState.StartX = (SharedState.OriginX - hy1) * SharedState.ReservedDoubleH
-        SharedState.EndX = (SharedState.OriginX + hy1) * SharedState.ReservedDoubleH
-        SharedState.StartY = (SharedState.OriginY - hx1) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - hy1) * SharedState.DrawingScale
+        SharedState.EndX = (SharedState.OriginX + hy1) * SharedState.DrawingScale
+        SharedState.StartY = (SharedState.OriginY - hx1) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
     End Sub
@@ -692,7 +692,7 @@ Partial Public Class DrawingForm
     ''' Fields are outerSize x thickness. diameterY copies outerSize, so hx1 equals hy1 and both
     ''' centre lines have the same length.
     ''' </summary>
-    Private Sub DrawCircleFitting()
+    Private Sub DrawPipe()
         Dim int_num As Integer
         Dim arrext(10) As String                                               '拡張データの分割用
         arrext = Split(SharedState.HeaderText, "x")                            '"x"を区切りに分割
@@ -703,9 +703,9 @@ Partial Public Class DrawingForm
         Dim hx1 As Single
         Select Case SharedState.DrawMode                                       '縮尺
             Case "jww図面"
-                SharedState.ReservedDoubleH = 1
+                SharedState.DrawingScale = 1
             Case "VB2010"
-                SharedState.ReservedDoubleH = Int(previewSize / outerSize * 100 + 0.5) / 100
+                SharedState.DrawingScale = Int(previewSize / outerSize * 100 + 0.5) / 100
             Case Else
                 Stop
         End Select
@@ -714,7 +714,7 @@ Partial Public Class DrawingForm
         hx1 = outerSize / 2
         hy1 = diameterY / 2
         SharedState.Spacing = 15
-        BuildPointTable(SharedState.ReservedDoubleH, hx1, hy1, SharedState.Spacing)
+        BuildPointTable(SharedState.DrawingScale, hx1, hy1, SharedState.Spacing)
         SharedState.OriginX = 0
         SharedState.OriginY = 0
         SharedState.LineLabel = "中心線の1本目"
@@ -724,11 +724,11 @@ Partial Public Class DrawingForm
         SharedState.CurrentPen.DashStyle = DashStyle.DashDot
         SharedState.StartX = SharedState.OriginX
         SharedState.EndX = SharedState.StartX
-        SharedState.StartY = (SharedState.OriginY - hx1 - gug) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY - hx1 - gug) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY * -1
         ApplyHeadMirror()
         SharedState.LineLabel = "中心線の2本目"
-        SharedState.StartX = (SharedState.OriginX - hy1 - gug) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - hy1 - gug) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX * -1
         SharedState.StartY = SharedState.OriginY
         SharedState.EndY = SharedState.StartY
@@ -738,9 +738,9 @@ Partial Public Class DrawingForm
         SharedState.EntityKind = "円弧"
         ' ArcRadius holds the full outer size here, and both centre values are half of it: 50
         ' for a part of 100.
-        SharedState.ArcCenterX = hy1 * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = hx1 * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = outerSize * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = hy1 * SharedState.DrawingScale
+        SharedState.ArcCenterY = hx1 * SharedState.DrawingScale
+        SharedState.ArcRadius = outerSize * SharedState.DrawingScale
         SharedState.ArcStartAngle = 0
         SharedState.ArcEndAngle = 360
 
@@ -751,17 +751,17 @@ Partial Public Class DrawingForm
             Case "VB2010"
                 AlignPartWithOffset()       'VB2010・描画前
             Case "jww図面"
-                PrintSummaryLine()          'jww図面・描画前
+                PrintArcLine()          'jww図面・描画前
             Case Else
                 Stop
         End Select
 
-        SharedState.ArcCenterX = (hy1 - thickness) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (hx1 - thickness) * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (hy1 - thickness) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (hx1 - thickness) * SharedState.DrawingScale
         ' Inner size is outerSize - 2 × thickness. outerSize 100 and thickness 6 give 88, with
         ' centre values 44, the same half relation as the outer circle. A thickness of half
         ' outerSize or more gives a zero or negative size.
-        SharedState.ArcRadius = (outerSize - 2 * thickness) * SharedState.ReservedDoubleH
+        SharedState.ArcRadius = (outerSize - 2 * thickness) * SharedState.DrawingScale
         SharedState.ArcStartAngle = 0
         SharedState.ArcEndAngle = 360
 
@@ -769,7 +769,7 @@ Partial Public Class DrawingForm
             Case "VB2010"
                 AlignPartWithOffset()       'VB2010・描画前
             Case "jww図面"
-                PrintSummaryLine()          'jww図面・描画前
+                PrintArcLine()          'jww図面・描画前
             Case Else
                 Stop
         End Select
@@ -779,7 +779,7 @@ Partial Public Class DrawingForm
     ''' Reads only field 0, so any later fields in HeaderText are ignored. Draws one circle with
     ''' the same centre lines as the ring.
     ''' </summary>
-    Private Sub DrawSingleCircleFitting()
+    Private Sub DrawRoundBar()
         Dim int_num As Integer
         Dim arrext(10) As String                                               '拡張データの分割用
         arrext = Split(SharedState.HeaderText, "x")                            '"x"を区切りに分割
@@ -790,9 +790,9 @@ Partial Public Class DrawingForm
         Dim hx1 As Single
         Select Case SharedState.DrawMode                                       '縮尺
             Case "jww図面"
-                SharedState.ReservedDoubleH = 1
+                SharedState.DrawingScale = 1
             Case "VB2010"
-                SharedState.ReservedDoubleH = Int(previewSize / outerSize * 100 + 0.5) / 100
+                SharedState.DrawingScale = Int(previewSize / outerSize * 100 + 0.5) / 100
             Case Else
                 Stop
         End Select
@@ -800,7 +800,7 @@ Partial Public Class DrawingForm
         hx1 = outerSize / 2
         hy1 = diameterY / 2
         SharedState.Spacing = 15
-        BuildPointTable(SharedState.ReservedDoubleH, hx1, hy1, SharedState.Spacing)
+        BuildPointTable(SharedState.DrawingScale, hx1, hy1, SharedState.Spacing)
         SharedState.OriginX = 0
         SharedState.OriginY = 0
         SharedState.LineLabel = "中心線の1本目"
@@ -810,11 +810,11 @@ Partial Public Class DrawingForm
         SharedState.CurrentPen.DashStyle = DashStyle.DashDot
         SharedState.StartX = SharedState.OriginX
         SharedState.EndX = SharedState.StartX
-        SharedState.StartY = (SharedState.OriginY - hx1 - gug) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY - hx1 - gug) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY * -1
         ApplyHeadMirror()
         SharedState.LineLabel = "中心線の2本目"
-        SharedState.StartX = (SharedState.OriginX - hy1 - gug) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - hy1 - gug) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX * -1
         SharedState.StartY = SharedState.OriginY
         SharedState.EndY = SharedState.StartY
@@ -822,9 +822,9 @@ Partial Public Class DrawingForm
         SharedState.LineLabel = "普通の線"
         SharedState.CurrentPen = New Pen(SharedState.NormalLineColor, 1)
         SharedState.EntityKind = "円弧"
-        SharedState.ArcCenterX = hy1 * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = hx1 * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = outerSize * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = hy1 * SharedState.DrawingScale
+        SharedState.ArcCenterY = hx1 * SharedState.DrawingScale
+        SharedState.ArcRadius = outerSize * SharedState.DrawingScale
         SharedState.ArcStartAngle = 0
         SharedState.ArcEndAngle = 360
 
@@ -832,7 +832,7 @@ Partial Public Class DrawingForm
             Case "VB2010"
                 AlignPartWithOffset()       'VB2010・描画前
             Case "jww図面"
-                PrintSummaryLine()          'jww図面・描画前
+                PrintArcLine()          'jww図面・描画前
             Case Else
                 Stop
         End Select

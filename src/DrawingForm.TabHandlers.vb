@@ -5,9 +5,9 @@ Partial Public Class DrawingForm
 
 #Region "Subs"
     ''' <summary>
-    ''' Copies the command lines Names(1..StatusCode) into JWC_TEMP.txt in the current directory. It
-    ''' also appends layer and colour settings and a footer, writes a finish log, and then ends the
-    ''' application.
+    ''' Copies the command lines TempLines(1..TempLineCount) into JWC_TEMP.txt in the current
+    ''' directory. It also appends line type and colour settings and a footer, writes a finish log,
+    ''' and then ends the application.
     ''' </summary>
     Private Sub ExportJwwScript()
         'jwwファイルを作成する
@@ -15,7 +15,7 @@ Partial Public Class DrawingForm
         Dim bf As String = ""
         ' Defaults that stay in effect when no "lt" or "lc" line is present.
         Dim unit1 As String = 1
-        SharedState.NoteText = 2
+        SharedState.JwwLineColor = 2
         Dim ys As String, xs As String, ys1 As String, ls As String
         Dim lz As Object
         Dim sk As Object, ts As String, sl As Integer
@@ -25,8 +25,8 @@ Partial Public Class DrawingForm
         '--------------------------------------
         SharedState.FileNumber = FreeFile()
         FileOpen(SharedState.FileNumber, fn, OpenMode.Output)
-        For i = 1 To SharedState.StatusCode
-            ys = SharedState.Names(i)
+        For i = 1 To SharedState.TempLineCount
+            ys = SharedState.TempLines(i)
             ' Lines starting with "hq" are the only ones not copied to the script.
             If Mid(ys, 1, 2) <> "hq" Then PrintLine(SharedState.FileNumber, ys) 'reset では無い時書き込み
             If Mid(ys, 1, 3) = "hp1" Then
@@ -46,13 +46,13 @@ Partial Public Class DrawingForm
             If Mid(ys, 1, 2) = "lc" Then
                 ts = Trim(ys)
                 sl = Len(ts)
-                SharedState.NoteText = Mid(ts, 3, sl - 2)
+                SharedState.JwwLineColor = Mid(ts, 3, sl - 2)
             End If
         Next
 
         '外部作図用の初期値を代入
-        SharedState.OffsetX = SharedState.BoundsList(SharedState.GroupCount).Width
-        SharedState.OffsetY = SharedState.BoundsList(SharedState.GroupCount).Height
+        SharedState.OffsetX = SharedState.BoundsList(SharedState.PointIndex).Width
+        SharedState.OffsetY = SharedState.BoundsList(SharedState.PointIndex).Height
         If centerCheck.Checked = False Then
             SharedState.DrawSetting = "作図しない"
         Else
@@ -61,11 +61,11 @@ Partial Public Class DrawingForm
         ' When checked, the values read from the "lt"/"lc" lines are used. Otherwise the two
         ' combo-box indexes are used.
         If useJwwLineAttrCheck.Checked = True Then
-            SharedState.CenterLayer = unit1
-            SharedState.ColorCode = SharedState.NoteText
+            SharedState.ShapeLineType = unit1
+            SharedState.ColorCode = SharedState.JwwLineColor
         Else
-            SharedState.CenterLayer = SharedState.ProjectNote
-            SharedState.ColorCode = SharedState.ProjectName
+            SharedState.ShapeLineType = SharedState.ChosenLineType
+            SharedState.ColorCode = SharedState.ChosenLineColor
         End If
         SharedState.DrawMode = "jww図面"
         SharedState.ExportCount = 0
@@ -81,7 +81,7 @@ Partial Public Class DrawingForm
         ck = "cn0 20 30 0 2" : PrintLine(SharedState.FileNumber, ck)
         ' A doubled quote inside the literal writes one double-quote character to the script.
         ck = "cn " & """" & "$<ＭＳ ゴシック>  " : PrintLine(SharedState.FileNumber, ck)
-        ck = "h#---  jww形鋼配置 " & SharedState.SheetCode & " " & " by T.Yamada ---" : PrintLine(SharedState.FileNumber, ck) '文字列
+        ck = "h#---  jww形鋼配置 " & SharedState.VersionText & " " & " by T.Yamada ---" : PrintLine(SharedState.FileNumber, ck) '文字列
         FileClose(SharedState.FileNumber)
 
         '****************************************
@@ -103,47 +103,47 @@ Partial Public Class DrawingForm
         ExitApplication()
     End Sub
 
-    Private Sub ChooseFive(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles centerStyle1Radio.CheckedChanged
-        SharedState.PrimaryLayer = "5"
+    Private Sub OnCenterStyle1Checked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles centerStyle1Radio.CheckedChanged
+        SharedState.CenterLineType = "5"
     End Sub
-    Private Sub ChooseSix(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles centerStyle2Radio.CheckedChanged
-        SharedState.PrimaryLayer = "6"
+    Private Sub OnCenterStyle2Checked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles centerStyle2Radio.CheckedChanged
+        SharedState.CenterLineType = "6"
     End Sub
     ''' <summary>
-    ''' GroupCount 0..8 is treated as a 3x3 grid, and this moves one step along a row. At the end of
+    ''' PointIndex 0..8 is treated as a 3x3 grid, and this moves one step along a row. At the end of
     ''' a row, "同一面で折り返す" returns to the row start, and "次の面へ移動する" goes to the next row. The last
     ''' row goes back to 0. Example: 2 becomes 0 in the first mode and 3 in the second.
     ''' </summary>
-    Private Sub AdvanceFaceNext(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles moveRightButton.Click 'ＢＨ部材位置選択ボタン
-        Select Case SharedState.GroupCount
+    Private Sub MovePointRight(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles moveRightButton.Click 'ＢＨ部材位置選択ボタン
+        Select Case SharedState.PointIndex
             Case 0, 1, 2
-                SharedState.GroupCount = SharedState.GroupCount + 1
-                If SharedState.GroupCount = 3 Then
+                SharedState.PointIndex = SharedState.PointIndex + 1
+                If SharedState.PointIndex = 3 Then
                     Select Case SharedState.ReturnMode
                         Case "同一面で折り返す"
-                            SharedState.GroupCount = 0
+                            SharedState.PointIndex = 0
                         Case "次の面へ移動する"
-                            SharedState.GroupCount = 3
+                            SharedState.PointIndex = 3
                     End Select
                 End If
             Case 3, 4, 5
-                SharedState.GroupCount = SharedState.GroupCount + 1
-                If SharedState.GroupCount = 6 Then
+                SharedState.PointIndex = SharedState.PointIndex + 1
+                If SharedState.PointIndex = 6 Then
                     Select Case SharedState.ReturnMode
                         Case "同一面で折り返す"
-                            SharedState.GroupCount = 3
+                            SharedState.PointIndex = 3
                         Case "次の面へ移動する"
-                            SharedState.GroupCount = 6
+                            SharedState.PointIndex = 6
                     End Select
                 End If
             Case 6, 7, 8
-                SharedState.GroupCount = SharedState.GroupCount + 1
-                If SharedState.GroupCount = 9 Then
+                SharedState.PointIndex = SharedState.PointIndex + 1
+                If SharedState.PointIndex = 9 Then
                     Select Case SharedState.ReturnMode
                         Case "同一面で折り返す"
-                            SharedState.GroupCount = 6
+                            SharedState.PointIndex = 6
                         Case "次の面へ移動する"
-                            SharedState.GroupCount = 0
+                            SharedState.PointIndex = 0
                     End Select
                 End If
         End Select
@@ -155,37 +155,37 @@ Partial Public Class DrawingForm
     ''' column or starts the next column, with column 2 going back to 0. Example: 7 becomes 10, then
     ''' 1 or 2.
     ''' </summary>
-    Private Sub AdvanceFaceOther(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles moveDownButton.Click
-        Select Case SharedState.GroupCount
+    Private Sub MovePointDown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles moveDownButton.Click
+        Select Case SharedState.PointIndex
             Case 0, 3, 6
-                SharedState.GroupCount = SharedState.GroupCount + 3
-                If SharedState.GroupCount = 9 Then
+                SharedState.PointIndex = SharedState.PointIndex + 3
+                If SharedState.PointIndex = 9 Then
                     Select Case SharedState.ReturnMode
                         Case "同一面で折り返す"
-                            SharedState.GroupCount = 0
+                            SharedState.PointIndex = 0
                         Case "次の面へ移動する"
-                            SharedState.GroupCount = 1
+                            SharedState.PointIndex = 1
                     End Select
                 End If
             Case 1, 4, 7
-                SharedState.GroupCount = SharedState.GroupCount + 3
-                If SharedState.GroupCount = 10 Then
+                SharedState.PointIndex = SharedState.PointIndex + 3
+                If SharedState.PointIndex = 10 Then
                     Select Case SharedState.ReturnMode
                         Case "同一面で折り返す"
-                            SharedState.GroupCount = 1
+                            SharedState.PointIndex = 1
                         Case "次の面へ移動する"
-                            SharedState.GroupCount = 2
+                            SharedState.PointIndex = 2
                     End Select
                 End If
 
             Case 2, 5, 8
-                SharedState.GroupCount = SharedState.GroupCount + 3
-                If SharedState.GroupCount = 11 Then
+                SharedState.PointIndex = SharedState.PointIndex + 3
+                If SharedState.PointIndex = 11 Then
                     Select Case SharedState.ReturnMode
                         Case "同一面で折り返す"
-                            SharedState.GroupCount = 2
+                            SharedState.PointIndex = 2
                         Case "次の面へ移動する"
-                            SharedState.GroupCount = 0
+                            SharedState.PointIndex = 0
                     End Select
                 End If
         End Select
@@ -195,7 +195,7 @@ Partial Public Class DrawingForm
     ''' Tab 0 refreshes the part selection and clears the type list. Tab 2 rebuilds the type list
     ''' from Pages.
     ''' </summary>
-    Private Sub OnModeSelectionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tabControl.SelectedIndexChanged
+    Private Sub OnTabChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tabControl.SelectedIndexChanged
 
         Select Case tabControl.SelectedIndex
             Case 0
@@ -206,20 +206,20 @@ Partial Public Class DrawingForm
             Case 3
         End Select
     End Sub
-    Private Sub OnConditionTypeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles useJwwLineAttrCheck.CheckedChanged
+    Private Sub OnUseJwwLineAttrChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles useJwwLineAttrCheck.CheckedChanged
         If useJwwLineAttrCheck.Checked = True Then
-            SharedState.ProjectTitle = "jww条件"
+            SharedState.LineAttributeSource = "jww条件"
         Else
-            SharedState.ProjectTitle = "型鋼条件"
+            SharedState.LineAttributeSource = "型鋼条件"
         End If
     End Sub
-    Private Sub OnFirstComboChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lineColorCombo.SelectedIndexChanged
+    Private Sub OnLineColorChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lineColorCombo.SelectedIndexChanged
         ' SelectedIndex is -1 when nothing is selected. It is used as ColorCode when useJwwLineAttrCheck
         ' is unchecked.
-        SharedState.ProjectName = lineColorCombo.SelectedIndex
+        SharedState.ChosenLineColor = lineColorCombo.SelectedIndex
     End Sub
-    Private Sub OnSecondComboChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lineTypeCombo.SelectedIndexChanged
-        SharedState.ProjectNote = lineTypeCombo.SelectedIndex
+    Private Sub OnLineTypeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lineTypeCombo.SelectedIndexChanged
+        SharedState.ChosenLineType = lineTypeCombo.SelectedIndex
     End Sub
     Private Sub OnSectionSelected(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bhList.SelectedIndexChanged
         '形鋼データの設定
@@ -333,7 +333,7 @@ Partial Public Class DrawingForm
     ''' Reloads the list and alternates its background between white and light green. Any other
     ''' colour is left unchanged.
     ''' </summary>
-    Private Sub ToggleListBackground(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles loadDataButton.Click
+    Private Sub OnLoadDataClicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles loadDataButton.Click
         '一覧入力欄の書き表示
 
         bhList.Items.Clear() '一覧入力欄の書き表示
@@ -413,7 +413,7 @@ Partial Public Class DrawingForm
         If cornerRadiusBox.Text = "" Then as1 = "空白"
         If as1 = "空白" Then MessageBox.Show("いくつかのデータが空白です、全てのデータを記入して下さい。", _
                                "ﾃﾞｰﾀが無い", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-        If SharedState.FileName = "BH" Then 'BHを選択中の時変更は不可能
+        If SharedState.HeadMark = "BH" Then 'BHを選択中の時変更は不可能
             Dim st As String = ""
             st = st & "     今選択している部材は『BH』です。   " & vbCrLf
             st = st & "『BH』選択中はBH部材の編集は不可能です。" & vbCrLf
@@ -423,7 +423,7 @@ Partial Public Class DrawingForm
             as1 = "空白"
         End If
     End Sub
-    Private Sub ApplyPrimaryColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles backColorDefaultButton.Click
+    Private Sub ApplyDefaultBackColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles backColorDefaultButton.Click
         Dim an As Single
 
         ' FromWin32 takes an Integer in blue-green-red byte order, so the Single is converted on
@@ -433,27 +433,27 @@ Partial Public Class DrawingForm
         previewPicture.BackColor = SharedState.BackColor
         settingsPicture.BackColor = SharedState.BackColor
     End Sub
-    Private Sub ApplySecondaryColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles shapeDefaultButton.Click
+    Private Sub ApplyDefaultShapeColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles shapeDefaultButton.Click
         Dim an As Single
         an = Val("255")
         SharedState.NormalLineColor = System.Drawing.ColorTranslator.FromWin32(an)
         ' Refresh forces an immediate repaint of the preview.
         settingsPicture.Refresh()
     End Sub
-    Private Sub ApplyThirdColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles centerLineDefaultButton.Click
+    Private Sub ApplyDefaultCenterLineColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles centerLineDefaultButton.Click
         Dim an As Single
         an = Val("0") '黒色
         SharedState.CenterLineColor = System.Drawing.ColorTranslator.FromWin32(an)
         settingsPicture.Refresh()
     End Sub
-    Private Sub ApplyFourthColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles drawPointDefaultButton.Click
+    Private Sub ApplyDefaultPointColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles drawPointDefaultButton.Click
         Dim an As Single
         an = Val("1.671168E+07")
         SharedState.ArcColor = System.Drawing.ColorTranslator.FromWin32(an)
         settingsPicture.Refresh()
     End Sub
 
-    Private Sub PickPrimaryColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles backColorChangeButton.Click
+    Private Sub PickBackColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles backColorChangeButton.Click
         ' The dialog opens on the current colour. Cancel leaves every colour unchanged.
         colorDialog.Color = SharedState.BackColor
         colorDialog.FullOpen = True
@@ -464,7 +464,7 @@ Partial Public Class DrawingForm
             settingsPicture.BackColor = SharedState.BackColor
         End If
     End Sub
-    Private Sub PickSecondaryColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles shapeChangeButton.Click
+    Private Sub PickShapeColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles shapeChangeButton.Click
         colorDialog.Color = SharedState.NormalLineColor
         colorDialog.FullOpen = True
         If colorDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
@@ -473,7 +473,7 @@ Partial Public Class DrawingForm
         End If
     End Sub
 
-    Private Sub PickThirdColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles centerLineChangeButton.Click
+    Private Sub PickCenterLineColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles centerLineChangeButton.Click
         colorDialog.Color = SharedState.CenterLineColor
         colorDialog.FullOpen = True
         If colorDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
@@ -481,7 +481,7 @@ Partial Public Class DrawingForm
             settingsPicture.Refresh()
         End If
     End Sub
-    Private Sub PickFourthColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles drawPointChangeButton.Click
+    Private Sub PickPointColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles drawPointChangeButton.Click
         colorDialog.Color = SharedState.ArcColor
         colorDialog.FullOpen = True
         If colorDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then

@@ -19,42 +19,42 @@ Partial Public Class DrawingForm
         SharedState.CurrentPen = New Pen(SharedState.NormalLineColor, 1) : SharedState.EntityKind = "直線"
         ' EndY = StartY * -1 gives (OriginY + offsetY) * scale only while OriginY is 0, and the
         ' same holds for EndX below.
-        SharedState.StartX = (SharedState.OriginX - offsetX) * SharedState.ReservedDoubleH : SharedState.EndX = SharedState.StartX
-        SharedState.StartY = (SharedState.OriginY - offsetY) * SharedState.ReservedDoubleH : SharedState.EndY = SharedState.StartY * -1
+        SharedState.StartX = (SharedState.OriginX - offsetX) * SharedState.DrawingScale : SharedState.EndX = SharedState.StartX
+        SharedState.StartY = (SharedState.OriginY - offsetY) * SharedState.DrawingScale : SharedState.EndY = SharedState.StartY * -1
         ApplyHeadMirror()
 
         ' The inner face stops innerRadius short of the top and outerRadius short of the inner
         ' corner, so the arcs below close both gaps.
-        SharedState.StartX = (SharedState.OriginX - offsetX + legLength) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - offsetX + legLength) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
-        SharedState.StartY = (SharedState.OriginY - offsetY + innerRadius) * SharedState.ReservedDoubleH
-        SharedState.EndY = (SharedState.OriginY + offsetY - legLength - outerRadius) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY - offsetY + innerRadius) * SharedState.DrawingScale
+        SharedState.EndY = (SharedState.OriginY + offsetY - legLength - outerRadius) * SharedState.DrawingScale
         ApplyHeadMirror()
 
-        SharedState.StartX = (SharedState.OriginX - offsetX) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - offsetX) * SharedState.DrawingScale
         ' The top edge stops at legLength - innerRadius, so the arc centred at (-offsetX +
         ' legLength, -offsetY) closes it.
-        SharedState.EndX = (SharedState.OriginX - offsetX + (legLength - innerRadius)) * SharedState.ReservedDoubleH
-        SharedState.StartY = (SharedState.OriginY - offsetY) * SharedState.ReservedDoubleH
+        SharedState.EndX = (SharedState.OriginX - offsetX + (legLength - innerRadius)) * SharedState.DrawingScale
+        SharedState.StartY = (SharedState.OriginY - offsetY) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
 
-        SharedState.StartX = (SharedState.OriginX - offsetX + legLength + outerRadius) * SharedState.ReservedDoubleH
-        SharedState.EndX = (SharedState.OriginX + offsetX - innerRadius) * SharedState.ReservedDoubleH
-        SharedState.StartY = (SharedState.OriginY + offsetY - legLength) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - offsetX + legLength + outerRadius) * SharedState.DrawingScale
+        SharedState.EndX = (SharedState.OriginX + offsetX - innerRadius) * SharedState.DrawingScale
+        SharedState.StartY = (SharedState.OriginY + offsetY - legLength) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
 
-        SharedState.StartX = (SharedState.OriginX - offsetX) * SharedState.ReservedDoubleH : SharedState.EndX = SharedState.StartX * -1
-        SharedState.StartY = (SharedState.OriginY + offsetY) * SharedState.ReservedDoubleH : SharedState.EndY = SharedState.StartY
+        SharedState.StartX = (SharedState.OriginX - offsetX) * SharedState.DrawingScale : SharedState.EndX = SharedState.StartX * -1
+        SharedState.StartY = (SharedState.OriginY + offsetY) * SharedState.DrawingScale : SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
 
-        SharedState.StartX = (SharedState.OriginX + offsetX) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX + offsetX) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
-        SharedState.StartY = (SharedState.OriginY + offsetY) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY + offsetY) * SharedState.DrawingScale
         ' The right end of the bottom leg rises legLength - innerRadius, so the first arc closes
         ' it.
-        SharedState.EndY = (SharedState.OriginY + offsetY - (legLength - innerRadius)) * SharedState.ReservedDoubleH
+        SharedState.EndY = (SharedState.OriginY + offsetY - (legLength - innerRadius)) * SharedState.DrawingScale
         ApplyHeadMirror()
 
 
@@ -62,25 +62,25 @@ Partial Public Class DrawingForm
         ' values from the lines above.
         SharedState.EntityKind = "円弧"
 
-        SharedState.ArcCenterX = (SharedState.OriginX + offsetX) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY + offsetY - legLength) * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = innerRadius * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX + offsetX) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY + offsetY - legLength) * SharedState.DrawingScale
+        SharedState.ArcRadius = innerRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 270
         SharedState.ArcEndAngle = 90
         AlignPartWithOffset()
 
-        SharedState.ArcCenterX = (SharedState.OriginX - offsetX + legLength) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY - offsetY) * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = innerRadius * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX - offsetX + legLength) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY - offsetY) * SharedState.DrawingScale
+        SharedState.ArcRadius = innerRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 270
         SharedState.ArcEndAngle = 90
         AlignPartWithOffset()
 
         ' This is the inside bend between the inner vertical and inner horizontal faces, both of
         ' which stop outerRadius short of this centre.
-        SharedState.ArcCenterX = (SharedState.OriginX - offsetX + legLength) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY + offsetY - legLength) * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = outerRadius * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX - offsetX + legLength) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY + offsetY - legLength) * SharedState.DrawingScale
+        SharedState.ArcRadius = outerRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 90
         SharedState.ArcEndAngle = 90
         AlignPartWithOffset()
@@ -98,58 +98,58 @@ Partial Public Class DrawingForm
                    ByVal outerRadius As Object)
 
         SharedState.CurrentPen = New Pen(SharedState.NormalLineColor, 1) : SharedState.EntityKind = "直線"
-        SharedState.StartX = (SharedState.OriginX + offsetX) * SharedState.ReservedDoubleH : SharedState.EndX = SharedState.StartX
-        SharedState.StartY = (SharedState.OriginY - offsetY) * SharedState.ReservedDoubleH : SharedState.EndY = SharedState.StartY * -1
+        SharedState.StartX = (SharedState.OriginX + offsetX) * SharedState.DrawingScale : SharedState.EndX = SharedState.StartX
+        SharedState.StartY = (SharedState.OriginY - offsetY) * SharedState.DrawingScale : SharedState.EndY = SharedState.StartY * -1
         ApplyHeadMirror()
 
-        SharedState.StartX = (SharedState.OriginX + offsetX - legLength) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX + offsetX - legLength) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
-        SharedState.StartY = (SharedState.OriginY - offsetY + innerRadius) * SharedState.ReservedDoubleH
-        SharedState.EndY = (SharedState.OriginY + offsetY - legLength - outerRadius) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY - offsetY + innerRadius) * SharedState.DrawingScale
+        SharedState.EndY = (SharedState.OriginY + offsetY - legLength - outerRadius) * SharedState.DrawingScale
         ApplyHeadMirror()
 
-        SharedState.StartX = (SharedState.OriginX + offsetX) * SharedState.ReservedDoubleH
-        SharedState.EndX = (SharedState.OriginX + offsetX - (legLength - innerRadius)) * SharedState.ReservedDoubleH
-        SharedState.StartY = (SharedState.OriginY - offsetY) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX + offsetX) * SharedState.DrawingScale
+        SharedState.EndX = (SharedState.OriginX + offsetX - (legLength - innerRadius)) * SharedState.DrawingScale
+        SharedState.StartY = (SharedState.OriginY - offsetY) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
 
-        SharedState.StartX = (SharedState.OriginX + offsetX - legLength - outerRadius) * SharedState.ReservedDoubleH
-        SharedState.EndX = (SharedState.OriginX - offsetX + innerRadius) * SharedState.ReservedDoubleH
-        SharedState.StartY = (SharedState.OriginY + offsetY - legLength) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX + offsetX - legLength - outerRadius) * SharedState.DrawingScale
+        SharedState.EndX = (SharedState.OriginX - offsetX + innerRadius) * SharedState.DrawingScale
+        SharedState.StartY = (SharedState.OriginY + offsetY - legLength) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
 
-        SharedState.StartX = (SharedState.OriginX - offsetX) * SharedState.ReservedDoubleH : SharedState.EndX = SharedState.StartX * -1
-        SharedState.StartY = (SharedState.OriginY + offsetY) * SharedState.ReservedDoubleH : SharedState.EndY = SharedState.StartY
+        SharedState.StartX = (SharedState.OriginX - offsetX) * SharedState.DrawingScale : SharedState.EndX = SharedState.StartX * -1
+        SharedState.StartY = (SharedState.OriginY + offsetY) * SharedState.DrawingScale : SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
 
-        SharedState.StartX = (SharedState.OriginX - offsetX) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - offsetX) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
-        SharedState.StartY = (SharedState.OriginY + offsetY) * SharedState.ReservedDoubleH
-        SharedState.EndY = (SharedState.OriginY + offsetY - (legLength - innerRadius)) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY + offsetY) * SharedState.DrawingScale
+        SharedState.EndY = (SharedState.OriginY + offsetY - (legLength - innerRadius)) * SharedState.DrawingScale
         ApplyHeadMirror()
 
 
         SharedState.EntityKind = "円弧"
 
-        SharedState.ArcCenterX = (SharedState.OriginX - offsetX) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY + offsetY - legLength) * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = innerRadius * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX - offsetX) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY + offsetY - legLength) * SharedState.DrawingScale
+        SharedState.ArcRadius = innerRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 180
         SharedState.ArcEndAngle = 90
         AlignPartWithOffset()
 
-        SharedState.ArcCenterX = (SharedState.OriginX + offsetX - legLength) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY - offsetY) * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = innerRadius * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX + offsetX - legLength) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY - offsetY) * SharedState.DrawingScale
+        SharedState.ArcRadius = innerRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 180
         SharedState.ArcEndAngle = 90
         AlignPartWithOffset()
 
-        SharedState.ArcCenterX = (SharedState.OriginX + offsetX - legLength) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY + offsetY - legLength) * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = outerRadius * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX + offsetX - legLength) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY + offsetY - legLength) * SharedState.DrawingScale
+        SharedState.ArcRadius = outerRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 0
         SharedState.ArcEndAngle = 90
         AlignPartWithOffset()
@@ -161,7 +161,7 @@ Partial Public Class DrawingForm
     ''' tapered flange halves, plus both centre lines. Sizes come from HeaderText and the current
     ''' Entries item.
     ''' </summary>
-    Private Sub DrawCenterlineSection()
+    Private Sub DrawISection()
 
         '--------------------------------------------
         '　計算用　変数
@@ -188,12 +188,12 @@ Partial Public Class DrawingForm
 
         Select Case SharedState.DrawMode
             Case "jww図面"
-                SharedState.ReservedDoubleH = 1
+                SharedState.DrawingScale = 1
             Case "VB2010"
                 ' Rounds the scale to two decimals, and height must be above zero. Example: a box
                 ' height of 400 gives viewHeight 300, and height 350 gives 0.857… → Int(85.71 +
                 ' 0.5) / 100 = 0.86.
-                SharedState.ReservedDoubleH = Int(viewHeight / height * 100 + 1 / 2) / 100
+                SharedState.DrawingScale = Int(viewHeight / height * 100 + 1 / 2) / 100
             Case Else
                 ' Only these two DrawMode values are handled, and any other value stops execution
                 ' here.
@@ -236,12 +236,12 @@ Partial Public Class DrawingForm
         e1 = (flangeOverhang - d1) * Math.Tan(SharedState.LineWidth * (Math.PI / 180))
         f1 = (flangeOverhang - b1) * Math.Tan(SharedState.LineWidth * (Math.PI / 180))
 
-        ' ReservedDoubleH and Spacing must both be set before BuildPointTable, which takes them as
+        ' DrawingScale and Spacing must both be set before BuildPointTable, which takes them as
         ' arguments.
         SharedState.Spacing = 15
 
         '--------------------------------------------
-        Call BuildPointTable(SharedState.ReservedDoubleH, halfHeight, halfWidth, SharedState.Spacing)
+        Call BuildPointTable(SharedState.DrawingScale, halfHeight, halfWidth, SharedState.Spacing)
         '--------------------------------------------
 
         '　原点
@@ -270,7 +270,7 @@ Partial Public Class DrawingForm
         SharedState.StartX = SharedState.OriginX
         SharedState.EndX = SharedState.StartX
         ' Example: halfHeight 100, margin 5 and scale 1.5 give a line from -157.5 to 157.5.
-        SharedState.StartY = (SharedState.OriginY - halfHeight - margin) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY - halfHeight - margin) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY * -1
         ApplyHeadMirror()
 
@@ -280,7 +280,7 @@ Partial Public Class DrawingForm
         '２本目
         '********************************
 
-        SharedState.StartX = (SharedState.OriginX - halfWidth - margin) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - halfWidth - margin) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX * -1
         SharedState.StartY = SharedState.OriginY
         SharedState.EndY = SharedState.StartY
@@ -294,92 +294,92 @@ Partial Public Class DrawingForm
         SharedState.EntityKind = "直線"
 
         '左１
-        SharedState.StartX = (SharedState.OriginX - halfWeb) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - halfWeb) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
         ' Each web face runs between the fillet tangent points, flangeThickness + e1 + c1 in from
         ' each outer face.
-        SharedState.StartY = (SharedState.OriginY - halfHeight + flangeThickness + e1 + c1) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY - halfHeight + flangeThickness + e1 + c1) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY * -1
         ApplyHeadMirror()
 
         '左２
-        SharedState.StartX = (SharedState.OriginX + halfWeb) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX + halfWeb) * SharedState.DrawingScale
         ' StartY and EndY are not reset here, so the other web face reuses the span of the line
         ' above.
         SharedState.EndX = SharedState.StartX
         ApplyHeadMirror()
 
         '上
-        SharedState.StartX = (SharedState.OriginX - halfWidth) * SharedState.ReservedDoubleH
-        SharedState.EndX = (SharedState.OriginX + halfWidth) * SharedState.ReservedDoubleH
-        SharedState.StartY = (SharedState.OriginY - halfHeight) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - halfWidth) * SharedState.DrawingScale
+        SharedState.EndX = (SharedState.OriginX + halfWidth) * SharedState.DrawingScale
+        SharedState.StartY = (SharedState.OriginY - halfHeight) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
 
 
         '左上－縦
-        SharedState.StartX = (SharedState.OriginX - halfWidth) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - halfWidth) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
-        SharedState.StartY = (SharedState.OriginY - halfHeight) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY - halfHeight) * SharedState.DrawingScale
         ' The toe edge stops a1 above the thin end of the taper, where the toe arc begins.
-        SharedState.EndY = (SharedState.OriginY - halfHeight + flangeThickness - f1 - a1) * SharedState.ReservedDoubleH
+        SharedState.EndY = (SharedState.OriginY - halfHeight + flangeThickness - f1 - a1) * SharedState.DrawingScale
         ApplyHeadMirror()
 
         '左上－横
-        SharedState.StartX = (SharedState.OriginX + halfWidth) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX + halfWidth) * SharedState.DrawingScale
         ' This reuses the Y values above for the right toe.
         SharedState.EndX = SharedState.StartX
         ApplyHeadMirror()
 
         '上の傾き－縦
-        SharedState.StartX = (SharedState.OriginX - halfWidth + b1) * SharedState.ReservedDoubleH
-        SharedState.EndX = (SharedState.OriginX - halfWeb - d1) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - halfWidth + b1) * SharedState.DrawingScale
+        SharedState.EndX = (SharedState.OriginX - halfWeb - d1) * SharedState.DrawingScale
         ' Each taper line runs from the toe-arc tangent (thin end, -f1) to the fillet tangent
         ' (thick end, +e1).
-        SharedState.StartY = (SharedState.OriginY - halfHeight + flangeThickness - f1) * SharedState.ReservedDoubleH
-        SharedState.EndY = (SharedState.OriginY - halfHeight + flangeThickness + e1) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY - halfHeight + flangeThickness - f1) * SharedState.DrawingScale
+        SharedState.EndY = (SharedState.OriginY - halfHeight + flangeThickness + e1) * SharedState.DrawingScale
         ApplyHeadMirror()
 
         '上の傾き－横
-        SharedState.StartX = (SharedState.OriginX + halfWidth - b1) * SharedState.ReservedDoubleH
-        SharedState.EndX = (SharedState.OriginX + halfWeb + d1) * SharedState.ReservedDoubleH
-        SharedState.StartY = (SharedState.OriginY - halfHeight + flangeThickness - f1) * SharedState.ReservedDoubleH
-        SharedState.EndY = (SharedState.OriginY - halfHeight + flangeThickness + e1) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX + halfWidth - b1) * SharedState.DrawingScale
+        SharedState.EndX = (SharedState.OriginX + halfWeb + d1) * SharedState.DrawingScale
+        SharedState.StartY = (SharedState.OriginY - halfHeight + flangeThickness - f1) * SharedState.DrawingScale
+        SharedState.EndY = (SharedState.OriginY - halfHeight + flangeThickness + e1) * SharedState.DrawingScale
         ApplyHeadMirror()
 
         '下
-        SharedState.StartX = (SharedState.OriginX - halfWidth) * SharedState.ReservedDoubleH
-        SharedState.EndX = (SharedState.OriginX + halfWidth) * SharedState.ReservedDoubleH
-        SharedState.StartY = (SharedState.OriginY + halfHeight) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - halfWidth) * SharedState.DrawingScale
+        SharedState.EndX = (SharedState.OriginX + halfWidth) * SharedState.DrawingScale
+        SharedState.StartY = (SharedState.OriginY + halfHeight) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
 
         '左下－縦
-        SharedState.StartX = (SharedState.OriginX - halfWidth) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - halfWidth) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
-        SharedState.StartY = (SharedState.OriginY + halfHeight) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY + halfHeight) * SharedState.DrawingScale
         ' The lower flange is the upper one mirrored about the horizontal centre line: halfHeight,
         ' flangeThickness, e1, f1 and a1 all change sign.
-        SharedState.EndY = (SharedState.OriginY + halfHeight - flangeThickness + f1 + a1) * SharedState.ReservedDoubleH
+        SharedState.EndY = (SharedState.OriginY + halfHeight - flangeThickness + f1 + a1) * SharedState.DrawingScale
         ApplyHeadMirror()
 
         '左下－横
-        SharedState.StartX = (SharedState.OriginX + halfWidth) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX + halfWidth) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
         ApplyHeadMirror()
 
         '下の傾き－縦
-        SharedState.StartX = (SharedState.OriginX - halfWidth + b1) * SharedState.ReservedDoubleH
-        SharedState.EndX = (SharedState.OriginX - halfWeb - d1) * SharedState.ReservedDoubleH
-        SharedState.StartY = (SharedState.OriginY + halfHeight - flangeThickness + f1) * SharedState.ReservedDoubleH
-        SharedState.EndY = (SharedState.OriginY + halfHeight - flangeThickness - e1) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - halfWidth + b1) * SharedState.DrawingScale
+        SharedState.EndX = (SharedState.OriginX - halfWeb - d1) * SharedState.DrawingScale
+        SharedState.StartY = (SharedState.OriginY + halfHeight - flangeThickness + f1) * SharedState.DrawingScale
+        SharedState.EndY = (SharedState.OriginY + halfHeight - flangeThickness - e1) * SharedState.DrawingScale
         ApplyHeadMirror()
 
         '下の傾き－横
-        SharedState.StartX = (SharedState.OriginX + halfWidth - b1) * SharedState.ReservedDoubleH
-        SharedState.EndX = (SharedState.OriginX + halfWeb + d1) * SharedState.ReservedDoubleH
-        SharedState.StartY = (SharedState.OriginY + halfHeight - flangeThickness + f1) * SharedState.ReservedDoubleH
-        SharedState.EndY = (SharedState.OriginY + halfHeight - flangeThickness - e1) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX + halfWidth - b1) * SharedState.DrawingScale
+        SharedState.EndX = (SharedState.OriginX + halfWeb + d1) * SharedState.DrawingScale
+        SharedState.StartY = (SharedState.OriginY + halfHeight - flangeThickness + f1) * SharedState.DrawingScale
+        SharedState.EndY = (SharedState.OriginY + halfHeight - flangeThickness - e1) * SharedState.DrawingScale
         ApplyHeadMirror()
 
 
@@ -387,26 +387,26 @@ Partial Public Class DrawingForm
         SharedState.EntityKind = "円弧"
 
         '左上
-        SharedState.ArcCenterX = (SharedState.OriginX - halfWeb) * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX - halfWeb) * SharedState.DrawingScale
         ' Fillet centres sit filletRadius above the end of the web line.
-        SharedState.ArcCenterY = (SharedState.OriginY - halfHeight + flangeThickness + e1 + c1 - filletRadius) * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = filletRadius * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcCenterY = (SharedState.OriginY - halfHeight + flangeThickness + e1 + c1 - filletRadius) * SharedState.DrawingScale
+        SharedState.ArcRadius = filletRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 270 + SharedState.LineWidth
         SharedState.ArcEndAngle = 82
         AlignPartWithQuadrants()
 
         '右上
-        SharedState.ArcCenterX = (SharedState.OriginX + halfWeb) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY - halfHeight + flangeThickness + e1 + c1 - filletRadius) * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = filletRadius * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX + halfWeb) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY - halfHeight + flangeThickness + e1 + c1 - filletRadius) * SharedState.DrawingScale
+        SharedState.ArcRadius = filletRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 180
         SharedState.ArcEndAngle = 90 - SharedState.LineWidth
         AlignPartWithQuadrants()
 
         '左上の傾き
-        SharedState.ArcCenterX = (SharedState.OriginX - halfWidth) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY - halfHeight + flangeThickness - f1 - a1 + edgeRadius) * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = edgeRadius * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX - halfWidth) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY - halfHeight + flangeThickness - f1 - a1 + edgeRadius) * SharedState.DrawingScale
+        SharedState.ArcRadius = edgeRadius * 2 * SharedState.DrawingScale
         ' The start angle plus ArcEndAngle lands on a quadrant boundary (98 + 82 = 180), so the
         ' taper is taken off one side of the quarter.
         SharedState.ArcStartAngle = 90 + SharedState.LineWidth
@@ -416,9 +416,9 @@ Partial Public Class DrawingForm
         AlignPartWithQuadrants()
 
         '右上の傾き
-        SharedState.ArcCenterX = (SharedState.OriginX + halfWidth) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY - halfHeight + flangeThickness - f1 - a1 + edgeRadius) * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = edgeRadius * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX + halfWidth) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY - halfHeight + flangeThickness - f1 - a1 + edgeRadius) * SharedState.DrawingScale
+        SharedState.ArcRadius = edgeRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 0
         SharedState.ArcEndAngle = 90 - SharedState.LineWidth
         AlignPartWithQuadrants()
@@ -427,33 +427,33 @@ Partial Public Class DrawingForm
         SharedState.EntityKind = "円弧"
 
         '左下
-        SharedState.ArcCenterX = (SharedState.OriginX - halfWeb) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY + halfHeight - flangeThickness - e1 - c1 + filletRadius) * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = filletRadius * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX - halfWeb) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY + halfHeight - flangeThickness - e1 - c1 + filletRadius) * SharedState.DrawingScale
+        SharedState.ArcRadius = filletRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 0
         SharedState.ArcEndAngle = 90 - SharedState.LineWidth
         AlignPartWithQuadrants()
 
         '右下
-        SharedState.ArcCenterX = (SharedState.OriginX + halfWeb) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY + halfHeight - flangeThickness - e1 - c1 + filletRadius) * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = filletRadius * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX + halfWeb) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY + halfHeight - flangeThickness - e1 - c1 + filletRadius) * SharedState.DrawingScale
+        SharedState.ArcRadius = filletRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 90 + SharedState.LineWidth
         SharedState.ArcEndAngle = 82
         AlignPartWithQuadrants()
 
         '左下の傾き
-        SharedState.ArcCenterX = (SharedState.OriginX - halfWidth) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY + halfHeight - flangeThickness + f1 + a1 - edgeRadius) * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = edgeRadius * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX - halfWidth) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY + halfHeight - flangeThickness + f1 + a1 - edgeRadius) * SharedState.DrawingScale
+        SharedState.ArcRadius = edgeRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 180
         SharedState.ArcEndAngle = 90 - SharedState.LineWidth
         AlignPartWithQuadrants()
 
         '右下の傾き
-        SharedState.ArcCenterX = (SharedState.OriginX + halfWidth) * SharedState.ReservedDoubleH
-        SharedState.ArcCenterY = (SharedState.OriginY + halfHeight - flangeThickness + f1 + a1 - edgeRadius) * SharedState.ReservedDoubleH
-        SharedState.ArcRadius = edgeRadius * 2 * SharedState.ReservedDoubleH
+        SharedState.ArcCenterX = (SharedState.OriginX + halfWidth) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY + halfHeight - flangeThickness + f1 + a1 - edgeRadius) * SharedState.DrawingScale
+        SharedState.ArcRadius = edgeRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 270 + SharedState.LineWidth
         SharedState.ArcEndAngle = 82
         AlignPartWithQuadrants()
@@ -465,7 +465,7 @@ Partial Public Class DrawingForm
     ''' 5-degree taper, and both centre lines. Only the straight lines are drawn here, and the arcs
     ''' come from one of two helpers.
     ''' </summary>
-    Private Sub DrawOffsetSection()
+    Private Sub DrawChannel()
 
         '--------------------------------------------
         '　計算用　変数
@@ -489,9 +489,9 @@ Partial Public Class DrawingForm
 
         Select Case SharedState.DrawMode
             Case "jww図面"
-                SharedState.ReservedDoubleH = 1
+                SharedState.DrawingScale = 1
             Case "VB2010"
-                SharedState.ReservedDoubleH = Int(viewHeight / height * 100 + 1 / 2) / 100
+                SharedState.DrawingScale = Int(viewHeight / height * 100 + 1 / 2) / 100
             Case Else
                 Stop
         End Select
@@ -523,7 +523,7 @@ Partial Public Class DrawingForm
         SharedState.Spacing = 15
 
         '--------------------------------------------
-        Call BuildPointTable(SharedState.ReservedDoubleH, halfHeight, halfWidth, SharedState.Spacing)
+        Call BuildPointTable(SharedState.DrawingScale, halfHeight, halfWidth, SharedState.Spacing)
         '--------------------------------------------
 
         '　原点
@@ -548,8 +548,8 @@ Partial Public Class DrawingForm
         '左
         SharedState.StartX = SharedState.OriginX
         SharedState.EndX = SharedState.StartX
-        SharedState.StartY = (SharedState.OriginY - halfHeight - margin) * SharedState.ReservedDoubleH
-        ' EndY = StartY * -1 relies on OriginY being 0, as in DrawCenterlineSection.
+        SharedState.StartY = (SharedState.OriginY - halfHeight - margin) * SharedState.DrawingScale
+        ' EndY = StartY * -1 relies on OriginY being 0, as in DrawISection.
         SharedState.EndY = SharedState.StartY * -1
         ApplyHeadMirror()
 
@@ -559,7 +559,7 @@ Partial Public Class DrawingForm
         '２本目
         '********************************
 
-        SharedState.StartX = (SharedState.OriginX - halfWidth - margin) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - halfWidth - margin) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX * -1
         SharedState.StartY = SharedState.OriginY
         SharedState.EndY = SharedState.StartY
@@ -572,68 +572,68 @@ Partial Public Class DrawingForm
         SharedState.EntityKind = "直線"
 
         '左１
-        SharedState.StartX = (SharedState.OriginX - halfWidth) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - halfWidth) * SharedState.DrawingScale
         ' The web back runs the full height, because it has no fillet or taper.
         SharedState.EndX = SharedState.StartX
-        SharedState.StartY = (SharedState.OriginY - halfHeight) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY - halfHeight) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY * -1
         ApplyHeadMirror()
 
         '左２
-        SharedState.StartX = (SharedState.OriginX - halfWidth + webThickness) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - halfWidth + webThickness) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
         ' The inner web face stops flangeThickness + e1 + c1 in from each outer face, where the
         ' fillets meet it.
-        SharedState.StartY = (SharedState.OriginY - halfHeight + flangeThickness + e1 + c1) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY - halfHeight + flangeThickness + e1 + c1) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY * -1
         ApplyHeadMirror()
 
         '上
-        SharedState.StartX = (SharedState.OriginX - halfWidth) * SharedState.ReservedDoubleH
-        SharedState.EndX = (SharedState.OriginX + halfWidth) * SharedState.ReservedDoubleH
-        SharedState.StartY = (SharedState.OriginY - halfHeight) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - halfWidth) * SharedState.DrawingScale
+        SharedState.EndX = (SharedState.OriginX + halfWidth) * SharedState.DrawingScale
+        SharedState.StartY = (SharedState.OriginY - halfHeight) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
 
         '左上－横
-        SharedState.StartX = (SharedState.OriginX + halfWidth) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX + halfWidth) * SharedState.DrawingScale
         ' This is the toe edge at +halfWidth, stopping a1 above the thin end of the taper.
         SharedState.EndX = SharedState.StartX
-        SharedState.StartY = (SharedState.OriginY - halfHeight) * SharedState.ReservedDoubleH
-        SharedState.EndY = (SharedState.OriginY - halfHeight + flangeThickness - f1 - a1) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY - halfHeight) * SharedState.DrawingScale
+        SharedState.EndY = (SharedState.OriginY - halfHeight + flangeThickness - f1 - a1) * SharedState.DrawingScale
         ApplyHeadMirror()
 
         '上の傾き
-        SharedState.StartX = (SharedState.OriginX - halfWidth + webThickness + d1) * SharedState.ReservedDoubleH
-        SharedState.EndX = (SharedState.OriginX + halfWidth - b1) * SharedState.ReservedDoubleH
-        SharedState.StartY = (SharedState.OriginY - halfHeight + flangeThickness + e1) * SharedState.ReservedDoubleH
-        SharedState.EndY = (SharedState.OriginY - halfHeight + flangeThickness - f1) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - halfWidth + webThickness + d1) * SharedState.DrawingScale
+        SharedState.EndX = (SharedState.OriginX + halfWidth - b1) * SharedState.DrawingScale
+        SharedState.StartY = (SharedState.OriginY - halfHeight + flangeThickness + e1) * SharedState.DrawingScale
+        SharedState.EndY = (SharedState.OriginY - halfHeight + flangeThickness - f1) * SharedState.DrawingScale
         ApplyHeadMirror()
 
         '下
-        SharedState.StartX = (SharedState.OriginX - halfWidth) * SharedState.ReservedDoubleH
-        SharedState.EndX = (SharedState.OriginX + halfWidth) * SharedState.ReservedDoubleH
-        SharedState.StartY = (SharedState.OriginY + halfHeight) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - halfWidth) * SharedState.DrawingScale
+        SharedState.EndX = (SharedState.OriginX + halfWidth) * SharedState.DrawingScale
+        SharedState.StartY = (SharedState.OriginY + halfHeight) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
 
         '左下－横
-        SharedState.StartX = (SharedState.OriginX + halfWidth) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX + halfWidth) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
-        SharedState.StartY = (SharedState.OriginY + halfHeight) * SharedState.ReservedDoubleH
-        SharedState.EndY = (SharedState.OriginY + halfHeight - flangeThickness + f1 + a1) * SharedState.ReservedDoubleH
+        SharedState.StartY = (SharedState.OriginY + halfHeight) * SharedState.DrawingScale
+        SharedState.EndY = (SharedState.OriginY + halfHeight - flangeThickness + f1 + a1) * SharedState.DrawingScale
         ApplyHeadMirror()
 
         '下の傾き
-        SharedState.StartX = (SharedState.OriginX - halfWidth + webThickness + d1) * SharedState.ReservedDoubleH
-        SharedState.EndX = (SharedState.OriginX + halfWidth - b1) * SharedState.ReservedDoubleH
-        SharedState.StartY = (SharedState.OriginY + halfHeight - flangeThickness - e1) * SharedState.ReservedDoubleH
-        SharedState.EndY = (SharedState.OriginY + halfHeight - flangeThickness + f1) * SharedState.ReservedDoubleH
+        SharedState.StartX = (SharedState.OriginX - halfWidth + webThickness + d1) * SharedState.DrawingScale
+        SharedState.EndX = (SharedState.OriginX + halfWidth - b1) * SharedState.DrawingScale
+        SharedState.StartY = (SharedState.OriginY + halfHeight - flangeThickness - e1) * SharedState.DrawingScale
+        SharedState.EndY = (SharedState.OriginY + halfHeight - flangeThickness + f1) * SharedState.DrawingScale
         ApplyHeadMirror()
 
         ' Both branches share the straight lines above and differ only in the arcs. Any other
-        ' ReservedTextJ value draws no arcs and leaves the corners open.
-        Select Case SharedState.ReservedTextJ
+        ' LeftRightMode value draws no arcs and leaves the corners open.
+        Select Case SharedState.LeftRightMode
             Case "通常"
                 ' Both helpers take the same arguments in the same order, so a change to one
                 ' signature needs the other changed too.

@@ -29,7 +29,7 @@ Partial Public Class DrawingForm
         SharedState.OutputFolder = SharedState.DataFolder & "\諸設定"
         SharedState.TemplateFolder = SharedState.DataFolder & "\Mstdr"
 
-        SharedState.SheetCode = "2013年0117版"
+        SharedState.VersionText = "2013年0117版"
         ' The folders must be set before these loads. categoryList must be filled here before
         ' SelectStoredIndexes picks an index in it.
         Call LoadCategories()
@@ -57,11 +57,11 @@ Partial Public Class DrawingForm
         intColor = System.Drawing.ColorTranslator.ToWin32(Color.Blue)  '青色
         orderCountLabel.Text = ""
         SharedState.StartupStatus = "起動完了"        '起動完了
-        SharedState.DefaultCaption = "上動作中"        '上動作中
-        SharedState.DefaultLabel = "上動作中"        '上動作中
+        SharedState.LeftRightState = "上動作中"        '上動作中
+        SharedState.UpDownState = "上動作中"        '上動作中
 
-        SharedState.ReservedTextJ = "通常"
-        SharedState.ReservedTextI = "通常"
+        SharedState.LeftRightMode = "通常"
+        SharedState.UpDownMode = "通常"
         Call ShowCopyright()
         Me.FormBorderStyle = FormBorderStyle.FixedDialog
     End Sub
@@ -208,30 +208,30 @@ Partial Public Class DrawingForm
 
     Private Sub DispatchByCode()
         Dim m As String
-        m = SharedState.FileName
+        m = SharedState.HeadMark
         ' Exact, case-sensitive match. The half-width ﾛ codes must match as written. Any other
         ' code draws nothing.
         Select Case m
             Case "C"
-                Call DrawCrossFitting()
+                Call DrawLipChannel()
             Case "K["
-                Call DrawElbowFitting()
+                Call DrawLightChannel()
             Case "H", "SH", "HB", "BH"
-                Call DrawTeeFitting()
+                Call DrawHSection()
             Case "ﾛ", "ﾛ_JFE", "ﾛ_J_BCR", "ﾛ_J_BCP"
-                Call DrawFlangeJoint()
+                Call DrawSquareTube()
             Case "FB"
-                Call DrawPlateFitting()
+                Call DrawFlatBar()
             Case "SGP", "STK"
-                Call DrawCircleFitting()
+                Call DrawPipe()
             Case "RB"
-                Call DrawSingleCircleFitting()
+                Call DrawRoundBar()
             Case "L"
-                Call DrawOutline()
+                Call DrawAngle()
             Case "I"
-                Call DrawCenterlineSection()
+                Call DrawISection()
             Case "["
-                Call DrawOffsetSection()
+                Call DrawChannel()
 
         End Select
 

@@ -12,15 +12,15 @@ Module SharedState
     Public InstallFolder As String
     Public LastMessage As String
     Public DrawMode As String = ""
-    Public FileName As String = ""
+    Public HeadMark As String = ""
     Public Scale As Single = 0.0
     Public StartupStatus As String = "起動途中"
     Public OriginX As Integer
     Public OriginY As Integer
     Public PaintFlag As Integer
     Public StatusText As String = ""
-    Public DefaultCaption As String
-    Public DefaultLabel As String
+    Public LeftRightState As String
+    Public UpDownState As String
     Public InvertMode As String
     Public ReturnMode As String
     Public LastAction As String
@@ -50,7 +50,7 @@ Module SharedState
     ''' </summary>
     Public BoundsList(8) As ScreenBounds
     Public Spacing As Single
-    Public GroupCount As Integer
+    Public PointIndex As Integer
     Public OffsetX As Single
     Public OffsetY As Single
     Public EntryCount As Integer
@@ -71,29 +71,29 @@ Module SharedState
     Public TargetIndex As Integer
     Public RowCount As Integer
     Public ColumnCount As Integer
-    Public Names() As String
-    Public StatusCode As Short
+    Public TempLines() As String
+    Public TempLineCount As Short
     Public ReservedHandle As Object
     Public FileNumber As Object
     Public CenterX As Double
     Public CenterY As Double
     Public ReservedValue As Object
-    Public ProjectName As String
-    Public ProjectCode As String
-    Public ProjectNote As String
+    Public ChosenLineColor As String
+    Public CenterLinePresence As String
+    Public ChosenLineType As String
     Public ProjectOwner As String
-    Public ProjectTitle As String
+    Public LineAttributeSource As String
     Public ReservedObject As Object
     Public SheetName As String
-    Public SheetCode As String
+    Public VersionText As String
     Public SheetNote As String
     Public SheetTitle As String
     Public LineLabel As String
     Public LineLabels() As String
-    Public PrimaryLayer As String
+    Public CenterLineType As String
     Public TitleText As String = ""
-    Public NoteText As String = ""
-    Public CenterLayer As String = ""
+    Public JwwLineColor As String = ""
+    Public ShapeLineType As String = ""
     Public ColorCode As String = ""
     Public Canvas As System.Drawing.Graphics
     Public CurrentPen As System.Drawing.Pen
@@ -118,9 +118,9 @@ Module SharedState
     Public ReservedDoubleE As Double
     Public ReservedDoubleF As Double
     Public ReservedDoubleG As Double
-    Public ReservedDoubleH As Double
-    Public ReservedTextI As String
-    Public ReservedTextJ As String
+    Public DrawingScale As Double
+    Public UpDownMode As String
+    Public LeftRightMode As String
     Public BackColor As Color
     Public CenterLineColor As Color
     Public NormalLineColor As Color
@@ -183,35 +183,35 @@ Module ExportWriter
                         Select Case LineLabel
                             Case "中心線の1本目"
                                 If DrawSetting = "作図する" Then
-                                    ' The first centre line writes its layer and colour before its
+                                    ' The first centre line writes its line type and colour before its
                                     ' coordinates.
-                                    PrintLine(FileNumber, "lt" + PrimaryLayer)
+                                    PrintLine(FileNumber, "lt" + CenterLineType)
                                     PrintLine(FileNumber, "lc" + ColorCode)
                                     PrintLine(FileNumber, lineText)
                                     PaintFlag = PaintFlag
                                 ElseIf ExportCount = 1 Then
-                                    PrintLine(FileNumber, "lt" + CenterLayer)
+                                    PrintLine(FileNumber, "lt" + ShapeLineType)
                                     PrintLine(FileNumber, "lc" + ColorCode)
                                     PaintFlag = PaintFlag
                                 End If
                             Case "中心線の2本目"
                                 If DrawSetting = "作図する" Then
                                     ' The second centre line writes its coordinates and then
-                                    ' switches to CenterLayer, so the lines that follow land on
-                                    ' CenterLayer. Reordering these calls moves lines to the wrong
-                                    ' layer.
+                                    ' switches to ShapeLineType, so the lines that follow are
+                                    ' drawn in it. Reordering these calls gives lines the wrong
+                                    ' line type.
                                     PrintLine(FileNumber, lineText)
-                                    PrintLine(FileNumber, "lt" + CenterLayer)
+                                    PrintLine(FileNumber, "lt" + ShapeLineType)
                                     PrintLine(FileNumber, "lc" + ColorCode)
                                     PaintFlag = PaintFlag
                                 ElseIf ExportCount = 1 Then
-                                    PrintLine(FileNumber, "lt" + CenterLayer)
+                                    PrintLine(FileNumber, "lt" + ShapeLineType)
                                     PrintLine(FileNumber, "lc" + ColorCode)
                                     PaintFlag = PaintFlag
                                 End If
                             Case "普通の線"
                                 If ExportCount = 1 Then
-                                    PrintLine(FileNumber, "lt" + CenterLayer)
+                                    PrintLine(FileNumber, "lt" + ShapeLineType)
                                     PrintLine(FileNumber, "lc" + ColorCode)
                                     PaintFlag = PaintFlag
                                 End If
@@ -222,7 +222,7 @@ Module ExportWriter
                         End Select
                     Case "円弧"
                         If ExportCount = 1 Then
-                            PrintLine(FileNumber, "lt" + CenterLayer)
+                            PrintLine(FileNumber, "lt" + ShapeLineType)
                             PrintLine(FileNumber, "lc" + ColorCode)
                             PaintFlag = PaintFlag
                         End If

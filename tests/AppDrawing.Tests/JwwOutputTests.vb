@@ -8,7 +8,7 @@ Public Class JwwOutputTests
         SharedState.CenterX = 1000 : SharedState.CenterY = 2000
         SharedState.OffsetX = 0 : SharedState.OffsetY = 0
         SharedState.DrawSetting = centre
-        SharedState.CenterLayer = "2" : SharedState.ColorCode = "3"
+        SharedState.ShapeLineType = "2" : SharedState.ColorCode = "3"
         SharedState.DrawMode = "jww図面" : SharedState.ExportCount = 0
         SharedState.FileNumber = FreeFile()
         FileOpen(SharedState.FileNumber, p, OpenMode.Output)
