@@ -44,10 +44,10 @@ Partial Public Class DrawingForm
 		
 		Dim moziretu() As String
 		ReDim moziretu(10)
-		' Split replaces the array made by ReDim. HeaderText needs at least three "x"-separated
+		' Split replaces the array made by ReDim. SizeText needs at least three "x"-separated
 		' parts, or reading moziretu(1) or moziretu(2) throws. Val gives 0 for a part that does
 		' not start with a number.
-		moziretu = Split(SharedState.HeaderText, "x")
+		moziretu = Split(SharedState.SizeText, "x")
 		Dim moziretuX As Integer
 		moziretuX = UBound(moziretu)
 		
@@ -69,8 +69,8 @@ Partial Public Class DrawingForm
 		End Select
 		moto02 = Val(moziretu(1))
 		Moto1 = Val(moziretu(2))
-		Moto2 = SharedState.Entries(SharedState.ColumnCount).StartX
-		Moto3 = SharedState.Entries(SharedState.ColumnCount).StartY
+		Moto2 = SharedState.Entries(SharedState.SectionNumber).FilletRadius
+		Moto3 = SharedState.Entries(SharedState.SectionNumber).EdgeRadius
 		
 		Moto4 = moto01 / 2
 		Moto5 = moto02 / 2

@@ -383,14 +383,14 @@ Partial Public Class DrawingForm
 
         Dim sr As StreamReader
 
-        ' Pages and Entries are 1-based, and index 0 is not filled.
+        ' Categories and Entries are 1-based, and index 0 is not filled.
         l1 = categoryList.SelectedIndex + 1
-        SharedState.RowCount = l1
-        SharedState.HeadMark = SharedState.Pages(l1).Name
+        SharedState.CategoryNumber = l1
+        SharedState.HeadMark = SharedState.Categories(l1).Name
         headMarkLabel.Text = "今選択中の部材の頭ﾏｰｸ=" & SharedState.HeadMark
 
         'info_Fileのパス
-        path = SharedState.TemplateFolder & "\" & SharedState.Pages(l1).Description
+        path = SharedState.TemplateFolder & "\" & SharedState.Categories(l1).DataFileName
 
         ' Catalog files are read as Shift_JIS text with comma-separated fields.
         sr = New StreamReader(path, System.Text.Encoding.GetEncoding("Shift_JIS"))
@@ -416,23 +416,23 @@ Partial Public Class DrawingForm
 
                 Select Case index
                     Case 0
-                        SharedState.Entries(SharedState.EntryCount).Layer = field
+                        SharedState.Entries(SharedState.EntryCount).KindName = field
                     Case 1
-                        SharedState.Entries(SharedState.EntryCount).ColorCode = field
+                        SharedState.Entries(SharedState.EntryCount).Mark = field
                     Case 2
-                        SharedState.Entries(SharedState.EntryCount).LineType = field
+                        SharedState.Entries(SharedState.EntryCount).Size = field
                     Case 3
                         SharedState.Entries(SharedState.EntryCount).Weight = Val(field)
                     Case 4
-                        SharedState.Entries(SharedState.EntryCount).Label = field
+                        SharedState.Entries(SharedState.EntryCount).SortKey = field
                     Case 5
-                        SharedState.Entries(SharedState.EntryCount).Caption = field
+                        SharedState.Entries(SharedState.EntryCount).WeightUnit = field
                     Case 6
-                        SharedState.Entries(SharedState.EntryCount).StartX = Val(field)
+                        SharedState.Entries(SharedState.EntryCount).FilletRadius = Val(field)
                     Case 7
-                        SharedState.Entries(SharedState.EntryCount).StartY = Val(field)
+                        SharedState.Entries(SharedState.EntryCount).EdgeRadius = Val(field)
                     Case 8
-                        SharedState.Entries(SharedState.EntryCount).Length = Val(field)
+                        SharedState.Entries(SharedState.EntryCount).FlangeThickness = Val(field)
                     ' Columns after the ninth are ignored.
                     Case Else
 
@@ -448,13 +448,13 @@ Partial Public Class DrawingForm
         sectionList.Items.Clear()
 
         For index = 1 To SharedState.EntryCount
-            field = SharedState.Entries(index).ColorCode & " " & SharedState.Entries(index).LineType
+            field = SharedState.Entries(index).Mark & " " & SharedState.Entries(index).Size
             sectionList.Items.Add(field)
         Next index
 
         ' Returns the saved 1-based row as text. The caller's Short receives the converted value
         ' when the call returns.
-        sss = SharedState.Pages(l1).Code
+        sss = SharedState.Categories(l1).SavedRow
 
 
     End Sub
@@ -470,10 +470,10 @@ Partial Public Class DrawingForm
 
         ' The row is stored 1-based as text so OnCategorySelected can restore it after the part
         ' file is reloaded.
-        SharedState.Pages(l1).Code = CStr(l2)
-        SharedState.ColumnCount = sectionList.SelectedIndex + 1
-        If SharedState.ColumnCount < 0 Then SharedState.ColumnCount = 1
-        SharedState.HeaderText = RTrim(SharedState.Entries(SharedState.ColumnCount).LineType)
+        SharedState.Categories(l1).SavedRow = CStr(l2)
+        SharedState.SectionNumber = sectionList.SelectedIndex + 1
+        If SharedState.SectionNumber < 0 Then SharedState.SectionNumber = 1
+        SharedState.SizeText = RTrim(SharedState.Entries(SharedState.SectionNumber).Size)
 
 
         UpdateStatusText()
@@ -486,12 +486,12 @@ Partial Public Class DrawingForm
         previewPicture.Refresh()
     End Sub
 
-    Private Sub DrawSelectedArc()
+    Private Sub DrawSelectedPoint()
 
         SharedState.EntityKind = "円弧"
 
-        SharedState.ArcCenterX = SharedState.BoundsList(SharedState.PointIndex).Left
-        SharedState.ArcCenterY = SharedState.BoundsList(SharedState.PointIndex).Top
+        SharedState.ArcCenterX = SharedState.DrawingPoints(SharedState.PointIndex).PreviewX
+        SharedState.ArcCenterY = SharedState.DrawingPoints(SharedState.PointIndex).PreviewY
 
         SharedState.ArcRadius = SharedState.Spacing
         SharedState.ArcStartAngle = 0

@@ -184,9 +184,9 @@ Partial Public Class DrawingForm
                     Case 12
                         str3 = SharedState.CenterLineType
                     Case 13
-                        str3 = Trim(Str(SharedState.RowCount))
+                        str3 = Trim(Str(SharedState.CategoryNumber))
                     Case 14
-                        str3 = Trim(Str(SharedState.ColumnCount))
+                        str3 = Trim(Str(SharedState.SectionNumber))
                     Case 15
                         str3 = Trim(Str(SharedState.PointIndex))
                     Case 16
@@ -484,9 +484,9 @@ SALOOP1:
                 Case 12
                     SharedState.CenterLineType = AL
                 Case 13
-                    SharedState.RowCount = CInt(Val(AL))
+                    SharedState.CategoryNumber = CInt(Val(AL))
                 Case 14
-                    SharedState.ColumnCount = CInt(Val(AL))
+                    SharedState.SectionNumber = CInt(Val(AL))
                 Case 15
                     SharedState.PointIndex = CInt(Val(AL))
                 Case 16

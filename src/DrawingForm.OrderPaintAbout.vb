@@ -20,10 +20,10 @@ Partial Public Class DrawingForm
             Case vbYes '「はい」が選択された時
                 '新順番を旧順番スペースに保管
                 Dim i As Integer
-                ' Records are numbered from 1, so Pages and PagesSource each need at least
-                ' ItemCount + 1 elements.
-                For i = 1 To ItemCount
-                    Pages(i) = PagesSource(i)
+                ' Records are numbered from 1, so Categories and OrderedCategories each need at
+                ' least CategoryCount + 1 elements.
+                For i = 1 To CategoryCount
+                    Categories(i) = OrderedCategories(i)
                 Next
                 SaveAndReload()
             Case vbNo '「いいえ」が選択された時
@@ -42,8 +42,8 @@ Partial Public Class DrawingForm
     End Sub
 
     ''' <summary>
-    ''' Overwrites the file with one line per record, "Name,Description,Code". Each field is first
-    ''' right-aligned to 8, 14 and 4 Shift-JIS bytes.
+    ''' Overwrites the file with one line per record, "Name,DataFileName,SavedRow". Each field is
+    ''' first right-aligned to 8, 14 and 4 Shift-JIS bytes.
     ''' </summary>
     Private Sub WriteSubMasterFile()
         Dim filename As String
@@ -56,17 +56,17 @@ Partial Public Class DrawingForm
             outfl, filename, OpenMode.Output,
             OpenAccess.Default, OpenShare.Default)
         Dim i As Integer
-        For i = 1 To ItemCount
-            ' Because the same field is passed ByRef, the padded text replaces the value in Pages.
-            ' PadField trims before padding, so padding an already padded value gives the same
-            ' result.
-            Call PadField(Pages(i).Name, Pages(i).Name, 8)
-            Call PadField(Pages(i).Description, Pages(i).Description, 14)
-            Call PadField(Pages(i).Code, Pages(i).Code, 4)
+        For i = 1 To CategoryCount
+            ' Because the same field is passed ByRef, the padded text replaces the value in
+            ' Categories. PadField trims before padding, so padding an already padded value gives
+            ' the same result.
+            Call PadField(Categories(i).Name, Categories(i).Name, 8)
+            Call PadField(Categories(i).DataFileName, Categories(i).DataFileName, 14)
+            Call PadField(Categories(i).SavedRow, Categories(i).SavedRow, 4)
             note_print = ""
-            note_print = note_print + Pages(i).Name + ","
-            note_print = note_print + Pages(i).Description + ","
-            note_print = note_print + Pages(i).Code
+            note_print = note_print + Categories(i).Name + ","
+            note_print = note_print + Categories(i).DataFileName + ","
+            note_print = note_print + Categories(i).SavedRow
             PrintLine(outfl, note_print)
         Next i
         FileClose(outfl)
@@ -205,7 +205,7 @@ Partial Public Class DrawingForm
         ' Canvas instead of writing export lines.
         DrawMode = "VB2010"
         Call DispatchByCode()
-        Call DrawSelectedArc()
+        Call DrawSelectedPoint()
     End Sub
 
     Private Sub OnCopyrightClicked(sender As Object, e As EventArgs) Handles copyrightButton.Click

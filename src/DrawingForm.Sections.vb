@@ -12,9 +12,9 @@ Partial Public Class DrawingForm
         Dim int_num As Integer
         Dim arrext(10) As String                                               '拡張データの分割用
         ' Split replaces the 11-element array, so its bounds follow the number of fields in
-        ' HeaderText. The separator is a lowercase "x" only. Reading an index past the last
+        ' SizeText. The separator is a lowercase "x" only. Reading an index past the last
         ' field throws IndexOutOfRangeException.
-        arrext = Split(SharedState.HeaderText, "x")                            '"x"を区切りに分割
+        arrext = Split(SharedState.SizeText, "x")                            '"x"を区切りに分割
         int_num = UBound(arrext)                                               '拡張データの数
         Dim armLength, hx2, gug, plate, hy2, crossSize, hy1, previewSize As Single
         ' Val reads only the leading number of the field and returns 0 for text that is not a
@@ -212,7 +212,7 @@ Partial Public Class DrawingForm
     Private Sub DrawLightChannel()
         Dim int_num As Integer
         Dim arrext(10) As String                                               '拡張データの分割用
-        arrext = Split(SharedState.HeaderText, "x")                            '"x"を区切りに分割
+        arrext = Split(SharedState.SizeText, "x")                            '"x"を区切りに分割
         int_num = UBound(arrext)                                               '拡張データの数
         Dim hx2, gug, plate, hy2, branchSize, hy1, previewSize As Single
         Dim mainSize As Single = Val(arrext(0))
@@ -330,7 +330,7 @@ Partial Public Class DrawingForm
         Dim int_num As Integer
         Dim cornerRadius As Single
         Dim arrext(10) As String                                               '拡張データの分割用
-        arrext = Split(SharedState.HeaderText, "x")                            '"x"を区切りに分割
+        arrext = Split(SharedState.SizeText, "x")                            '"x"を区切りに分割
         int_num = UBound(arrext)                                               '拡張データの数
         Dim gug, branchSize, hy1, previewSize As Single
         Dim mainSize As Single = Val(arrext(0))
@@ -347,10 +347,10 @@ Partial Public Class DrawingForm
         branchSize = Val(arrext(1))
         webSize = Val(arrext(2))
         flangeLength = Val(arrext(3))
-        ' cornerRadius comes from the StartX field (r1) of Entries(ColumnCount), not from HeaderText,
-        ' so that row must belong to the part being drawn. A 0 there makes the web and flange
-        ' lines meet at the junctions, and the four fillet arcs get zero size.
-        cornerRadius = SharedState.Entries(SharedState.ColumnCount).StartX
+        ' cornerRadius comes from the FilletRadius field (r1) of Entries(SectionNumber), not from
+        ' SizeText, so that row must belong to the part being drawn. A 0 there makes the web and
+        ' flange lines meet at the junctions, and the four fillet arcs get zero size.
+        cornerRadius = SharedState.Entries(SharedState.SectionNumber).FilletRadius
         hx1 = mainSize / 2
         hy1 = branchSize / 2
         halfWeb = webSize / 2
@@ -476,7 +476,7 @@ Partial Public Class DrawingForm
         Dim hx2, hy2 As Single
         Dim int_num As Integer
         Dim arrext(10) As String                                               '拡張データの分割用
-        arrext = Split(SharedState.HeaderText, "x")                            '"x"を区切りに分割
+        arrext = Split(SharedState.SizeText, "x")                            '"x"を区切りに分割
         int_num = UBound(arrext)                                               '拡張データの数
         Dim gug, plate, branchSize, hy1, previewSize As Single
         Dim mainSize As Single = Val(arrext(0))
@@ -624,7 +624,7 @@ Partial Public Class DrawingForm
     Private Sub DrawFlatBar()
         Dim int_num As Integer
         Dim arrext(10) As String                                               '拡張データの分割用
-        arrext = Split(SharedState.HeaderText, "x")                            '"x"を区切りに分割
+        arrext = Split(SharedState.SizeText, "x")                            '"x"を区切りに分割
         int_num = UBound(arrext)                                               '拡張データの数
         Dim gug, plateWidth, hy1, previewSize As Single
         Dim plateLength As Single = Val(arrext(1))
@@ -695,7 +695,7 @@ Partial Public Class DrawingForm
     Private Sub DrawPipe()
         Dim int_num As Integer
         Dim arrext(10) As String                                               '拡張データの分割用
-        arrext = Split(SharedState.HeaderText, "x")                            '"x"を区切りに分割
+        arrext = Split(SharedState.SizeText, "x")                            '"x"を区切りに分割
         int_num = UBound(arrext)                                               '拡張データの数
         Dim gug, diameterY, hy1, previewSize, thickness As Single
         Dim outerSize As Single = Val(arrext(0))
@@ -776,13 +776,13 @@ Partial Public Class DrawingForm
     End Sub
 
     ''' <summary>
-    ''' Reads only field 0, so any later fields in HeaderText are ignored. Draws one circle with
+    ''' Reads only field 0, so any later fields in SizeText are ignored. Draws one circle with
     ''' the same centre lines as the ring.
     ''' </summary>
     Private Sub DrawRoundBar()
         Dim int_num As Integer
         Dim arrext(10) As String                                               '拡張データの分割用
-        arrext = Split(SharedState.HeaderText, "x")                            '"x"を区切りに分割
+        arrext = Split(SharedState.SizeText, "x")                            '"x"を区切りに分割
         int_num = UBound(arrext)                                               '拡張データの数
         Dim gug, diameterY, hy1, previewSize As Single
         Dim outerSize As Single = Val(arrext(0))

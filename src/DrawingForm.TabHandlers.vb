@@ -51,8 +51,8 @@ Partial Public Class DrawingForm
         Next
 
         '外部作図用の初期値を代入
-        SharedState.OffsetX = SharedState.BoundsList(SharedState.PointIndex).Width
-        SharedState.OffsetY = SharedState.BoundsList(SharedState.PointIndex).Height
+        SharedState.OffsetX = SharedState.DrawingPoints(SharedState.PointIndex).ExportX
+        SharedState.OffsetY = SharedState.DrawingPoints(SharedState.PointIndex).ExportY
         If centerCheck.Checked = False Then
             SharedState.DrawSetting = "作図しない"
         Else
@@ -193,7 +193,7 @@ Partial Public Class DrawingForm
     End Sub
     ''' <summary>
     ''' Tab 0 refreshes the part selection and clears the type list. Tab 2 rebuilds the type list
-    ''' from Pages.
+    ''' from Categories.
     ''' </summary>
     Private Sub OnTabChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tabControl.SelectedIndexChanged
 
@@ -214,8 +214,8 @@ Partial Public Class DrawingForm
         End If
     End Sub
     Private Sub OnLineColorChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lineColorCombo.SelectedIndexChanged
-        ' SelectedIndex is -1 when nothing is selected. It is used as ColorCode when useJwwLineAttrCheck
-        ' is unchecked.
+        ' SelectedIndex is -1 when nothing is selected. It is used as the line colour when
+        ' useJwwLineAttrCheck is unchecked.
         SharedState.ChosenLineColor = lineColorCombo.SelectedIndex
     End Sub
     Private Sub OnLineTypeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lineTypeCombo.SelectedIndexChanged
@@ -224,18 +224,18 @@ Partial Public Class DrawingForm
     Private Sub OnSectionSelected(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bhList.SelectedIndexChanged
         '形鋼データの設定
         Dim su As Integer, sr As String, sk(10) As String
-        ' The list position is used directly as the EntriesSource index; no row fills no box.
+        ' The list position is used directly as the BhEntries index; no row fills no box.
         If bhList.SelectedIndex < 0 Then Exit Sub
-        SharedState.TargetIndex = bhList.SelectedIndex
-        sr = Trim(SharedState.EntriesSource(SharedState.TargetIndex).LineType)
-        ' LineType must split on "x" into at least four parts. They go back to the boxes in the
+        SharedState.BhIndex = bhList.SelectedIndex
+        sr = Trim(SharedState.BhEntries(SharedState.BhIndex).Size)
+        ' Size must split on "x" into at least four parts. They go back to the boxes in the
         ' same order AddSection joins them.
         sk = Split(sr, "x")
         su = UBound(sk)
         webHeightBox.Text = sk(0)
         webThicknessBox.Text = sk(2) : flangeWidthBox.Text = sk(1)
         flangeThicknessBox.Text = sk(3)
-        cornerRadiusBox.Text = SharedState.EntriesSource(SharedState.TargetIndex).StartX
+        cornerRadiusBox.Text = SharedState.BhEntries(SharedState.BhIndex).FilletRadius
     End Sub
     Private Sub ClearInputFields(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles clearButton.Click
         webHeightBox.Text = ""
@@ -244,8 +244,9 @@ Partial Public Class DrawingForm
     End Sub
 
     ''' <summary>
-    ''' Adds a section as a new last entry. Layer, colour, weight, caption, StartY and Length are
-    ''' copied from the previous last entry, so at least one entry must already exist.
+    ''' Adds a section as a new last entry. KindName, Mark, Weight, WeightUnit, EdgeRadius and
+    ''' FlangeThickness are copied from the previous last entry, so at least one entry must already
+    ''' exist.
     ''' </summary>
     Private Sub AddSection(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles addButton.Click
         '追加ボタン
@@ -253,21 +254,21 @@ Partial Public Class DrawingForm
         Dim sr As String = "埋まっている"
         Call ValidateInputs(sr)
         If sr = "空白" Then Exit Sub
-        SharedState.SourceIndex = SharedState.SourceIndex + 1
-        ReDim Preserve SharedState.EntriesSource(SharedState.SourceIndex)
+        SharedState.BhLastIndex = SharedState.BhLastIndex + 1
+        ReDim Preserve SharedState.BhEntries(SharedState.BhLastIndex)
         sa = Trim(webHeightBox.Text) & "x" & Trim(flangeWidthBox.Text) & "x" & Trim(webThicknessBox.Text)
         sa = sa & "x" & Trim(flangeThicknessBox.Text)
-        SharedState.EntriesSource(SharedState.SourceIndex).Layer = SharedState.EntriesSource(SharedState.SourceIndex - 1).Layer
-        SharedState.EntriesSource(SharedState.SourceIndex).ColorCode = SharedState.EntriesSource(SharedState.SourceIndex - 1).ColorCode
-        SharedState.EntriesSource(SharedState.SourceIndex).LineType = sa
-        SharedState.EntriesSource(SharedState.SourceIndex).Weight = SharedState.EntriesSource(SharedState.SourceIndex - 1).Weight
-        SharedState.EntriesSource(SharedState.SourceIndex).Caption = SharedState.EntriesSource(SharedState.SourceIndex - 1).Caption
-        SharedState.EntriesSource(SharedState.SourceIndex).StartX = Trim(cornerRadiusBox.Text)
-        SharedState.EntriesSource(SharedState.SourceIndex).StartY = SharedState.EntriesSource(SharedState.SourceIndex - 1).StartY
-        SharedState.EntriesSource(SharedState.SourceIndex).Length = SharedState.EntriesSource(SharedState.SourceIndex - 1).Length
+        SharedState.BhEntries(SharedState.BhLastIndex).KindName = SharedState.BhEntries(SharedState.BhLastIndex - 1).KindName
+        SharedState.BhEntries(SharedState.BhLastIndex).Mark = SharedState.BhEntries(SharedState.BhLastIndex - 1).Mark
+        SharedState.BhEntries(SharedState.BhLastIndex).Size = sa
+        SharedState.BhEntries(SharedState.BhLastIndex).Weight = SharedState.BhEntries(SharedState.BhLastIndex - 1).Weight
+        SharedState.BhEntries(SharedState.BhLastIndex).WeightUnit = SharedState.BhEntries(SharedState.BhLastIndex - 1).WeightUnit
+        SharedState.BhEntries(SharedState.BhLastIndex).FilletRadius = Trim(cornerRadiusBox.Text)
+        SharedState.BhEntries(SharedState.BhLastIndex).EdgeRadius = SharedState.BhEntries(SharedState.BhLastIndex - 1).EdgeRadius
+        SharedState.BhEntries(SharedState.BhLastIndex).FlangeThickness = SharedState.BhEntries(SharedState.BhLastIndex - 1).FlangeThickness
         as1 = ""
         Call BuildSectionKey(as1)
-        SharedState.EntriesSource(SharedState.SourceIndex).Label = as1
+        SharedState.BhEntries(SharedState.BhLastIndex).SortKey = as1
         ' Sort, save, then reload, so the list shows the saved, sorted order.
         SortSections()
         SaveSectionData()
@@ -282,19 +283,19 @@ Partial Public Class DrawingForm
         Dim sr As String = "埋まっている"
         Call ValidateInputs(sr)
         If sr = "空白" Then Exit Sub
-        ' Relies on the list position matching the EntriesSource index. No row chosen changes
+        ' Relies on the list position matching the BhEntries index. No row chosen changes
         ' nothing.
         sj = bhList.SelectedIndex
         If sj < 0 Then Exit Sub
         ' The bound is unchanged, so this keeps the array as it is.
-        ReDim Preserve SharedState.EntriesSource(SharedState.SourceIndex)
+        ReDim Preserve SharedState.BhEntries(SharedState.BhLastIndex)
         sa = Trim(webHeightBox.Text) & "x" & Trim(flangeWidthBox.Text) & "x" & Trim(webThicknessBox.Text)
         sa = sa & "x" & Trim(flangeThicknessBox.Text)
-        SharedState.EntriesSource(sj).LineType = sa
-        SharedState.EntriesSource(sj).StartX = Trim(cornerRadiusBox.Text)
+        SharedState.BhEntries(sj).Size = sa
+        SharedState.BhEntries(sj).FilletRadius = Trim(cornerRadiusBox.Text)
         as1 = ""
         Call BuildSectionKey(as1)
-        SharedState.EntriesSource(sj).Label = as1
+        SharedState.BhEntries(sj).SortKey = as1
         SortSections()
         SaveSectionData()
         bhList.Items.Clear() '一覧入力欄の書き表示
@@ -314,15 +315,15 @@ Partial Public Class DrawingForm
         sm = bhList.SelectedIndex
         If sm < 0 Then Exit Sub
         Select Case sm
-            Case SharedState.SourceIndex
-                SharedState.SourceIndex = SharedState.SourceIndex - 1
+            Case SharedState.BhLastIndex
+                SharedState.BhLastIndex = SharedState.BhLastIndex - 1
             Case Else
-                For st = sm To SharedState.SourceIndex - 1
-                    SharedState.EntriesSource(st) = SharedState.EntriesSource(st + 1)
+                For st = sm To SharedState.BhLastIndex - 1
+                    SharedState.BhEntries(st) = SharedState.BhEntries(st + 1)
                 Next st
-                SharedState.SourceIndex = SharedState.SourceIndex - 1
+                SharedState.BhLastIndex = SharedState.BhLastIndex - 1
         End Select
-        ReDim Preserve SharedState.EntriesSource(SharedState.SourceIndex)
+        ReDim Preserve SharedState.BhEntries(SharedState.BhLastIndex)
         SortSections() '昇順に並べる
         SaveSectionData() 'ベンディングマシン用データを作成する
         bhList.Items.Clear() '一覧入力欄の書き表示
@@ -382,7 +383,7 @@ Partial Public Class DrawingForm
 
 
     ''' <summary>
-    ''' Rewrites BH.DAT with one line per entry 0..SourceIndex. WriteLine writes the nine fields
+    ''' Rewrites BH.DAT with one line per entry 0..BhLastIndex. WriteLine writes the nine fields
     ''' comma-separated and quoted, in the fixed order shown.
     ''' </summary>
     Private Sub SaveSectionData()
@@ -393,9 +394,9 @@ Partial Public Class DrawingForm
         Dim fpu As String = SharedState.TemplateFolder + "\BH.DAT"
         as5 = FreeFile()
         FileOpen(as5, fpu, OpenMode.Output)
-        For as6 = 0 To SharedState.SourceIndex
-            sq = SharedState.EntriesSource(as6).Layer : sr = SharedState.EntriesSource(as6).ColorCode : ss = SharedState.EntriesSource(as6).LineType : st = SharedState.EntriesSource(as6).Weight : su = SharedState.EntriesSource(as6).Label : sv = SharedState.EntriesSource(as6).Caption
-            sw = SharedState.EntriesSource(as6).StartX : sx = SharedState.EntriesSource(as6).StartY : sy = SharedState.EntriesSource(as6).Length
+        For as6 = 0 To SharedState.BhLastIndex
+            sq = SharedState.BhEntries(as6).KindName : sr = SharedState.BhEntries(as6).Mark : ss = SharedState.BhEntries(as6).Size : st = SharedState.BhEntries(as6).Weight : su = SharedState.BhEntries(as6).SortKey : sv = SharedState.BhEntries(as6).WeightUnit
+            sw = SharedState.BhEntries(as6).FilletRadius : sx = SharedState.BhEntries(as6).EdgeRadius : sy = SharedState.BhEntries(as6).FlangeThickness
             WriteLine(as5, sq, sr, ss, st, su, sv, sw, sx, sy)
         Next as6
         FileClose(as5)
@@ -491,7 +492,7 @@ Partial Public Class DrawingForm
     End Sub
 
     ''' <summary>
-    ''' Sorts EntriesSource(0..SourceIndex) ascending by Label using a gap that starts at half of
+    ''' Sorts BhEntries(0..BhLastIndex) ascending by SortKey using a gap that starts at half of
     ''' the entry count and halves each round. Each gap repeats passes until a pass records no swap.
     ''' </summary>
     Private Sub SortSections()
@@ -499,7 +500,7 @@ Partial Public Class DrawingForm
         Dim bo As Integer, as1, as2, as3, as5, as6 As Integer
         Dim as4(1) As SharedState.DrawingEntry
         as1 = 0
-        as2 = SharedState.SourceIndex
+        as2 = SharedState.BhLastIndex
         as3 = as2
         as5 = (as3 + 1) \ 2
         Do While as5 > 0
@@ -509,10 +510,10 @@ Partial Public Class DrawingForm
                 For as1 = 0 To bo
                     ' Labels are compared as strings, so the ordering depends on the fixed-width
                     ' padding done in BuildSectionKey.
-                    If SharedState.EntriesSource(as1).Label > SharedState.EntriesSource(as1 + as5).Label Then
-                        as4(1) = SharedState.EntriesSource(as1)
-                        SharedState.EntriesSource(as1) = SharedState.EntriesSource(as1 + as5)
-                        SharedState.EntriesSource(as1 + as5) = as4(1)
+                    If SharedState.BhEntries(as1).SortKey > SharedState.BhEntries(as1 + as5).SortKey Then
+                        as4(1) = SharedState.BhEntries(as1)
+                        SharedState.BhEntries(as1) = SharedState.BhEntries(as1 + as5)
+                        SharedState.BhEntries(as1 + as5) = as4(1)
                         as6 = as1
                     End If
                 Next as1
@@ -527,33 +528,33 @@ Partial Public Class DrawingForm
         RebuildItemList()
     End Sub
     ''' <summary>
-    ''' Copies Pages(1..ItemCount) into PagesSource. Both are 1-based, so list index i shows
-    ''' PagesSource(i + 1).
+    ''' Copies Categories(1..CategoryCount) into OrderedCategories. Both are 1-based, so list index
+    ''' i shows OrderedCategories(i + 1).
     ''' </summary>
     Private Sub RebuildItemList()
         '型鋼入力 
 
         Dim as2 As String, as3 As Integer, as4 As Integer
-        SharedState.PageTotal = SharedState.ItemCount
-        ReDim SharedState.PagesSource(SharedState.PageTotal)
-        For as4 = 1 To SharedState.PageTotal
-            SharedState.PagesSource(as4) = SharedState.Pages(as4)
+        SharedState.OrderedCategoryCount = SharedState.CategoryCount
+        ReDim SharedState.OrderedCategories(SharedState.OrderedCategoryCount)
+        For as4 = 1 To SharedState.OrderedCategoryCount
+            SharedState.OrderedCategories(as4) = SharedState.Categories(as4)
         Next as4
 
         orderList.Items.Clear()
-        For as3 = 1 To SharedState.PageTotal
-            as2 = SharedState.Pages(as3).Name
+        For as3 = 1 To SharedState.OrderedCategoryCount
+            as2 = SharedState.Categories(as3).Name
             orderList.Items.Add(as2)
         Next as3
         ' Throws when there are no pages, because index 0 must exist.
         orderList.SelectedIndex = 0
-        orderCountLabel.Text = SharedState.PageTotal & " 種類"
+        orderCountLabel.Text = SharedState.OrderedCategoryCount & " 種類"
         SharedState.StatusText = "未実施"
 
     End Sub
     Private Sub OnItemIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles orderList.SelectedIndexChanged
         '型鋼種類の選択
-        SharedState.SelectionIndex = orderList.SelectedIndex
+        SharedState.OrderIndex = orderList.SelectedIndex
     End Sub
     Private Sub OnResetClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cancelEditButton.Click
         ResetItemList()
@@ -561,69 +562,70 @@ Partial Public Class DrawingForm
     Private Sub ResetItemList()
         orderList.Items.Clear()
 
-        SharedState.PageTotal = 0
-        ' PagesSource is left as Nothing until RebuildItemList runs again.
-        SharedState.PagesSource = Nothing
+        SharedState.OrderedCategoryCount = 0
+        ' OrderedCategories is left as Nothing until RebuildItemList runs again.
+        SharedState.OrderedCategories = Nothing
         tabControl.SelectedIndex = 0
     End Sub
     ''' <summary>
-    ''' SelectionIndex has already moved up, so as2 is the 1-based slot above the item, and as2 + 1
-    ''' is the item's own slot. Example: list index 2 swaps PagesSource(2) and PagesSource(3).
+    ''' OrderIndex has already moved up, so as2 is the 1-based slot above the item, and as2 + 1 is
+    ''' the item's own slot. Example: list index 2 swaps OrderedCategories(2) and
+    ''' OrderedCategories(3).
     ''' </summary>
     Private Sub MoveItemUp(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles moveUpOrderButton.Click
         Dim as1 As String, as2 As Short, as3 As Integer
-        ' PagesCache(1) is only a temporary slot for the swap and is cut back to a single element
+        ' CategorySwap(1) is only a temporary slot for the swap and is cut back to a single element
         ' afterwards.
-        ReDim SharedState.PagesCache(1)
-        SharedState.SelectionIndex -= 1
+        ReDim SharedState.CategorySwap(1)
+        SharedState.OrderIndex -= 1
         ' At the top, the index is restored and a beep plays, with no swap.
-        If SharedState.SelectionIndex = -1 Then
-            SharedState.SelectionIndex += 1
-            orderList.SelectedIndex = SharedState.SelectionIndex
+        If SharedState.OrderIndex = -1 Then
+            SharedState.OrderIndex += 1
+            orderList.SelectedIndex = SharedState.OrderIndex
             System.Media.SystemSounds.Hand.Play()
         Else
-            as2 = SharedState.SelectionIndex + 1
-            SharedState.PagesCache(1) = SharedState.PagesSource(as2)
-            SharedState.PagesSource(as2) = SharedState.PagesSource(as2 + 1)
-            SharedState.PagesSource(as2 + 1) = SharedState.PagesCache(1)
+            as2 = SharedState.OrderIndex + 1
+            SharedState.CategorySwap(1) = SharedState.OrderedCategories(as2)
+            SharedState.OrderedCategories(as2) = SharedState.OrderedCategories(as2 + 1)
+            SharedState.OrderedCategories(as2 + 1) = SharedState.CategorySwap(1)
             orderList.Items.Clear()
-            For as3 = 1 To SharedState.PageTotal
-                as1 = SharedState.PagesSource(as3).Name
+            For as3 = 1 To SharedState.OrderedCategoryCount
+                as1 = SharedState.OrderedCategories(as3).Name
                 orderList.Items.Add(as1)
             Next as3
-            orderList.SelectedIndex = SharedState.SelectionIndex
+            orderList.SelectedIndex = SharedState.OrderIndex
             ' Marks that the order of the types has been changed.
             SharedState.StatusText = "変更"
         End If
-        ReDim SharedState.PagesCache(0)
+        ReDim SharedState.CategorySwap(0)
     End Sub
     ''' <summary>
-    ''' Mirrors MoveItemUp. Example: list index 2 becomes 3, so PagesSource(4) and PagesSource(3)
-    ''' are swapped.
+    ''' Mirrors MoveItemUp. Example: list index 2 becomes 3, so OrderedCategories(4) and
+    ''' OrderedCategories(3) are swapped.
     ''' </summary>
     Private Sub MoveItemDown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles moveDownOrderButton.Click
         Dim as1 As String, as2 As Short, as3 As Integer
-        ReDim SharedState.PagesCache(1)
-        SharedState.SelectionIndex += 1
+        ReDim SharedState.CategorySwap(1)
+        SharedState.OrderIndex += 1
         ' At the bottom, the index is restored and a beep plays, with no swap.
-        If SharedState.SelectionIndex >= orderList.Items.Count Then
-            SharedState.SelectionIndex -= 1
-            orderList.SelectedIndex = SharedState.SelectionIndex
+        If SharedState.OrderIndex >= orderList.Items.Count Then
+            SharedState.OrderIndex -= 1
+            orderList.SelectedIndex = SharedState.OrderIndex
             System.Media.SystemSounds.Hand.Play()
         Else
-            as2 = SharedState.SelectionIndex + 1
-            SharedState.PagesCache(1) = SharedState.PagesSource(as2)
-            SharedState.PagesSource(as2) = SharedState.PagesSource(as2 - 1)
-            SharedState.PagesSource(as2 - 1) = SharedState.PagesCache(1)
+            as2 = SharedState.OrderIndex + 1
+            SharedState.CategorySwap(1) = SharedState.OrderedCategories(as2)
+            SharedState.OrderedCategories(as2) = SharedState.OrderedCategories(as2 - 1)
+            SharedState.OrderedCategories(as2 - 1) = SharedState.CategorySwap(1)
             orderList.Items.Clear()
-            For as3 = 1 To SharedState.PageTotal
-                as1 = SharedState.PagesSource(as3).Name
+            For as3 = 1 To SharedState.OrderedCategoryCount
+                as1 = SharedState.OrderedCategories(as3).Name
                 orderList.Items.Add(as1)
             Next as3
-            orderList.SelectedIndex = SharedState.SelectionIndex
+            orderList.SelectedIndex = SharedState.OrderIndex
             SharedState.StatusText = "変更"
         End If
-        ReDim SharedState.PagesCache(0)
+        ReDim SharedState.CategorySwap(0)
     End Sub
 
 #End Region

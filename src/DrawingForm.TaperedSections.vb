@@ -158,7 +158,7 @@ Partial Public Class DrawingForm
 
     ''' <summary>
     ''' Draws a section symmetric about both axes, with the web on the vertical centre line and four
-    ''' tapered flange halves, plus both centre lines. Sizes come from HeaderText and the current
+    ''' tapered flange halves, plus both centre lines. Sizes come from SizeText and the current
     ''' Entries item.
     ''' </summary>
     Private Sub DrawISection()
@@ -177,10 +177,10 @@ Partial Public Class DrawingForm
         Dim webThickness As Single
         Dim viewHeight, height, margin As Single
 
-        ' HeaderText must hold at least three "x"-separated fields (height, width, web thickness),
+        ' SizeText must hold at least three "x"-separated fields (height, width, web thickness),
         ' for example "200x100x7". Split is case-sensitive, so "X" does not separate fields. Val
         ' returns 0 for a field without a leading number.
-        parts = Split(SharedState.HeaderText, "x")
+        parts = Split(SharedState.SizeText, "x")
         lastIndex = UBound(parts)
         height = Val(parts(0))
         ' The section is scaled so that its height fills 75% of the preview box.
@@ -200,14 +200,14 @@ Partial Public Class DrawingForm
                 Stop
         End Select
 
-        ' parts(1) and parts(2) throw IndexOutOfRangeException when HeaderText has fewer than
+        ' parts(1) and parts(2) throw IndexOutOfRangeException when SizeText has fewer than
         ' three fields.
         width = Val(parts(1))
         webThickness = Val(parts(2))
 
-        filletRadius = SharedState.Entries(SharedState.ColumnCount).StartX
-        edgeRadius = SharedState.Entries(SharedState.ColumnCount).StartY
-        flangeThickness = SharedState.Entries(SharedState.ColumnCount).Length
+        filletRadius = SharedState.Entries(SharedState.SectionNumber).FilletRadius
+        edgeRadius = SharedState.Entries(SharedState.SectionNumber).EdgeRadius
+        flangeThickness = SharedState.Entries(SharedState.SectionNumber).FlangeThickness
 
 
         halfHeight = height / 2                  '縦
@@ -481,7 +481,7 @@ Partial Public Class DrawingForm
         Dim webThickness As Single
         Dim viewHeight, height, margin As Single
 
-        parts = Split(SharedState.HeaderText, "x")
+        parts = Split(SharedState.SizeText, "x")
         lastIndex = UBound(parts)
         height = Val(parts(0))
 
@@ -499,9 +499,9 @@ Partial Public Class DrawingForm
         width = Val(parts(1))
         webThickness = Val(parts(2))
 
-        filletRadius = SharedState.Entries(SharedState.ColumnCount).StartX
-        edgeRadius = SharedState.Entries(SharedState.ColumnCount).StartY
-        flangeThickness = SharedState.Entries(SharedState.ColumnCount).Length
+        filletRadius = SharedState.Entries(SharedState.SectionNumber).FilletRadius
+        edgeRadius = SharedState.Entries(SharedState.SectionNumber).EdgeRadius
+        flangeThickness = SharedState.Entries(SharedState.SectionNumber).FlangeThickness
 
 
         halfHeight = height / 2                  '縦

@@ -66,24 +66,24 @@ Partial Public Class DrawingForm
         Me.FormBorderStyle = FormBorderStyle.FixedDialog
     End Sub
     Private Sub SelectStoredIndexes()
-        ' A RowCount of 0 gives -1, which clears the selection. A RowCount larger than the list
-        ' throws.
-        categoryList.SelectedIndex = SharedState.RowCount - 1
+        ' A CategoryNumber of 0 gives -1, which clears the selection. A CategoryNumber larger than
+        ' the list throws.
+        categoryList.SelectedIndex = SharedState.CategoryNumber - 1
         Dim n As Integer = sectionList.Items.Count
         ' A stored column beyond the list falls back to the first item.
-        If SharedState.ColumnCount <= n Then
-            sectionList.SelectedIndex = SharedState.ColumnCount - 1
+        If SharedState.SectionNumber <= n Then
+            sectionList.SelectedIndex = SharedState.SectionNumber - 1
         Else
             sectionList.SelectedIndex = 0
         End If
 
     End Sub
-    ''' <summary>BH.DAT ⇒ EntriesSource()</summary>
+    ''' <summary>BH.DAT ⇒ BhEntries()</summary>
     ''' <remarks></remarks>
     Private Sub LoadRecordFile()
 
-        ' Reads one record per line into EntriesSource, 0-based, in file order, so bhList
-        ' index k matches EntriesSource(k).
+        ' Reads one record per line into BhEntries, 0-based, in file order, so bhList
+        ' index k matches BhEntries(k).
         Dim ss As String() = New String(10) {}
         Dim s As String
         Dim i, j As Integer
@@ -91,14 +91,14 @@ Partial Public Class DrawingForm
         Dim ti As String
         Dim sr As System.IO.StreamReader
 
-        SharedState.LastMessage = SharedState.TemplateFolder & "\BH.DAT"
-        sr = New System.IO.StreamReader(SharedState.LastMessage, System.Text.Encoding.GetEncoding("Shift_JIS"))
+        SharedState.DataFilePath = SharedState.TemplateFolder & "\BH.DAT"
+        sr = New System.IO.StreamReader(SharedState.DataFilePath, System.Text.Encoding.GetEncoding("Shift_JIS"))
         ' Room for 501 records (0 to 500), grown by one for each record past them.
-        SharedState.SourceIndex = 500
-        ReDim Preserve SharedState.EntriesSource(SharedState.SourceIndex)
+        SharedState.BhLastIndex = 500
+        ReDim Preserve SharedState.BhEntries(SharedState.BhLastIndex)
         i = 0
         Do Until sr.EndOfStream = True
-            If i > UBound(SharedState.EntriesSource) Then ReDim Preserve SharedState.EntriesSource(i)
+            If i > UBound(SharedState.BhEntries) Then ReDim Preserve SharedState.BhEntries(i)
             s = sr.ReadLine()
             ss = Split(s, ",")
             j = UBound(ss)
@@ -112,25 +112,25 @@ Partial Public Class DrawingForm
                 ' Fields past the ninth are ignored. Missing fields keep their defaults.
                 Select Case k
                     Case 0
-                        SharedState.EntriesSource(i).Layer = ti
+                        SharedState.BhEntries(i).KindName = ti
                     Case 1
-                        SharedState.EntriesSource(i).ColorCode = ti
+                        SharedState.BhEntries(i).Mark = ti
                     Case 2
-                        SharedState.EntriesSource(i).LineType = ti
+                        SharedState.BhEntries(i).Size = ti
                     Case 3
                         ' CSng follows the current culture and throws on text that is not a
                         ' number.
-                        SharedState.EntriesSource(i).Weight = CSng(ti)
+                        SharedState.BhEntries(i).Weight = CSng(ti)
                     Case 4
-                        SharedState.EntriesSource(i).Label = ti
+                        SharedState.BhEntries(i).SortKey = ti
                     Case 5
-                        SharedState.EntriesSource(i).Caption = ti
+                        SharedState.BhEntries(i).WeightUnit = ti
                     Case 6
-                        SharedState.EntriesSource(i).StartX = CSng(ti)
+                        SharedState.BhEntries(i).FilletRadius = CSng(ti)
                     Case 7
-                        SharedState.EntriesSource(i).StartY = CSng(ti)
+                        SharedState.BhEntries(i).EdgeRadius = CSng(ti)
                     Case 8
-                        SharedState.EntriesSource(i).Length = CSng(ti)
+                        SharedState.BhEntries(i).FlangeThickness = CSng(ti)
 
                 End Select
 
@@ -139,17 +139,17 @@ Partial Public Class DrawingForm
         Loop
         sr.Close()
 
-        ' Trims to the lines read. An empty file leaves SourceIndex at -1 and an empty array.
-        SharedState.SourceIndex = i - 1
-        ReDim Preserve SharedState.EntriesSource(SharedState.SourceIndex)       '数を整理
+        ' Trims to the lines read. An empty file leaves BhLastIndex at -1 and an empty array.
+        SharedState.BhLastIndex = i - 1
+        ReDim Preserve SharedState.BhEntries(SharedState.BhLastIndex)       '数を整理
 
-        For k As Integer = 0 To SharedState.SourceIndex
-            s = SharedState.EntriesSource(k).LineType
+        For k As Integer = 0 To SharedState.BhLastIndex
+            s = SharedState.BhEntries(k).Size
             bhList.Items.Add(s)
         Next k
 
     End Sub
-    ''' <summary>ｻﾌﾞﾏｽﾀｰ.DAT ⇒ Pages()
+    ''' <summary>ｻﾌﾞﾏｽﾀｰ.DAT ⇒ Categories()
     '''添え字は１から
     ''' </summary>
     ''' <remarks></remarks>
@@ -161,17 +161,17 @@ Partial Public Class DrawingForm
         Dim sr As System.IO.StreamReader
 
         Const baseFile As String = "ｻﾌﾞﾏｽﾀｰ.DAT"
-        SharedState.LastMessage = SharedState.OutputFolder & "\" & baseFile
-        sr = New System.IO.StreamReader(SharedState.LastMessage, System.Text.Encoding.GetEncoding("Shift_JIS"))
+        SharedState.DataFilePath = SharedState.OutputFolder & "\" & baseFile
+        sr = New System.IO.StreamReader(SharedState.DataFilePath, System.Text.Encoding.GetEncoding("Shift_JIS"))
         ' Room for 50 categories, grown by one for each past them. Index 0 stays unused because
         ' entries start at 1.
-        SharedState.ItemCount = 50
-        ReDim SharedState.Pages(SharedState.ItemCount)        '項目を格納
-        SharedState.ItemCount = 0
+        SharedState.CategoryCount = 50
+        ReDim SharedState.Categories(SharedState.CategoryCount)        '項目を格納
+        SharedState.CategoryCount = 0
         Do Until sr.EndOfStream = True
             ' Blank lines are counted too and give an entry with an empty name.
-            SharedState.ItemCount = SharedState.ItemCount + 1
-            If SharedState.ItemCount > UBound(SharedState.Pages) Then ReDim Preserve SharedState.Pages(SharedState.ItemCount)
+            SharedState.CategoryCount = SharedState.CategoryCount + 1
+            If SharedState.CategoryCount > UBound(SharedState.Categories) Then ReDim Preserve SharedState.Categories(SharedState.CategoryCount)
             s = sr.ReadLine()
             ss = Split(s, ",")
             j = UBound(ss)
@@ -181,11 +181,11 @@ Partial Public Class DrawingForm
 
                 Select Case k
                     Case 0
-                        SharedState.Pages(SharedState.ItemCount).Name = ti
+                        SharedState.Categories(SharedState.CategoryCount).Name = ti
                     Case 1
-                        SharedState.Pages(SharedState.ItemCount).Description = ti
+                        SharedState.Categories(SharedState.CategoryCount).DataFileName = ti
                     Case 2
-                        SharedState.Pages(SharedState.ItemCount).Code = ti
+                        SharedState.Categories(SharedState.CategoryCount).SavedRow = ti
 
                 End Select
 
@@ -193,14 +193,14 @@ Partial Public Class DrawingForm
             ti = ss(0)
         Loop
         sr.Close()
-        ' Cuts the array to ItemCount, keeping the unused index 0.
-        ReDim Preserve SharedState.Pages(SharedState.ItemCount)      '項目を格納
-        For i = 1 To SharedState.ItemCount
-            ti = SharedState.Pages(i).Name
+        ' Cuts the array to CategoryCount, keeping the unused index 0.
+        ReDim Preserve SharedState.Categories(SharedState.CategoryCount)      '項目を格納
+        For i = 1 To SharedState.CategoryCount
+            ti = SharedState.Categories(i).Name
 
             categoryList.Items.Add(ti)
         Next i
-        categoryCountLabel.Text = SharedState.ItemCount.ToString & " 種類"
+        categoryCountLabel.Text = SharedState.CategoryCount.ToString & " 種類"
 
     End Sub
 
@@ -261,66 +261,66 @@ Partial Public Class DrawingForm
         Dim h2 As Single = h / 2
         '前方上部点
         i = 0
-        SharedState.BoundsList(i).Left = -r * w + h2
-        SharedState.BoundsList(i).Top = theta * w + h2
-        SharedState.BoundsList(i).Width = r
-        SharedState.BoundsList(i).Height = -theta
+        SharedState.DrawingPoints(i).PreviewX = -r * w + h2
+        SharedState.DrawingPoints(i).PreviewY = theta * w + h2
+        SharedState.DrawingPoints(i).ExportX = r
+        SharedState.DrawingPoints(i).ExportY = -theta
 
         i = 1
 
-        SharedState.BoundsList(i).Left = h2
-        SharedState.BoundsList(i).Top = theta * w + h2
-        SharedState.BoundsList(i).Width = 0.0
-        SharedState.BoundsList(i).Height = -theta
+        SharedState.DrawingPoints(i).PreviewX = h2
+        SharedState.DrawingPoints(i).PreviewY = theta * w + h2
+        SharedState.DrawingPoints(i).ExportX = 0.0
+        SharedState.DrawingPoints(i).ExportY = -theta
 
         i = 2      '後上部点
 
-        SharedState.BoundsList(i).Left = r * w + h2
-        SharedState.BoundsList(i).Top = theta * w + h2
-        SharedState.BoundsList(i).Width = -r
-        SharedState.BoundsList(i).Height = -theta
+        SharedState.DrawingPoints(i).PreviewX = r * w + h2
+        SharedState.DrawingPoints(i).PreviewY = theta * w + h2
+        SharedState.DrawingPoints(i).ExportX = -r
+        SharedState.DrawingPoints(i).ExportY = -theta
 
         i = 3      '前下部点
 
-        SharedState.BoundsList(i).Left = -r * w + h2
-        SharedState.BoundsList(i).Top = h2
-        SharedState.BoundsList(i).Width = r
-        SharedState.BoundsList(i).Height = 0
+        SharedState.DrawingPoints(i).PreviewX = -r * w + h2
+        SharedState.DrawingPoints(i).PreviewY = h2
+        SharedState.DrawingPoints(i).ExportX = r
+        SharedState.DrawingPoints(i).ExportY = 0
 
         i = 4      '後下部点
 
-        SharedState.BoundsList(i).Left = h2
-        SharedState.BoundsList(i).Top = h2
-        SharedState.BoundsList(i).Width = 0.0
-        SharedState.BoundsList(i).Height = 0
+        SharedState.DrawingPoints(i).PreviewX = h2
+        SharedState.DrawingPoints(i).PreviewY = h2
+        SharedState.DrawingPoints(i).ExportX = 0.0
+        SharedState.DrawingPoints(i).ExportY = 0
 
         i = 5      '後最上部点
 
-        SharedState.BoundsList(i).Left = r * w + h2
-        SharedState.BoundsList(i).Top = h2
-        SharedState.BoundsList(i).Width = -r
-        SharedState.BoundsList(i).Height = 0
+        SharedState.DrawingPoints(i).PreviewX = r * w + h2
+        SharedState.DrawingPoints(i).PreviewY = h2
+        SharedState.DrawingPoints(i).ExportX = -r
+        SharedState.DrawingPoints(i).ExportY = 0
 
         i = 6      '前左上部点
 
-        SharedState.BoundsList(i).Left = -r * w + h2
-        SharedState.BoundsList(i).Top = -theta * w + h2
-        SharedState.BoundsList(i).Width = r
-        SharedState.BoundsList(i).Height = theta
+        SharedState.DrawingPoints(i).PreviewX = -r * w + h2
+        SharedState.DrawingPoints(i).PreviewY = -theta * w + h2
+        SharedState.DrawingPoints(i).ExportX = r
+        SharedState.DrawingPoints(i).ExportY = theta
 
         i = 7      '後左上部点
 
-        SharedState.BoundsList(i).Left = h2
-        SharedState.BoundsList(i).Top = -theta * w + h2
-        SharedState.BoundsList(i).Width = 0.0
-        SharedState.BoundsList(i).Height = theta
+        SharedState.DrawingPoints(i).PreviewX = h2
+        SharedState.DrawingPoints(i).PreviewY = -theta * w + h2
+        SharedState.DrawingPoints(i).ExportX = 0.0
+        SharedState.DrawingPoints(i).ExportY = theta
 
         i = 8      '後左最上部点
 
-        SharedState.BoundsList(i).Left = r * w + h2
-        SharedState.BoundsList(i).Top = -theta * w + h2
-        SharedState.BoundsList(i).Width = -r
-        SharedState.BoundsList(i).Height = theta
+        SharedState.DrawingPoints(i).PreviewX = r * w + h2
+        SharedState.DrawingPoints(i).PreviewY = -theta * w + h2
+        SharedState.DrawingPoints(i).ExportX = -r
+        SharedState.DrawingPoints(i).ExportY = theta
 
     End Sub
 End Class

@@ -10,7 +10,7 @@ Module SharedState
     Public OutputFolder As String = ""
     Public TemplateFolder As String = ""
     Public InstallFolder As String
-    Public LastMessage As String
+    Public DataFilePath As String
     Public DrawMode As String = ""
     Public HeadMark As String = ""
     Public Scale As Single = 0.0
@@ -25,52 +25,52 @@ Module SharedState
     Public ReturnMode As String
     Public LastAction As String
     Public ExportCount As Integer
-    Public ItemCount As Integer
-    Public SelectionIndex As Integer
-    Public PageTotal As Integer
+    Public CategoryCount As Integer
+    Public OrderIndex As Integer
+    Public OrderedCategoryCount As Integer
     Public Structure PartRecord
         Public Name As String
-        Public Description As String
-        Public Code As String
+        Public DataFileName As String
+        Public SavedRow As String
     End Structure
     ''' <summary>
     ''' The code shown fills and writes these arrays from index 1.
     ''' </summary>
-    Public Pages() As PartRecord
-    Public PagesSource() As PartRecord
-    Public PagesCache() As PartRecord
-    Public Structure ScreenBounds
-        Public Left As Single
-        Public Top As Single
-        Public Width As Single
-        Public Height As Single
+    Public Categories() As PartRecord
+    Public OrderedCategories() As PartRecord
+    Public CategorySwap() As PartRecord
+    Public Structure DrawingPoint
+        Public PreviewX As Single
+        Public PreviewY As Single
+        Public ExportX As Single
+        Public ExportY As Single
     End Structure
     ''' <summary>
     ''' VB upper bounds are inclusive, so this holds nine entries, 0 to 8.
     ''' </summary>
-    Public BoundsList(8) As ScreenBounds
+    Public DrawingPoints(8) As DrawingPoint
     Public Spacing As Single
     Public PointIndex As Integer
     Public OffsetX As Single
     Public OffsetY As Single
     Public EntryCount As Integer
     Public Structure DrawingEntry
-        Public Layer As String
-        Public ColorCode As String
-        Public LineType As String
+        Public KindName As String
+        Public Mark As String
+        Public Size As String
         Public Weight As Single
-        Public Label As String
-        Public Caption As String
-        Public StartX As Single
-        Public StartY As Single
-        Public Length As Single
+        Public SortKey As String
+        Public WeightUnit As String
+        Public FilletRadius As Single
+        Public EdgeRadius As Single
+        Public FlangeThickness As Single
     End Structure
     Public Entries() As DrawingEntry
-    Public EntriesSource() As DrawingEntry
-    Public SourceIndex As Integer
-    Public TargetIndex As Integer
-    Public RowCount As Integer
-    Public ColumnCount As Integer
+    Public BhEntries() As DrawingEntry
+    Public BhLastIndex As Integer
+    Public BhIndex As Integer
+    Public CategoryNumber As Integer
+    Public SectionNumber As Integer
     Public TempLines() As String
     Public TempLineCount As Short
     Public ReservedHandle As Object
@@ -103,7 +103,7 @@ Module SharedState
     Public EndX As Single
     Public StartY As Single
     Public EndY As Single
-    Public HeaderText As String
+    Public SizeText As String
     Public FooterText As String
     Public EntityKind As String
     Public PaperName As String
@@ -183,8 +183,8 @@ Module ExportWriter
                         Select Case LineLabel
                             Case "中心線の1本目"
                                 If DrawSetting = "作図する" Then
-                                    ' The first centre line writes its line type and colour before its
-                                    ' coordinates.
+                                    ' The first centre line writes its line type and colour before
+                                    ' its coordinates.
                                     PrintLine(FileNumber, "lt" + CenterLineType)
                                     PrintLine(FileNumber, "lc" + ColorCode)
                                     PrintLine(FileNumber, lineText)

@@ -105,11 +105,11 @@ Public Class JwwOutputTests
         Try
             f.BuildPointTable(2, 50, 30, 15)
             For i As Integer = 0 To 8
-                Dim p As SharedState.ScreenBounds = SharedState.BoundsList(i)
-                Assert.Equal({30.0F, 0.0F, -30.0F}(i Mod 3), p.Width)
-                Assert.Equal({-50.0F, 0.0F, 50.0F}(i \ 3), p.Height)
-                Assert.Equal(-p.Width * 2 + 7.5F, p.Left)
-                Assert.Equal(-p.Height * 2 + 7.5F, p.Top)
+                Dim p As SharedState.DrawingPoint = SharedState.DrawingPoints(i)
+                Assert.Equal({30.0F, 0.0F, -30.0F}(i Mod 3), p.ExportX)
+                Assert.Equal({-50.0F, 0.0F, 50.0F}(i \ 3), p.ExportY)
+                Assert.Equal(-p.ExportX * 2 + 7.5F, p.PreviewX)
+                Assert.Equal(-p.ExportY * 2 + 7.5F, p.PreviewY)
             Next
         Finally
             CloseForm(f)

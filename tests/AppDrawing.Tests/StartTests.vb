@@ -12,7 +12,7 @@ Public Class StartTests
             Assert.Equal("12 種類", f.categoryCountLabel.Text)
             Assert.Equal("L", f.categoryList.SelectedItem)
             Assert.Equal(1, f.sectionList.SelectedIndex)
-            Assert.Equal("65x65x6", SharedState.HeaderText)
+            Assert.Equal("65x65x6", SharedState.SizeText)
             Assert.Equal(Color.Red.ToArgb(), f.previewPicture.BackColor.ToArgb())
             Assert.False(f.useJwwLineAttrCheck.Checked)
             Assert.Equal(New String() {"lt3", "lc4", "hp1   100 200"}, ReadLines("JWC_TEMP.txt"))
