@@ -75,10 +75,10 @@ Partial Public Class DrawingForm
 		Moto4 = moto01 / 2
 		Moto5 = moto02 / 2
 		
-		SharedState.Spacing = 15
+		SharedState.MarkerSize = 15
 		
-		' This call comes after the scale and Spacing are set, since it receives both.
-		Call BuildPointTable(SharedState.DrawingScale, Moto4, Moto5, SharedState.Spacing)
+		' This call comes after the scale and MarkerSize are set, since it receives both.
+		Call BuildPointTable(SharedState.DrawingScale, Moto4, Moto5, SharedState.MarkerSize)
 		
 		' The drawing code mirrors with "* -1", which reflects about zero, not about OriginX or
 		' OriginY. Lines and outline stay centred only while both are 0.

@@ -7,7 +7,7 @@ Partial Public Class DrawingForm
     ''' Draws the four flange corner arcs. Every coordinate is scaled by DrawingScale. The
     ''' arguments are late-bound Objects, so they must convert to numbers.
     ''' </summary>
-    Private Sub DrawFlangeArcsA(ByVal xShift As Object, ByVal yShift As Object, ByVal baseX As Object, ByVal outerRadius As Object, ByVal innerRadius As Object, ByVal baseY As Object, ByVal innerStep As Object, ByVal outerStep As Object, ByVal outerDepth As Object, ByVal innerDepth As Object)
+    Private Sub DrawFlangeArcs(ByVal xShift As Object, ByVal yShift As Object, ByVal baseX As Object, ByVal outerRadius As Object, ByVal innerRadius As Object, ByVal baseY As Object, ByVal innerStep As Object, ByVal outerStep As Object, ByVal outerDepth As Object, ByVal innerDepth As Object)
 
         '線1
         SharedState.EntityKind = "円弧"
@@ -54,12 +54,12 @@ Partial Public Class DrawingForm
 
     End Sub
 
-    Private Sub DrawFlangeArcsB(ByVal xShift As Object, ByVal yShift As Object, ByVal baseX As Object, ByVal outerRadius As Object, ByVal innerRadius As Object, ByVal baseY As Object, ByVal innerStep As Object, ByVal outerStep As Object, ByVal outerDepth As Object, ByVal innerDepth As Object)
+    Private Sub DrawFlippedFlangeArcs(ByVal xShift As Object, ByVal yShift As Object, ByVal baseX As Object, ByVal outerRadius As Object, ByVal innerRadius As Object, ByVal baseY As Object, ByVal innerStep As Object, ByVal outerStep As Object, ByVal outerDepth As Object, ByVal innerDepth As Object)
 
         '線1
         SharedState.EntityKind = "円弧"
 
-        ' This mirrors DrawFlangeArcsA about OriginX: baseX and xShift change sign, and the start
+        ' This mirrors DrawFlangeArcs about OriginX: baseX and xShift change sign, and the start
         ' angles swap sides to match.
         SharedState.ArcCenterX = (SharedState.OriginX + baseX - xShift) * SharedState.DrawingScale
         SharedState.ArcCenterY = (SharedState.OriginY - yShift + baseY + outerDepth + outerStep - outerRadius) * SharedState.DrawingScale
@@ -390,7 +390,7 @@ Partial Public Class DrawingForm
         headMarkLabel.Text = "今選択中の部材の頭ﾏｰｸ=" & SharedState.HeadMark
 
         'info_Fileのパス
-        path = SharedState.TemplateFolder & "\" & SharedState.Categories(l1).DataFileName
+        path = SharedState.CatalogueFolder & "\" & SharedState.Categories(l1).DataFileName
 
         ' Catalog files are read as Shift_JIS text with comma-separated fields.
         sr = New StreamReader(path, System.Text.Encoding.GetEncoding("Shift_JIS"))
@@ -493,12 +493,12 @@ Partial Public Class DrawingForm
         SharedState.ArcCenterX = SharedState.DrawingPoints(SharedState.PointIndex).PreviewX
         SharedState.ArcCenterY = SharedState.DrawingPoints(SharedState.PointIndex).PreviewY
 
-        SharedState.ArcRadius = SharedState.Spacing
+        SharedState.ArcRadius = SharedState.MarkerSize
         SharedState.ArcStartAngle = 0
         SharedState.ArcEndAngle = 360
 
         ' The pen is set before AlignPartWithOffset, which renders the entity.
-        SharedState.CurrentPen = New Pen(SharedState.ArcColor, 1)
+        SharedState.CurrentPen = New Pen(SharedState.PointColor, 1)
         AlignPartWithOffset()
 
     End Sub

@@ -27,7 +27,7 @@ Partial Public Class DrawingForm
         TEMP_READ = FreeFile()
         Dim FILEN As String
 
-        FILEN = SharedState.OutputFolder + "\諸条件2.DAT"
+        FILEN = SharedState.SettingsFolder + "\諸条件2.DAT"
         ' The whole file is read and closed before it is reopened for Output below, because
         ' opening for Output empties it.
         FileOpen(TEMP_READ, FILEN, OpenMode.Input)
@@ -50,7 +50,7 @@ Partial Public Class DrawingForm
         '***************************************************
 
         K1 = FreeFile()
-        FILEN = SharedState.OutputFolder + "\諸条件2.DAT"
+        FILEN = SharedState.SettingsFolder + "\諸条件2.DAT"
 
         FileOpen(K1, FILEN, OpenMode.Output)
 
@@ -112,14 +112,14 @@ Partial Public Class DrawingForm
         bcol = ColorTranslator.ToWin32(SharedState.BackColor) '背景色
         icol = ColorTranslator.ToWin32(SharedState.CenterLineColor)
         ccol = ColorTranslator.ToWin32(SharedState.NormalLineColor)
-        scol = ColorTranslator.ToWin32(SharedState.ArcColor)
+        scol = ColorTranslator.ToWin32(SharedState.PointColor)
 
         TEMP_READ = FreeFile()
         Dim FILEN As String
 
         ' Reads then rewrites the same file so comment lines and key names survive and only
         ' the values change.
-        FILEN = SharedState.OutputFolder + "\諸条件.DAT"
+        FILEN = SharedState.SettingsFolder + "\諸条件.DAT"
 
         FileOpen(TEMP_READ, FILEN, OpenMode.Input)
         TEMP = 0
@@ -139,7 +139,7 @@ Partial Public Class DrawingForm
         '***************************************************
 
         Y1 = FreeFile()
-        FILEN = SharedState.OutputFolder + "\諸条件.DAT"
+        FILEN = SharedState.SettingsFolder + "\諸条件.DAT"
 
         FileOpen(Y1, FILEN, OpenMode.Output)
 
@@ -265,7 +265,7 @@ Partial Public Class DrawingForm
                 ' is only redrawn.
                 Select Case SharedState.InvertMode
                     Case "製品と同時に反転"
-                        Call SwapFaceMappingA()
+                        Call SwapPointRows()
                 End Select
                 RefreshCanvas()
                 SharedState.UpDownState = "上動作中"
@@ -280,7 +280,7 @@ Partial Public Class DrawingForm
             If SharedState.StartupStatus = "起動完了" And SharedState.UpDownMode = "反転" Then
                 Select Case SharedState.InvertMode
                     Case "製品と同時に反転"
-                        Call SwapFaceMappingA()
+                        Call SwapPointRows()
                 End Select
                 RefreshCanvas()
                 SharedState.UpDownState = "下動作中"
@@ -296,7 +296,7 @@ Partial Public Class DrawingForm
             If SharedState.StartupStatus = "起動完了" And SharedState.LeftRightMode = "通常" Then
                 Select Case SharedState.InvertMode
                     Case "製品と同時に反転"
-                        Call SwapFaceMappingB()
+                        Call SwapPointColumns()
 
                 End Select
                 RefreshCanvas()
@@ -312,7 +312,7 @@ Partial Public Class DrawingForm
             If SharedState.StartupStatus = "起動完了" And SharedState.LeftRightMode = "反転" Then
                 Select Case SharedState.InvertMode
                     Case "製品と同時に反転"
-                        Call SwapFaceMappingB()
+                        Call SwapPointColumns()
                 End Select
                 RefreshCanvas()
                 SharedState.LeftRightState = "下動作中"
@@ -323,7 +323,7 @@ Partial Public Class DrawingForm
     ''' With PointIndex read as row*3+column on a 3x3 grid, this swaps row 0 and row 2 (for
     ''' example 1 becomes 7); 3, 4 and 5 stay put, and two calls restore the value.
     ''' </summary>
-    Private Sub SwapFaceMappingA()
+    Private Sub SwapPointRows()
         Select Case SharedState.PointIndex
             Case 0
                 SharedState.PointIndex = 6
@@ -344,7 +344,7 @@ Partial Public Class DrawingForm
     ''' Swaps column 0 and column 2 of the same 3x3 grid (for example 3 becomes 5); 1, 4 and 7
     ''' stay put, and two calls restore the value.
     ''' </summary>
-    Private Sub SwapFaceMappingB()
+    Private Sub SwapPointColumns()
         Select Case SharedState.PointIndex
             Case 0
                 SharedState.PointIndex = 2
@@ -374,7 +374,7 @@ Partial Public Class DrawingForm
         Dim str As String = ""
         J1 = FreeFile()
         Dim FILEN As String
-        FILEN = SharedState.OutputFolder + "\諸条件2.DAT"
+        FILEN = SharedState.SettingsFolder + "\諸条件2.DAT"
         FileOpen(J1, FILEN, OpenMode.Input)
         TEMP = 0
 
@@ -414,9 +414,9 @@ SALOOP:
         centerStyle1Radio.Checked = True
         flipWithProductRadio.Checked = True
         wrapNextFaceRadio.Checked = True '反転後の折り返し条件
-        SharedState.ChosenLineColor = CStr(6)
+        SharedState.ChosenLineColor = "6"
         lineColorCombo.Text = SharedState.ChosenLineColor
-        SharedState.ChosenLineType = CStr(1)
+        SharedState.ChosenLineType = "1"
         lineTypeCombo.Text = SharedState.ChosenLineType
         SharedState.PaintFlag = SharedState.PaintFlag
 SALOOP1:
@@ -442,7 +442,7 @@ SALOOP1:
         Dim str As String = ""
         J1 = FreeFile()
         Dim FILEN As String
-        FILEN = SharedState.OutputFolder + "\諸条件.DAT"
+        FILEN = SharedState.SettingsFolder + "\諸条件.DAT"
         FileOpen(J1, FILEN, OpenMode.Input)
         TEMP = 0
 
@@ -504,7 +504,7 @@ SALOOP:
         SharedState.BackColor = ColorTranslator.FromWin32(CInt(bcol))
         SharedState.CenterLineColor = ColorTranslator.FromWin32(CInt(icol))
         SharedState.NormalLineColor = ColorTranslator.FromWin32(CInt(ccol))
-        SharedState.ArcColor = ColorTranslator.FromWin32(CInt(scol))
+        SharedState.PointColor = ColorTranslator.FromWin32(CInt(scol))
         previewPicture.BackColor = SharedState.BackColor
         settingsPicture.BackColor = SharedState.BackColor
         ' Each text setting must be exactly one of the listed values; any other value reaches

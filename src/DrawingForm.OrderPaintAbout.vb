@@ -49,7 +49,7 @@ Partial Public Class DrawingForm
         Dim filename As String
         Dim note_print As String = ""
         Dim s2 As String = "" : Dim s3 As String = "" : Dim lstr As Short = 0
-        filename = OutputFolder + "\" + "ｻﾌﾞﾏｽﾀｰ.DAT"
+        filename = SettingsFolder + "\" + "ｻﾌﾞﾏｽﾀｰ.DAT"
         Dim outfl As Integer
         outfl = FreeFile()
         FileOpen(
@@ -185,7 +185,7 @@ Partial Public Class DrawingForm
         c12_y_cent = OriginY - t12_t / 2
         txb99_rad = 0
         txb99_angle = 360
-        CurrentPen = New System.Drawing.Pen(ArcColor, 1)
+        CurrentPen = New System.Drawing.Pen(PointColor, 1)
         ' The last argument is a sweep, not an end angle, so 0 and 360 draw a full circle.
         PaintGraphics.DrawArc(CurrentPen, c12_x_cent, c12_y_cent, t12_t, t12_t, txb99_rad, txb99_angle)
     End Sub

@@ -54,10 +54,10 @@ Partial Public Class DrawingForm
         ' corner, which sits plate further in. Both sets of edges therefore end at the same
         ' coordinate, -hy1 + hy2.
         hy2 = 1.5 * plate + plate
-        SharedState.Spacing = 15
-        ' BuildPointTable receives the final scale and Spacing, so both must be set before
+        SharedState.MarkerSize = 15
+        ' BuildPointTable receives the final scale and MarkerSize, so both must be set before
         ' this call.
-        BuildPointTable(SharedState.DrawingScale, hx1, hy1, SharedState.Spacing)
+        BuildPointTable(SharedState.DrawingScale, hx1, hy1, SharedState.MarkerSize)
         ' Origin is reset to 0 after BuildPointTable and before any coordinate is set. The
         ' "StartX * -1" and "StartY * -1" mirrors below give symmetric lines only while both
         ' origins are 0.
@@ -232,8 +232,8 @@ Partial Public Class DrawingForm
         hy1 = branchSize / 2
         hx2 = 1.5 * plate
         hy2 = 1.5 * plate + plate
-        SharedState.Spacing = 15
-        BuildPointTable(SharedState.DrawingScale, hx1, hy1, SharedState.Spacing)
+        SharedState.MarkerSize = 15
+        BuildPointTable(SharedState.DrawingScale, hx1, hy1, SharedState.MarkerSize)
         SharedState.OriginX = 0
         SharedState.OriginY = 0
         SharedState.LineLabel = "中心線の1本目"
@@ -354,8 +354,8 @@ Partial Public Class DrawingForm
         hx1 = mainSize / 2
         hy1 = branchSize / 2
         halfWeb = webSize / 2
-        SharedState.Spacing = 15
-        BuildPointTable(SharedState.DrawingScale, hx1, hy1, SharedState.Spacing)
+        SharedState.MarkerSize = 15
+        BuildPointTable(SharedState.DrawingScale, hx1, hy1, SharedState.MarkerSize)
         SharedState.OriginX = 0
         SharedState.OriginY = 0
         SharedState.LineLabel = "中心線の1本目"
@@ -507,8 +507,8 @@ Partial Public Class DrawingForm
                 hy2 = 3.5 * plate
                 hx2 = hy2 - plate
         End Select
-        SharedState.Spacing = 15
-        BuildPointTable(SharedState.DrawingScale, hx1, hy1, SharedState.Spacing)
+        SharedState.MarkerSize = 15
+        BuildPointTable(SharedState.DrawingScale, hx1, hy1, SharedState.MarkerSize)
         SharedState.OriginX = 0
         SharedState.OriginY = 0
         SharedState.LineLabel = "中心線の1本目"
@@ -643,8 +643,8 @@ Partial Public Class DrawingForm
         plateWidth = Val(arrext(0))
         hx1 = plateLength / 2
         hy1 = plateWidth / 2
-        SharedState.Spacing = 15
-        BuildPointTable(SharedState.DrawingScale, hx1, hy1, SharedState.Spacing)
+        SharedState.MarkerSize = 15
+        BuildPointTable(SharedState.DrawingScale, hx1, hy1, SharedState.MarkerSize)
         SharedState.OriginX = 0
         SharedState.OriginY = 0
         SharedState.LineLabel = "中心線の1本目"
@@ -713,8 +713,8 @@ Partial Public Class DrawingForm
         thickness = Val(arrext(1))                                             '板厚
         hx1 = outerSize / 2
         hy1 = diameterY / 2
-        SharedState.Spacing = 15
-        BuildPointTable(SharedState.DrawingScale, hx1, hy1, SharedState.Spacing)
+        SharedState.MarkerSize = 15
+        BuildPointTable(SharedState.DrawingScale, hx1, hy1, SharedState.MarkerSize)
         SharedState.OriginX = 0
         SharedState.OriginY = 0
         SharedState.LineLabel = "中心線の1本目"
@@ -799,8 +799,8 @@ Partial Public Class DrawingForm
         diameterY = outerSize
         hx1 = outerSize / 2
         hy1 = diameterY / 2
-        SharedState.Spacing = 15
-        BuildPointTable(SharedState.DrawingScale, hx1, hy1, SharedState.Spacing)
+        SharedState.MarkerSize = 15
+        BuildPointTable(SharedState.DrawingScale, hx1, hy1, SharedState.MarkerSize)
         SharedState.OriginX = 0
         SharedState.OriginY = 0
         SharedState.LineLabel = "中心線の1本目"

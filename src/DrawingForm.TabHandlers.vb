@@ -391,7 +391,7 @@ Partial Public Class DrawingForm
         Dim as5 As Integer, as6 As Integer
         Dim sq As String, sr As String, ss As String, st As String, su As String, sv As String
         Dim sw As String, sx As String, sy As String
-        Dim fpu As String = SharedState.TemplateFolder + "\BH.DAT"
+        Dim fpu As String = SharedState.CatalogueFolder + "\BH.DAT"
         as5 = FreeFile()
         FileOpen(as5, fpu, OpenMode.Output)
         For as6 = 0 To SharedState.BhLastIndex
@@ -450,7 +450,7 @@ Partial Public Class DrawingForm
     Private Sub ApplyDefaultPointColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles drawPointDefaultButton.Click
         Dim an As Single
         an = Val("1.671168E+07")
-        SharedState.ArcColor = System.Drawing.ColorTranslator.FromWin32(an)
+        SharedState.PointColor = System.Drawing.ColorTranslator.FromWin32(an)
         settingsPicture.Refresh()
     End Sub
 
@@ -483,10 +483,10 @@ Partial Public Class DrawingForm
         End If
     End Sub
     Private Sub PickPointColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles drawPointChangeButton.Click
-        colorDialog.Color = SharedState.ArcColor
+        colorDialog.Color = SharedState.PointColor
         colorDialog.FullOpen = True
         If colorDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            SharedState.ArcColor = colorDialog.Color '新しく設定された色
+            SharedState.PointColor = colorDialog.Color '新しく設定された色
             settingsPicture.Refresh()
         End If
     End Sub
@@ -549,7 +549,7 @@ Partial Public Class DrawingForm
         ' Throws when there are no pages, because index 0 must exist.
         orderList.SelectedIndex = 0
         orderCountLabel.Text = SharedState.OrderedCategoryCount & " 種類"
-        SharedState.StatusText = "未実施"
+        SharedState.OrderEditState = "未実施"
 
     End Sub
     Private Sub OnItemIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles orderList.SelectedIndexChanged
@@ -595,7 +595,7 @@ Partial Public Class DrawingForm
             Next as3
             orderList.SelectedIndex = SharedState.OrderIndex
             ' Marks that the order of the types has been changed.
-            SharedState.StatusText = "変更"
+            SharedState.OrderEditState = "変更"
         End If
         ReDim SharedState.CategorySwap(0)
     End Sub
@@ -623,7 +623,7 @@ Partial Public Class DrawingForm
                 orderList.Items.Add(as1)
             Next as3
             orderList.SelectedIndex = SharedState.OrderIndex
-            SharedState.StatusText = "変更"
+            SharedState.OrderEditState = "変更"
         End If
         ReDim SharedState.CategorySwap(0)
     End Sub

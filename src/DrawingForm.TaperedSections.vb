@@ -236,12 +236,12 @@ Partial Public Class DrawingForm
         e1 = (flangeOverhang - d1) * Math.Tan(SharedState.LineWidth * (Math.PI / 180))
         f1 = (flangeOverhang - b1) * Math.Tan(SharedState.LineWidth * (Math.PI / 180))
 
-        ' DrawingScale and Spacing must both be set before BuildPointTable, which takes them as
+        ' DrawingScale and MarkerSize must both be set before BuildPointTable, which takes them as
         ' arguments.
-        SharedState.Spacing = 15
+        SharedState.MarkerSize = 15
 
         '--------------------------------------------
-        Call BuildPointTable(SharedState.DrawingScale, halfHeight, halfWidth, SharedState.Spacing)
+        Call BuildPointTable(SharedState.DrawingScale, halfHeight, halfWidth, SharedState.MarkerSize)
         '--------------------------------------------
 
         '　原点
@@ -520,10 +520,10 @@ Partial Public Class DrawingForm
         e1 = (flangeOverhang - d1) * Math.Tan(SharedState.LineWidth * (Math.PI / 180))
         f1 = (flangeOverhang - b1) * Math.Tan(SharedState.LineWidth * (Math.PI / 180))
 
-        SharedState.Spacing = 15
+        SharedState.MarkerSize = 15
 
         '--------------------------------------------
-        Call BuildPointTable(SharedState.DrawingScale, halfHeight, halfWidth, SharedState.Spacing)
+        Call BuildPointTable(SharedState.DrawingScale, halfHeight, halfWidth, SharedState.MarkerSize)
         '--------------------------------------------
 
         '　原点
@@ -637,9 +637,9 @@ Partial Public Class DrawingForm
             Case "通常"
                 ' Both helpers take the same arguments in the same order, so a change to one
                 ' signature needs the other changed too.
-                DrawFlangeArcsA(webThickness, halfHeight, halfWidth, filletRadius, edgeRadius, flangeThickness, a1, c1, e1, f1)
+                DrawFlangeArcs(webThickness, halfHeight, halfWidth, filletRadius, edgeRadius, flangeThickness, a1, c1, e1, f1)
             Case "反転"
-                DrawFlangeArcsB(webThickness, halfHeight, halfWidth, filletRadius, edgeRadius, flangeThickness, a1, c1, e1, f1)
+                DrawFlippedFlangeArcs(webThickness, halfHeight, halfWidth, filletRadius, edgeRadius, flangeThickness, a1, c1, e1, f1)
         End Select
 
     End Sub

@@ -26,8 +26,8 @@ Partial Public Class DrawingForm
         ' Based on the working directory, not the executable's folder, so the data files are found
         ' only when the tool is started from its data folder.
         SharedState.DataFolder = System.IO.Directory.GetCurrentDirectory
-        SharedState.OutputFolder = SharedState.DataFolder & "\諸設定"
-        SharedState.TemplateFolder = SharedState.DataFolder & "\Mstdr"
+        SharedState.SettingsFolder = SharedState.DataFolder & "\諸設定"
+        SharedState.CatalogueFolder = SharedState.DataFolder & "\Mstdr"
 
         SharedState.VersionText = "2013年0117版"
         ' The folders must be set before these loads. categoryList must be filled here before
@@ -91,7 +91,7 @@ Partial Public Class DrawingForm
         Dim ti As String
         Dim sr As System.IO.StreamReader
 
-        SharedState.DataFilePath = SharedState.TemplateFolder & "\BH.DAT"
+        SharedState.DataFilePath = SharedState.CatalogueFolder & "\BH.DAT"
         sr = New System.IO.StreamReader(SharedState.DataFilePath, System.Text.Encoding.GetEncoding("Shift_JIS"))
         ' Room for 501 records (0 to 500), grown by one for each record past them.
         SharedState.BhLastIndex = 500
@@ -161,7 +161,7 @@ Partial Public Class DrawingForm
         Dim sr As System.IO.StreamReader
 
         Const baseFile As String = "ｻﾌﾞﾏｽﾀｰ.DAT"
-        SharedState.DataFilePath = SharedState.OutputFolder & "\" & baseFile
+        SharedState.DataFilePath = SharedState.SettingsFolder & "\" & baseFile
         sr = New System.IO.StreamReader(SharedState.DataFilePath, System.Text.Encoding.GetEncoding("Shift_JIS"))
         ' Room for 50 categories, grown by one for each past them. Index 0 stays unused because
         ' entries start at 1.

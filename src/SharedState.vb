@@ -7,8 +7,8 @@ Imports System.Math
 ''' </summary>
 Module SharedState
     Public DataFolder As String = ""
-    Public OutputFolder As String = ""
-    Public TemplateFolder As String = ""
+    Public SettingsFolder As String = ""
+    Public CatalogueFolder As String = ""
     Public InstallFolder As String
     Public DataFilePath As String
     Public DrawMode As String = ""
@@ -18,7 +18,7 @@ Module SharedState
     Public OriginX As Integer
     Public OriginY As Integer
     Public PaintFlag As Integer
-    Public StatusText As String = ""
+    Public OrderEditState As String = ""
     Public LeftRightState As String
     Public UpDownState As String
     Public InvertMode As String
@@ -49,7 +49,7 @@ Module SharedState
     ''' VB upper bounds are inclusive, so this holds nine entries, 0 to 8.
     ''' </summary>
     Public DrawingPoints(8) As DrawingPoint
-    Public Spacing As Single
+    Public MarkerSize As Single
     Public PointIndex As Integer
     Public OffsetX As Single
     Public OffsetY As Single
@@ -124,7 +124,7 @@ Module SharedState
     Public BackColor As Color
     Public CenterLineColor As Color
     Public NormalLineColor As Color
-    Public ArcColor As Color
+    Public PointColor As Color
     Public LineWidth As Single
 End Module
 

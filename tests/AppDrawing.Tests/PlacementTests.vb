@@ -17,7 +17,7 @@ Public Class PlacementTests
                 Assert.True(Pixels(b, SharedState.NormalLineColor) > 100, name & " outline")
                 Assert.True(Pixels(b, SharedState.CenterLineColor) > 50, name & " centre lines")
                 Dim outline As Rectangle = Bounds(b, SharedState.NormalLineColor)
-                Dim marker As Rectangle = Bounds(b, SharedState.ArcColor)
+                Dim marker As Rectangle = Bounds(b, SharedState.PointColor)
                 Assert.InRange(marker.Left + marker.Width \ 2 - outline.Left, -2, 2)
                 Assert.InRange(marker.Top + marker.Height \ 2 - outline.Top, -2, 2)
             Next
