@@ -112,18 +112,18 @@ Partial Public Class DrawingForm
 			Case "通常" '段落ちの種類（通常なら１、反転で２）
 				Select Case SharedState.LeftRightMode
 					Case "通常" '段落ちの種類（通常なら１、反転で２）
-						Call DrawStandardEdges(moto01, moto02, Moto1, Moto4, Moto5, Moto3, Moto2) '通常
+						Call DrawAngleEdges(moto01, moto02, Moto1, Moto4, Moto5, Moto3, Moto2) '通常
 						
 					Case "反転" '段落ちの種類（通常なら１、反転で２）
-						Call DrawFlippedEdges(moto01, moto02, Moto1, Moto4, Moto5, Moto3, Moto2) '段落ちの鋼管の位置が幅に関係しない場合
+						Call DrawAngleEdgesFlippedLeftRight(moto01, moto02, Moto1, Moto4, Moto5, Moto3, Moto2) '段落ちの鋼管の位置が幅に関係しない場合
 				End Select
 			Case "反転" '段落ちの種類（通常なら１、反転で２）
 				Select Case SharedState.LeftRightMode
 					Case "通常" '段落ちの種類（通常なら１、反転で２）
-						Call DrawBendLeft(moto01, moto02, Moto1, Moto4, Moto5, Moto3, Moto2) '通常
+						Call DrawAngleEdgesFlippedUpDown(moto01, moto02, Moto1, Moto4, Moto5, Moto3, Moto2) '通常
 						
 					Case "反転" '段落ちの種類（通常なら１、反転で２）
-						Call DrawBendRight(moto01, moto02, Moto1, Moto4, Moto5, Moto3, Moto2) '段落ちの鋼管の位置が幅に関係しない場合
+						Call DrawAngleEdgesFlippedBoth(moto01, moto02, Moto1, Moto4, Moto5, Moto3, Moto2) '段落ちの鋼管の位置が幅に関係しない場合
 				End Select
 				
 		End Select
@@ -133,7 +133,7 @@ Partial Public Class DrawingForm
 	''' Draws six straight edges and three arcs around OriginX and OriginY. Each value is scaled by
 	''' DrawingScale before ApplyHeadMirror or AlignPartWithOffset receives it.
 	''' </summary>
-	Private Sub DrawStandardEdges(ByVal bh As Object, ByVal bw As Object, ByVal bt As Object, ByVal Moto4 As Object, ByVal Moto5 As Object, ByVal Moto3 As Object, ByVal Moto2 As Object)
+	Private Sub DrawAngleEdges(ByVal bh As Object, ByVal bw As Object, ByVal bt As Object, ByVal Moto4 As Object, ByVal Moto5 As Object, ByVal Moto3 As Object, ByVal Moto2 As Object)
 		'角が右の場合の通常
 		SharedState.CurrentPen = New Pen(SharedState.NormalLineColor, 1)
 		SharedState.EntityKind = "直線"
@@ -197,11 +197,11 @@ Partial Public Class DrawingForm
 		
 	End Sub
 	''' <summary>
-	''' This mirrors DrawStandardEdges across the vertical axis. Every x is negated (−Moto5 becomes
+	''' This mirrors DrawAngleEdges across the vertical axis. Every x is negated (−Moto5 becomes
 	''' +Moto5, +bt becomes −bt), every y is kept, and the arc angles are changed to match, so
 	''' change both routines together.
 	''' </summary>
-	Private Sub DrawFlippedEdges(ByVal bh As Object, ByVal bw As Object, ByVal bt As Object, ByVal Moto4 As Object, ByVal Moto5 As Object, ByVal Moto3 As Object, ByVal Moto2 As Object)
+	Private Sub DrawAngleEdgesFlippedLeftRight(ByVal bh As Object, ByVal bw As Object, ByVal bt As Object, ByVal Moto4 As Object, ByVal Moto5 As Object, ByVal Moto3 As Object, ByVal Moto2 As Object)
 		'角が右の場合の通常
 		SharedState.CurrentPen = New Pen(SharedState.NormalLineColor, 1)
 		SharedState.EntityKind = "直線"
@@ -264,6 +264,157 @@ Partial Public Class DrawingForm
 		SharedState.ArcEndAngle = 90
 		Call AlignPartWithOffset()
 		
+    End Sub
+
+    ''' <summary>
+    ''' Draws a bent-plate outline of six lines and three arcs about (OriginX, OriginY). halfWidth
+    ''' and halfHeight are half-extents, and thickness is the gap between outer and inner faces on
+    ''' both legs. The parameters are Object, so arithmetic on them is late bound and callers should
+    ''' pass numbers.
+    ''' </summary>
+    Private Sub DrawAngleEdgesFlippedUpDown(ByVal sectionHeight As Object, ByVal sectionWidth As Object, _
+                   ByVal thickness As Object, ByVal halfHeight As Object, _
+                   ByVal halfWidth As Object, ByVal edgeRadius As Object, _
+                   ByVal filletRadius As Object)
+
+        SharedState.CurrentPen = New Pen(SharedState.NormalLineColor, 1) : SharedState.EntityKind = "直線"
+        ' EndY = StartY * -1 gives (OriginY + halfHeight) * scale only while OriginY is 0, and the
+        ' same holds for EndX below.
+        SharedState.StartX = (SharedState.OriginX - halfWidth) * SharedState.DrawingScale : SharedState.EndX = SharedState.StartX
+        SharedState.StartY = (SharedState.OriginY - halfHeight) * SharedState.DrawingScale : SharedState.EndY = SharedState.StartY * -1
+        ApplyHeadMirror()
+
+        ' The inner face stops edgeRadius short of the top and filletRadius short of the inner
+        ' corner, so the arcs below close both gaps.
+        SharedState.StartX = (SharedState.OriginX - halfWidth + thickness) * SharedState.DrawingScale
+        SharedState.EndX = SharedState.StartX
+        SharedState.StartY = (SharedState.OriginY - halfHeight + edgeRadius) * SharedState.DrawingScale
+        SharedState.EndY = (SharedState.OriginY + halfHeight - thickness - filletRadius) * SharedState.DrawingScale
+        ApplyHeadMirror()
+
+        SharedState.StartX = (SharedState.OriginX - halfWidth) * SharedState.DrawingScale
+        ' The top edge stops at thickness - edgeRadius, so the arc centred at (-halfWidth +
+        ' thickness, -halfHeight) closes it.
+        SharedState.EndX = (SharedState.OriginX - halfWidth + (thickness - edgeRadius)) * SharedState.DrawingScale
+        SharedState.StartY = (SharedState.OriginY - halfHeight) * SharedState.DrawingScale
+        SharedState.EndY = SharedState.StartY
+        ApplyHeadMirror()
+
+        SharedState.StartX = (SharedState.OriginX - halfWidth + thickness + filletRadius) * SharedState.DrawingScale
+        SharedState.EndX = (SharedState.OriginX + halfWidth - edgeRadius) * SharedState.DrawingScale
+        SharedState.StartY = (SharedState.OriginY + halfHeight - thickness) * SharedState.DrawingScale
+        SharedState.EndY = SharedState.StartY
+        ApplyHeadMirror()
+
+        SharedState.StartX = (SharedState.OriginX - halfWidth) * SharedState.DrawingScale : SharedState.EndX = SharedState.StartX * -1
+        SharedState.StartY = (SharedState.OriginY + halfHeight) * SharedState.DrawingScale : SharedState.EndY = SharedState.StartY
+        ApplyHeadMirror()
+
+        SharedState.StartX = (SharedState.OriginX + halfWidth) * SharedState.DrawingScale
+        SharedState.EndX = SharedState.StartX
+        SharedState.StartY = (SharedState.OriginY + halfHeight) * SharedState.DrawingScale
+        ' The right end of the bottom leg rises thickness - edgeRadius, so the first arc closes
+        ' it.
+        SharedState.EndY = (SharedState.OriginY + halfHeight - (thickness - edgeRadius)) * SharedState.DrawingScale
+        ApplyHeadMirror()
+
+
+        ' Every arc passes twice its radius in ArcRadius, scaled like the lines, and keeps the
+        ' values from the lines above.
+        SharedState.EntityKind = "円弧"
+
+        SharedState.ArcCenterX = (SharedState.OriginX + halfWidth) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY + halfHeight - thickness) * SharedState.DrawingScale
+        SharedState.ArcRadius = edgeRadius * 2 * SharedState.DrawingScale
+        SharedState.ArcStartAngle = 270
+        SharedState.ArcEndAngle = 90
+        AlignPartWithOffset()
+
+        SharedState.ArcCenterX = (SharedState.OriginX - halfWidth + thickness) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY - halfHeight) * SharedState.DrawingScale
+        SharedState.ArcRadius = edgeRadius * 2 * SharedState.DrawingScale
+        SharedState.ArcStartAngle = 270
+        SharedState.ArcEndAngle = 90
+        AlignPartWithOffset()
+
+        ' This is the inside bend between the inner vertical and inner horizontal faces, both of
+        ' which stop filletRadius short of this centre.
+        SharedState.ArcCenterX = (SharedState.OriginX - halfWidth + thickness) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY + halfHeight - thickness) * SharedState.DrawingScale
+        SharedState.ArcRadius = filletRadius * 2 * SharedState.DrawingScale
+        SharedState.ArcStartAngle = 90
+        SharedState.ArcEndAngle = 90
+        AlignPartWithOffset()
+
+    End Sub
+
+    ''' <summary>
+    ''' Mirror image of DrawAngleEdgesFlippedUpDown about the vertical line through OriginX: X
+    ''' offsets change sign and the arc start angles change quadrant. A change to one outline needs
+    ''' the sign-flipped change in the other.
+    ''' </summary>
+    Private Sub DrawAngleEdgesFlippedBoth(ByVal sectionHeight As Object, ByVal sectionWidth As Object, _
+                   ByVal thickness As Object, ByVal halfHeight As Object, _
+                   ByVal halfWidth As Object, ByVal edgeRadius As Object, _
+                   ByVal filletRadius As Object)
+
+        SharedState.CurrentPen = New Pen(SharedState.NormalLineColor, 1) : SharedState.EntityKind = "直線"
+        SharedState.StartX = (SharedState.OriginX + halfWidth) * SharedState.DrawingScale : SharedState.EndX = SharedState.StartX
+        SharedState.StartY = (SharedState.OriginY - halfHeight) * SharedState.DrawingScale : SharedState.EndY = SharedState.StartY * -1
+        ApplyHeadMirror()
+
+        SharedState.StartX = (SharedState.OriginX + halfWidth - thickness) * SharedState.DrawingScale
+        SharedState.EndX = SharedState.StartX
+        SharedState.StartY = (SharedState.OriginY - halfHeight + edgeRadius) * SharedState.DrawingScale
+        SharedState.EndY = (SharedState.OriginY + halfHeight - thickness - filletRadius) * SharedState.DrawingScale
+        ApplyHeadMirror()
+
+        SharedState.StartX = (SharedState.OriginX + halfWidth) * SharedState.DrawingScale
+        SharedState.EndX = (SharedState.OriginX + halfWidth - (thickness - edgeRadius)) * SharedState.DrawingScale
+        SharedState.StartY = (SharedState.OriginY - halfHeight) * SharedState.DrawingScale
+        SharedState.EndY = SharedState.StartY
+        ApplyHeadMirror()
+
+        SharedState.StartX = (SharedState.OriginX + halfWidth - thickness - filletRadius) * SharedState.DrawingScale
+        SharedState.EndX = (SharedState.OriginX - halfWidth + edgeRadius) * SharedState.DrawingScale
+        SharedState.StartY = (SharedState.OriginY + halfHeight - thickness) * SharedState.DrawingScale
+        SharedState.EndY = SharedState.StartY
+        ApplyHeadMirror()
+
+        SharedState.StartX = (SharedState.OriginX - halfWidth) * SharedState.DrawingScale : SharedState.EndX = SharedState.StartX * -1
+        SharedState.StartY = (SharedState.OriginY + halfHeight) * SharedState.DrawingScale : SharedState.EndY = SharedState.StartY
+        ApplyHeadMirror()
+
+        SharedState.StartX = (SharedState.OriginX - halfWidth) * SharedState.DrawingScale
+        SharedState.EndX = SharedState.StartX
+        SharedState.StartY = (SharedState.OriginY + halfHeight) * SharedState.DrawingScale
+        SharedState.EndY = (SharedState.OriginY + halfHeight - (thickness - edgeRadius)) * SharedState.DrawingScale
+        ApplyHeadMirror()
+
+
+        SharedState.EntityKind = "円弧"
+
+        SharedState.ArcCenterX = (SharedState.OriginX - halfWidth) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY + halfHeight - thickness) * SharedState.DrawingScale
+        SharedState.ArcRadius = edgeRadius * 2 * SharedState.DrawingScale
+        SharedState.ArcStartAngle = 180
+        SharedState.ArcEndAngle = 90
+        AlignPartWithOffset()
+
+        SharedState.ArcCenterX = (SharedState.OriginX + halfWidth - thickness) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY - halfHeight) * SharedState.DrawingScale
+        SharedState.ArcRadius = edgeRadius * 2 * SharedState.DrawingScale
+        SharedState.ArcStartAngle = 180
+        SharedState.ArcEndAngle = 90
+        AlignPartWithOffset()
+
+        SharedState.ArcCenterX = (SharedState.OriginX + halfWidth - thickness) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY + halfHeight - thickness) * SharedState.DrawingScale
+        SharedState.ArcRadius = filletRadius * 2 * SharedState.DrawingScale
+        SharedState.ArcStartAngle = 0
+        SharedState.ArcEndAngle = 90
+        AlignPartWithOffset()
+
     End Sub
 
 End Class
