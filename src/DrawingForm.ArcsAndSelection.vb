@@ -7,27 +7,27 @@ Partial Public Class DrawingForm
     ''' Draws the four flange corner arcs. Every coordinate is scaled by DrawingScale. The
     ''' arguments are late-bound Objects, so they must convert to numbers.
     ''' </summary>
-    Private Sub DrawFlangeArcs(ByVal xShift As Object, ByVal yShift As Object, ByVal baseX As Object, ByVal outerRadius As Object, ByVal innerRadius As Object, ByVal baseY As Object, ByVal innerStep As Object, ByVal outerStep As Object, ByVal outerDepth As Object, ByVal innerDepth As Object)
+    Private Sub DrawFlangeArcs(ByVal webThickness As Object, ByVal halfHeight As Object, ByVal halfWidth As Object, ByVal filletRadius As Object, ByVal edgeRadius As Object, ByVal flangeThickness As Object, ByVal innerStep As Object, ByVal outerStep As Object, ByVal outerDepth As Object, ByVal innerDepth As Object)
 
         '線1
         SharedState.EntityKind = "円弧"
 
         ' This point is a corner, not the arc center. AlignPartWithQuadrants moves it by the
         ' radius in a direction set by the start angle.
-        SharedState.ArcCenterX = (SharedState.OriginX - baseX + xShift) * SharedState.DrawingScale
-        SharedState.ArcCenterY = (SharedState.OriginY - yShift + baseY + outerDepth + outerStep - outerRadius) * SharedState.DrawingScale
+        SharedState.ArcCenterX = (SharedState.OriginX - halfWidth + webThickness) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY - halfHeight + flangeThickness + outerDepth + outerStep - filletRadius) * SharedState.DrawingScale
 
         ' The radius is doubled on purpose, because AlignPartWithQuadrants halves it again in jww
         ' mode.
-        SharedState.ArcRadius = outerRadius * 2 * SharedState.DrawingScale
+        SharedState.ArcRadius = filletRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 180
         SharedState.ArcEndAngle = 90 - SharedState.LineWidth
 
         AlignPartWithQuadrants()
         '線2
-        SharedState.ArcCenterX = (SharedState.OriginX + baseX) * SharedState.DrawingScale
-        SharedState.ArcCenterY = (SharedState.OriginY - yShift + baseY - innerDepth - innerStep + innerRadius) * SharedState.DrawingScale
-        SharedState.ArcRadius = innerRadius * 2 * SharedState.DrawingScale
+        SharedState.ArcCenterX = (SharedState.OriginX + halfWidth) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY - halfHeight + flangeThickness - innerDepth - innerStep + edgeRadius) * SharedState.DrawingScale
+        SharedState.ArcRadius = edgeRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 0
         SharedState.ArcEndAngle = 90 - SharedState.LineWidth
 
@@ -35,18 +35,18 @@ Partial Public Class DrawingForm
         '線3
         SharedState.EntityKind = "円弧"
 
-        SharedState.ArcCenterX = (SharedState.OriginX - baseX + xShift) * SharedState.DrawingScale
-        SharedState.ArcCenterY = (SharedState.OriginY + yShift - baseY - outerDepth - outerStep + outerRadius) * SharedState.DrawingScale
-        SharedState.ArcRadius = outerRadius * 2 * SharedState.DrawingScale
+        SharedState.ArcCenterX = (SharedState.OriginX - halfWidth + webThickness) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY + halfHeight - flangeThickness - outerDepth - outerStep + filletRadius) * SharedState.DrawingScale
+        SharedState.ArcRadius = filletRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 90 + SharedState.LineWidth
         SharedState.ArcEndAngle = 82
 
         AlignPartWithQuadrants()
 
         '線4
-        SharedState.ArcCenterX = (SharedState.OriginX + baseX) * SharedState.DrawingScale
-        SharedState.ArcCenterY = (SharedState.OriginY + yShift - baseY + innerDepth + innerStep - innerRadius) * SharedState.DrawingScale
-        SharedState.ArcRadius = innerRadius * 2 * SharedState.DrawingScale
+        SharedState.ArcCenterX = (SharedState.OriginX + halfWidth) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY + halfHeight - flangeThickness + innerDepth + innerStep - edgeRadius) * SharedState.DrawingScale
+        SharedState.ArcRadius = edgeRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 270 + SharedState.LineWidth
         SharedState.ArcEndAngle = 82
 
@@ -54,24 +54,24 @@ Partial Public Class DrawingForm
 
     End Sub
 
-    Private Sub DrawFlippedFlangeArcs(ByVal xShift As Object, ByVal yShift As Object, ByVal baseX As Object, ByVal outerRadius As Object, ByVal innerRadius As Object, ByVal baseY As Object, ByVal innerStep As Object, ByVal outerStep As Object, ByVal outerDepth As Object, ByVal innerDepth As Object)
+    Private Sub DrawFlippedFlangeArcs(ByVal webThickness As Object, ByVal halfHeight As Object, ByVal halfWidth As Object, ByVal filletRadius As Object, ByVal edgeRadius As Object, ByVal flangeThickness As Object, ByVal innerStep As Object, ByVal outerStep As Object, ByVal outerDepth As Object, ByVal innerDepth As Object)
 
         '線1
         SharedState.EntityKind = "円弧"
 
-        ' This mirrors DrawFlangeArcs about OriginX: baseX and xShift change sign, and the start
-        ' angles swap sides to match.
-        SharedState.ArcCenterX = (SharedState.OriginX + baseX - xShift) * SharedState.DrawingScale
-        SharedState.ArcCenterY = (SharedState.OriginY - yShift + baseY + outerDepth + outerStep - outerRadius) * SharedState.DrawingScale
+        ' This mirrors DrawFlangeArcs about OriginX: halfWidth and webThickness change sign, and the
+        ' start angles swap sides to match.
+        SharedState.ArcCenterX = (SharedState.OriginX + halfWidth - webThickness) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY - halfHeight + flangeThickness + outerDepth + outerStep - filletRadius) * SharedState.DrawingScale
 
-        SharedState.ArcRadius = outerRadius * 2 * SharedState.DrawingScale
+        SharedState.ArcRadius = filletRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 270 + SharedState.LineWidth
         SharedState.ArcEndAngle = 82
         AlignPartWithQuadrants()
         '線2
-        SharedState.ArcCenterX = (SharedState.OriginX - baseX) * SharedState.DrawingScale
-        SharedState.ArcCenterY = (SharedState.OriginY - yShift + baseY - innerDepth - innerStep + innerRadius) * SharedState.DrawingScale
-        SharedState.ArcRadius = innerRadius * 2 * SharedState.DrawingScale
+        SharedState.ArcCenterX = (SharedState.OriginX - halfWidth) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY - halfHeight + flangeThickness - innerDepth - innerStep + edgeRadius) * SharedState.DrawingScale
+        SharedState.ArcRadius = edgeRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 90 + SharedState.LineWidth
         SharedState.ArcEndAngle = 82
 
@@ -79,18 +79,18 @@ Partial Public Class DrawingForm
         '線3
         SharedState.EntityKind = "円弧"
 
-        SharedState.ArcCenterX = (SharedState.OriginX + baseX - xShift) * SharedState.DrawingScale
-        SharedState.ArcCenterY = (SharedState.OriginY + yShift - baseY - outerDepth - outerStep + outerRadius) * SharedState.DrawingScale
-        SharedState.ArcRadius = outerRadius * 2 * SharedState.DrawingScale
+        SharedState.ArcCenterX = (SharedState.OriginX + halfWidth - webThickness) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY + halfHeight - flangeThickness - outerDepth - outerStep + filletRadius) * SharedState.DrawingScale
+        SharedState.ArcRadius = filletRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 0
         SharedState.ArcEndAngle = 90 - SharedState.LineWidth
 
         AlignPartWithQuadrants()
 
         '線4
-        SharedState.ArcCenterX = (SharedState.OriginX - baseX) * SharedState.DrawingScale
-        SharedState.ArcCenterY = (SharedState.OriginY + yShift - baseY + innerDepth + innerStep - innerRadius) * SharedState.DrawingScale
-        SharedState.ArcRadius = innerRadius * 2 * SharedState.DrawingScale
+        SharedState.ArcCenterX = (SharedState.OriginX - halfWidth) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY + halfHeight - flangeThickness + innerDepth + innerStep - edgeRadius) * SharedState.DrawingScale
+        SharedState.ArcRadius = edgeRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 180
         SharedState.ArcEndAngle = 90 - SharedState.LineWidth
 
@@ -178,7 +178,7 @@ Partial Public Class DrawingForm
         Select Case SharedState.DrawMode
             Case "jww図面"
                 ' Callers pass the radius doubled, so jww mode halves it back while VB2010 mode
-                ' keeps the doubled value. For example, outerRadius 8 with DrawingScale 1 gives
+                ' keeps the doubled value. For example, filletRadius 8 with DrawingScale 1 gives
                 ' 16, then 8 here, and a start angle of 0 moves the point 8 left and 8 down.
                 SharedState.ArcRadius = SharedState.ArcRadius / 2
                 Dim ながさ As Integer
