@@ -4,9 +4,9 @@ Partial Public Class DrawingForm
     Inherits Form
 
     ''' <summary>
-    ''' Fields are mainSize x crossSize x armLength x plate. The left side runs the full height
-    ''' and has rounded corners. The top and bottom edges have rounded ends at both sides. On
-    ''' the right, two stubs of length armLength leave the middle open.
+    ''' Fields are sectionHeight x flangeWidth x lipLength x thickness. The left side runs the full
+    ''' height and has rounded corners. The top and bottom edges have rounded ends at both sides. On
+    ''' the right, two stubs of length lipLength leave the middle open.
     ''' </summary>
     Private Sub DrawLipChannel()
         Dim int_num As Integer
@@ -16,12 +16,12 @@ Partial Public Class DrawingForm
         ' field throws IndexOutOfRangeException.
         arrext = Split(SharedState.SizeText, "x")                            '"x"を区切りに分割
         int_num = UBound(arrext)                                               '拡張データの数
-        Dim armLength, hx2, gug, plate, hy2, crossSize, hy1, previewSize As Single
+        Dim lipLength, hx2, gug, thickness, hy2, flangeWidth, hy1, previewSize As Single
         ' Val reads only the leading number of the field and returns 0 for text that is not a
-        ' number. With mainSize 0 the VB2010 scale divides by zero in Single arithmetic, which
+        ' number. With sectionHeight 0 the VB2010 scale divides by zero in Single arithmetic, which
         ' gives infinity instead of an exception.
-        Dim mainSize As Single = Val(arrext(0))
-        ' Three quarters of the preview height in pixels. The VB2010 scale fits mainSize, the
+        Dim sectionHeight As Single = Val(arrext(0))
+        ' Three quarters of the preview height in pixels. The VB2010 scale fits sectionHeight, the
         ' vertical extent, into this height. The horizontal extent hy1 plays no part in the
         ' scale.
         previewSize = previewPicture.Height * 0.75
@@ -32,28 +32,28 @@ Partial Public Class DrawingForm
                 SharedState.DrawingScale = 1
             Case "VB2010"
                 ' Rounds the scale half-up to two decimals. Height 400 gives previewSize 300;
-                ' mainSize 200 gives 1.5, and mainSize 350 gives 0.857 → 0.86. A mainSize more
-                ' than 200 times previewSize rounds the scale to 0 and collapses every
-                ' coordinate.
-                SharedState.DrawingScale = Int(previewSize / mainSize * 100 + 0.5) / 100
+                ' sectionHeight 200 gives 1.5, and sectionHeight 350 gives 0.857 → 0.86. A
+                ' sectionHeight more than 200 times previewSize rounds the scale to 0 and collapses
+                ' every coordinate.
+                SharedState.DrawingScale = Int(previewSize / sectionHeight * 100 + 0.5) / 100
             Case Else
                 ' Any other DrawMode value reaches Stop, which breaks into the debugger. The
                 ' two mode strings above must match exactly.
                 Stop
         End Select
-        crossSize = Val(arrext(1))
-        armLength = Val(arrext(2))
-        plate = Val(arrext(3))                                                 '板厚
-        ' hx1 is used on the Y axis and hy1 on the X axis, so mainSize sets the height and the
+        flangeWidth = Val(arrext(1))
+        lipLength = Val(arrext(2))
+        thickness = Val(arrext(3))                                             '板厚
+        ' hx1 is used on the Y axis and hy1 on the X axis, so sectionHeight sets the height and the
         ' second field sets the width.
-        hx1 = mainSize / 2
-        hy1 = crossSize / 2
-        hx2 = 1.5 * plate
-        ' hy2 is always hx2 + plate. Plate 9 gives hx2 13.5 and hy2 22.5. The outer edges stop
-        ' hy2 short of the outer corner, and the inner edges stop hx2 short of the inner
-        ' corner, which sits plate further in. Both sets of edges therefore end at the same
+        hx1 = sectionHeight / 2
+        hy1 = flangeWidth / 2
+        hx2 = 1.5 * thickness
+        ' hy2 is always hx2 + thickness. Thickness 9 gives hx2 13.5 and hy2 22.5. The outer edges
+        ' stop hy2 short of the outer corner, and the inner edges stop hx2 short of the inner
+        ' corner, which sits thickness further in. Both sets of edges therefore end at the same
         ' coordinate, -hy1 + hy2.
-        hy2 = 1.5 * plate + plate
+        hy2 = 1.5 * thickness + thickness
         SharedState.MarkerSize = 15
         ' BuildPointTable receives the final scale and MarkerSize, so both must be set before
         ' this call.
@@ -65,7 +65,7 @@ Partial Public Class DrawingForm
         SharedState.OriginY = 0
         SharedState.LineLabel = "中心線の1本目"
         ' The centre lines overhang the outline by 5 drawing units at each end. The overhang
-        ' is scaled with the part, so mainSize 200 gives a vertical centre line from -105 to
+        ' is scaled with the part, so sectionHeight 200 gives a vertical centre line from -105 to
         ' 105 before scaling.
         gug = 5
         SharedState.CurrentPen = New Pen(SharedState.CenterLineColor, 1)
@@ -95,7 +95,7 @@ Partial Public Class DrawingForm
         ' StartY and EndY are not reassigned here. The inner edge reuses the outer edge's Y
         ' range still held in SharedState, so reordering these blocks changes the range it
         ' gets.
-        SharedState.StartX = (SharedState.OriginX - hy1 + plate) * SharedState.DrawingScale
+        SharedState.StartX = (SharedState.OriginX - hy1 + thickness) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
         ApplyHeadMirror()
         SharedState.StartX = (SharedState.OriginX - hy1 + hy2) * SharedState.DrawingScale
@@ -103,24 +103,24 @@ Partial Public Class DrawingForm
         SharedState.StartY = (SharedState.OriginY - hx1) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
-        SharedState.StartY = (SharedState.OriginY - hx1 + plate) * SharedState.DrawingScale
+        SharedState.StartY = (SharedState.OriginY - hx1 + thickness) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
         SharedState.StartX = (SharedState.OriginX + hy1) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
         SharedState.StartY = (SharedState.OriginY - hx1 + hy2) * SharedState.DrawingScale
-        ' armLength is measured from the outer edge at y = -hx1. It must exceed hy2, or this
+        ' lipLength is measured from the outer edge at y = -hx1. It must exceed hy2, or this
         ' stub runs back into the corner gap.
-        SharedState.EndY = (SharedState.OriginY - hx1 + armLength) * SharedState.DrawingScale
+        SharedState.EndY = (SharedState.OriginY - hx1 + lipLength) * SharedState.DrawingScale
         ApplyHeadMirror()
-        SharedState.StartX = (SharedState.OriginX + hy1 - plate) * SharedState.DrawingScale
+        SharedState.StartX = (SharedState.OriginX + hy1 - thickness) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
         ApplyHeadMirror()
         SharedState.StartX = (SharedState.OriginX + hy1) * SharedState.DrawingScale
         ' Square cap closing the upper stub, joining the outer and inner edges over a width of
-        ' plate.
-        SharedState.EndX = (SharedState.OriginX + hy1 - plate) * SharedState.DrawingScale
-        SharedState.StartY = (SharedState.OriginY - hx1 + armLength) * SharedState.DrawingScale
+        ' thickness.
+        SharedState.EndX = (SharedState.OriginX + hy1 - thickness) * SharedState.DrawingScale
+        SharedState.StartY = (SharedState.OriginY - hx1 + lipLength) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
         SharedState.EntityKind = "円弧"
@@ -136,8 +136,8 @@ Partial Public Class DrawingForm
         ' pass 360 the same way.
         SharedState.ArcEndAngle = 90
         AlignPartWithOffset()
-        SharedState.ArcCenterX = (SharedState.OriginX - hy1 + plate) * SharedState.DrawingScale
-        SharedState.ArcCenterY = (SharedState.OriginY - hx1 + plate) * SharedState.DrawingScale
+        SharedState.ArcCenterX = (SharedState.OriginX - hy1 + thickness) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY - hx1 + thickness) * SharedState.DrawingScale
         SharedState.ArcRadius = hx2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 180
         SharedState.ArcEndAngle = 90
@@ -148,8 +148,8 @@ Partial Public Class DrawingForm
         SharedState.ArcStartAngle = 270
         SharedState.ArcEndAngle = 90
         AlignPartWithOffset()
-        SharedState.ArcCenterX = (SharedState.OriginX + hy1 - plate) * SharedState.DrawingScale
-        SharedState.ArcCenterY = (SharedState.OriginY - hx1 + plate) * SharedState.DrawingScale
+        SharedState.ArcCenterX = (SharedState.OriginX + hy1 - thickness) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY - hx1 + thickness) * SharedState.DrawingScale
         SharedState.ArcRadius = hx2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 270
         SharedState.ArcEndAngle = 90
@@ -158,15 +158,15 @@ Partial Public Class DrawingForm
         SharedState.StartX = (SharedState.OriginX + hy1) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
         SharedState.StartY = (SharedState.OriginY + hx1 - hy2) * SharedState.DrawingScale
-        ' The lower stubs mirror the upper ones about y = 0 and end at hx1 - armLength.
-        SharedState.EndY = (SharedState.OriginY + hx1 - armLength) * SharedState.DrawingScale
+        ' The lower stubs mirror the upper ones about y = 0 and end at hx1 - lipLength.
+        SharedState.EndY = (SharedState.OriginY + hx1 - lipLength) * SharedState.DrawingScale
         ApplyHeadMirror()
-        SharedState.StartX = (SharedState.OriginX + hy1 - plate) * SharedState.DrawingScale
+        SharedState.StartX = (SharedState.OriginX + hy1 - thickness) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
         ApplyHeadMirror()
         SharedState.StartX = (SharedState.OriginX + hy1) * SharedState.DrawingScale
-        SharedState.EndX = (SharedState.OriginX + hy1 - plate) * SharedState.DrawingScale
-        SharedState.StartY = (SharedState.OriginY + hx1 - armLength) * SharedState.DrawingScale
+        SharedState.EndX = (SharedState.OriginX + hy1 - thickness) * SharedState.DrawingScale
+        SharedState.StartY = (SharedState.OriginY + hx1 - lipLength) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
         SharedState.StartX = (SharedState.OriginX - hy1 + hy2) * SharedState.DrawingScale
@@ -174,7 +174,7 @@ Partial Public Class DrawingForm
         SharedState.StartY = (SharedState.OriginY + hx1) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
-        SharedState.StartY = (SharedState.OriginY + hx1 - plate) * SharedState.DrawingScale
+        SharedState.StartY = (SharedState.OriginY + hx1 - thickness) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
         SharedState.EntityKind = "円弧"
@@ -184,8 +184,8 @@ Partial Public Class DrawingForm
         SharedState.ArcStartAngle = 90
         SharedState.ArcEndAngle = 90
         AlignPartWithOffset()
-        SharedState.ArcCenterX = (SharedState.OriginX - hy1 + plate) * SharedState.DrawingScale
-        SharedState.ArcCenterY = (SharedState.OriginY + hx1 - plate) * SharedState.DrawingScale
+        SharedState.ArcCenterX = (SharedState.OriginX - hy1 + thickness) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY + hx1 - thickness) * SharedState.DrawingScale
         SharedState.ArcRadius = hx2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 90
         SharedState.ArcEndAngle = 90
@@ -196,8 +196,8 @@ Partial Public Class DrawingForm
         SharedState.ArcStartAngle = 0
         SharedState.ArcEndAngle = 90
         AlignPartWithOffset()
-        SharedState.ArcCenterX = (SharedState.OriginX + hy1 - plate) * SharedState.DrawingScale
-        SharedState.ArcCenterY = (SharedState.OriginY + hx1 - plate) * SharedState.DrawingScale
+        SharedState.ArcCenterX = (SharedState.OriginX + hy1 - thickness) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY + hx1 - thickness) * SharedState.DrawingScale
         SharedState.ArcRadius = hx2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 0
         SharedState.ArcEndAngle = 90
@@ -205,33 +205,33 @@ Partial Public Class DrawingForm
     End Sub
 
     ''' <summary>
-    ''' Fields are mainSize x branchSize x plate. The left side and its two corners are drawn as
-    ''' in the cross. The top and bottom edges run out to x = hy1 and end in square caps,
-    ''' leaving the right side open.
+    ''' Fields are sectionHeight x flangeWidth x thickness. The left side and its two corners are
+    ''' drawn as in the lip channel. The top and bottom edges run out to x = hy1 and end in square
+    ''' caps, leaving the right side open.
     ''' </summary>
     Private Sub DrawLightChannel()
         Dim int_num As Integer
         Dim arrext(10) As String                                               '拡張データの分割用
         arrext = Split(SharedState.SizeText, "x")                            '"x"を区切りに分割
         int_num = UBound(arrext)                                               '拡張データの数
-        Dim hx2, gug, plate, hy2, branchSize, hy1, previewSize As Single
-        Dim mainSize As Single = Val(arrext(0))
+        Dim hx2, gug, thickness, hy2, flangeWidth, hy1, previewSize As Single
+        Dim sectionHeight As Single = Val(arrext(0))
         previewSize = previewPicture.Height * 0.75
         Dim hx1 As Single
         Select Case SharedState.DrawMode                                       '縮尺
             Case "jww図面"
                 SharedState.DrawingScale = 1
             Case "VB2010"
-                SharedState.DrawingScale = Int(previewSize / mainSize * 100 + 0.5) / 100
+                SharedState.DrawingScale = Int(previewSize / sectionHeight * 100 + 0.5) / 100
             Case Else
                 Stop
         End Select
-        branchSize = Val(arrext(1))
-        plate = Val(arrext(2))                                                 '板厚
-        hx1 = mainSize / 2
-        hy1 = branchSize / 2
-        hx2 = 1.5 * plate
-        hy2 = 1.5 * plate + plate
+        flangeWidth = Val(arrext(1))
+        thickness = Val(arrext(2))                                             '板厚
+        hx1 = sectionHeight / 2
+        hy1 = flangeWidth / 2
+        hx2 = 1.5 * thickness
+        hy2 = 1.5 * thickness + thickness
         SharedState.MarkerSize = 15
         BuildPointTable(SharedState.DrawingScale, hx1, hy1, SharedState.MarkerSize)
         SharedState.OriginX = 0
@@ -260,7 +260,7 @@ Partial Public Class DrawingForm
         SharedState.StartY = (SharedState.OriginY - hx1 + hy2) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY * -1
         ApplyHeadMirror()
-        SharedState.StartX = (SharedState.OriginX - hy1 + plate) * SharedState.DrawingScale
+        SharedState.StartX = (SharedState.OriginX - hy1 + thickness) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
         ApplyHeadMirror()
         SharedState.StartX = (SharedState.OriginX - hy1 + hy2) * SharedState.DrawingScale
@@ -270,15 +270,15 @@ Partial Public Class DrawingForm
         SharedState.StartY = (SharedState.OriginY - hx1) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
-        SharedState.StartY = (SharedState.OriginY - hx1 + plate) * SharedState.DrawingScale
+        SharedState.StartY = (SharedState.OriginY - hx1 + thickness) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
         SharedState.StartX = (SharedState.OriginX + hy1) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
         SharedState.StartY = (SharedState.OriginY - hx1) * SharedState.DrawingScale
         ' Square cap at the open right end, spanning the outer and inner top edges over a
-        ' height of plate.
-        SharedState.EndY = (SharedState.OriginY - hx1 + plate) * SharedState.DrawingScale
+        ' height equal to thickness.
+        SharedState.EndY = (SharedState.OriginY - hx1 + thickness) * SharedState.DrawingScale
         ApplyHeadMirror()
         SharedState.EntityKind = "円弧"
         SharedState.ArcCenterX = (SharedState.OriginX - hy1) * SharedState.DrawingScale
@@ -287,8 +287,8 @@ Partial Public Class DrawingForm
         SharedState.ArcStartAngle = 180
         SharedState.ArcEndAngle = 90
         AlignPartWithOffset()
-        SharedState.ArcCenterX = (SharedState.OriginX - hy1 + plate) * SharedState.DrawingScale
-        SharedState.ArcCenterY = (SharedState.OriginY - hx1 + plate) * SharedState.DrawingScale
+        SharedState.ArcCenterX = (SharedState.OriginX - hy1 + thickness) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY - hx1 + thickness) * SharedState.DrawingScale
         SharedState.ArcRadius = hx2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 180
         SharedState.ArcEndAngle = 90
@@ -299,13 +299,13 @@ Partial Public Class DrawingForm
         SharedState.StartY = (SharedState.OriginY + hx1) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
-        SharedState.StartY = (SharedState.OriginY + hx1 - plate) * SharedState.DrawingScale
+        SharedState.StartY = (SharedState.OriginY + hx1 - thickness) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
         SharedState.StartX = (SharedState.OriginX + hy1) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
         SharedState.StartY = (SharedState.OriginY + hx1) * SharedState.DrawingScale
-        SharedState.EndY = (SharedState.OriginY + hx1 - plate) * SharedState.DrawingScale
+        SharedState.EndY = (SharedState.OriginY + hx1 - thickness) * SharedState.DrawingScale
         ApplyHeadMirror()
         SharedState.EntityKind = "円弧"
         SharedState.ArcCenterX = (SharedState.OriginX - hy1) * SharedState.DrawingScale
@@ -314,8 +314,8 @@ Partial Public Class DrawingForm
         SharedState.ArcStartAngle = 90
         SharedState.ArcEndAngle = 90
         AlignPartWithOffset()
-        SharedState.ArcCenterX = (SharedState.OriginX - hy1 + plate) * SharedState.DrawingScale
-        SharedState.ArcCenterY = (SharedState.OriginY + hx1 - plate) * SharedState.DrawingScale
+        SharedState.ArcCenterX = (SharedState.OriginX - hy1 + thickness) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY + hx1 - thickness) * SharedState.DrawingScale
         SharedState.ArcRadius = hx2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 90
         SharedState.ArcEndAngle = 90
@@ -323,8 +323,9 @@ Partial Public Class DrawingForm
     End Sub
 
     ''' <summary>
-    ''' Fields are mainSize x branchSize x webSize x flangeLength. The outline is a web of width
-    ''' webSize between two flanges of thickness flangeLength, with fillets where they meet.
+    ''' Fields are sectionHeight x flangeWidth x webThickness x flangeThickness. The outline is a
+    ''' web of width webThickness between two flanges of thickness flangeThickness, with fillets
+    ''' where they meet.
     ''' </summary>
     Private Sub DrawHSection()
         Dim int_num As Integer
@@ -332,28 +333,28 @@ Partial Public Class DrawingForm
         Dim arrext(10) As String                                               '拡張データの分割用
         arrext = Split(SharedState.SizeText, "x")                            '"x"を区切りに分割
         int_num = UBound(arrext)                                               '拡張データの数
-        Dim gug, branchSize, hy1, previewSize As Single
-        Dim mainSize As Single = Val(arrext(0))
+        Dim gug, flangeWidth, hy1, previewSize As Single
+        Dim sectionHeight As Single = Val(arrext(0))
         previewSize = previewPicture.Height * 0.75
-        Dim hx1, webSize, halfWeb, flangeLength As Single
+        Dim hx1, webThickness, halfWeb, flangeThickness As Single
         Select Case SharedState.DrawMode                                       '縮尺
             Case "jww図面"
                 SharedState.DrawingScale = 1
             Case "VB2010"
-                SharedState.DrawingScale = Int(previewSize / mainSize * 100 + 0.5) / 100
+                SharedState.DrawingScale = Int(previewSize / sectionHeight * 100 + 0.5) / 100
             Case Else
                 Stop
         End Select
-        branchSize = Val(arrext(1))
-        webSize = Val(arrext(2))
-        flangeLength = Val(arrext(3))
+        flangeWidth = Val(arrext(1))
+        webThickness = Val(arrext(2))
+        flangeThickness = Val(arrext(3))
         ' cornerRadius comes from the FilletRadius field (r1) of Entries(SectionNumber), not from
         ' SizeText, so that row must belong to the part being drawn. A 0 there makes the web and
         ' flange lines meet at the junctions, and the four fillet arcs get zero size.
         cornerRadius = SharedState.Entries(SharedState.SectionNumber).FilletRadius
-        hx1 = mainSize / 2
-        hy1 = branchSize / 2
-        halfWeb = webSize / 2
+        hx1 = sectionHeight / 2
+        hy1 = flangeWidth / 2
+        halfWeb = webThickness / 2
         SharedState.MarkerSize = 15
         BuildPointTable(SharedState.DrawingScale, hx1, hy1, SharedState.MarkerSize)
         SharedState.OriginX = 0
@@ -379,10 +380,9 @@ Partial Public Class DrawingForm
         SharedState.EntityKind = "直線"
         SharedState.StartX = (SharedState.OriginX - halfWeb) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
-        ' The web lines stop cornerRadius short of the inner flange face at -hx1 +
-        ' flangeLength. mainSize 300, flangeLength 9 and cornerRadius 13 run them from -128 to
-        ' 128.
-        SharedState.StartY = (SharedState.OriginY - hx1 + flangeLength + cornerRadius) * SharedState.DrawingScale
+        ' The web lines stop cornerRadius short of the inner flange face at -hx1 + flangeThickness.
+        ' sectionHeight 300, flangeThickness 9 and cornerRadius 13 run them from -128 to 128.
+        SharedState.StartY = (SharedState.OriginY - hx1 + flangeThickness + cornerRadius) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY * -1
         ApplyHeadMirror()
         SharedState.StartX = (SharedState.OriginX + halfWeb) * SharedState.DrawingScale
@@ -392,12 +392,12 @@ Partial Public Class DrawingForm
         ' The inner flange faces stop cornerRadius short of the web on each side. The four
         ' fillet arcs below close these gaps and the ones left at the web ends.
         SharedState.EndX = (SharedState.OriginX - halfWeb - cornerRadius) * SharedState.DrawingScale
-        SharedState.StartY = (SharedState.OriginY - hx1 + flangeLength) * SharedState.DrawingScale
+        SharedState.StartY = (SharedState.OriginY - hx1 + flangeThickness) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
         SharedState.StartX = (SharedState.OriginX + hy1) * SharedState.DrawingScale
         SharedState.EndX = (SharedState.OriginX + halfWeb + cornerRadius) * SharedState.DrawingScale
-        SharedState.StartY = (SharedState.OriginY - hx1 + flangeLength) * SharedState.DrawingScale
+        SharedState.StartY = (SharedState.OriginY - hx1 + flangeThickness) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
         SharedState.StartX = (SharedState.OriginX - hy1) * SharedState.DrawingScale
@@ -408,21 +408,21 @@ Partial Public Class DrawingForm
         SharedState.StartX = (SharedState.OriginX - hy1) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
         SharedState.StartY = (SharedState.OriginY - hx1) * SharedState.DrawingScale
-        SharedState.EndY = (SharedState.OriginY - hx1 + flangeLength) * SharedState.DrawingScale
+        SharedState.EndY = (SharedState.OriginY - hx1 + flangeThickness) * SharedState.DrawingScale
         ApplyHeadMirror()
         SharedState.StartX = (SharedState.OriginX + hy1) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
         SharedState.StartY = (SharedState.OriginY - hx1) * SharedState.DrawingScale
-        SharedState.EndY = (SharedState.OriginY - hx1 + flangeLength) * SharedState.DrawingScale
+        SharedState.EndY = (SharedState.OriginY - hx1 + flangeThickness) * SharedState.DrawingScale
         ApplyHeadMirror()
         SharedState.StartX = (SharedState.OriginX - hy1) * SharedState.DrawingScale
         SharedState.EndX = (SharedState.OriginX - halfWeb - cornerRadius) * SharedState.DrawingScale
-        SharedState.StartY = (SharedState.OriginY + hx1 - flangeLength) * SharedState.DrawingScale
+        SharedState.StartY = (SharedState.OriginY + hx1 - flangeThickness) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
         SharedState.StartX = (SharedState.OriginX + hy1) * SharedState.DrawingScale
         SharedState.EndX = (SharedState.OriginX + halfWeb + cornerRadius) * SharedState.DrawingScale
-        SharedState.StartY = (SharedState.OriginY + hx1 - flangeLength) * SharedState.DrawingScale
+        SharedState.StartY = (SharedState.OriginY + hx1 - flangeThickness) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
         SharedState.StartX = (SharedState.OriginX - hy1) * SharedState.DrawingScale
@@ -433,35 +433,35 @@ Partial Public Class DrawingForm
         SharedState.StartX = (SharedState.OriginX - hy1) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
         SharedState.StartY = (SharedState.OriginY + hx1) * SharedState.DrawingScale
-        SharedState.EndY = (SharedState.OriginY + hx1 - flangeLength) * SharedState.DrawingScale
+        SharedState.EndY = (SharedState.OriginY + hx1 - flangeThickness) * SharedState.DrawingScale
         ApplyHeadMirror()
         SharedState.StartX = (SharedState.OriginX + hy1) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
         SharedState.StartY = (SharedState.OriginY + hx1) * SharedState.DrawingScale
-        SharedState.EndY = (SharedState.OriginY + hx1 - flangeLength) * SharedState.DrawingScale
+        SharedState.EndY = (SharedState.OriginY + hx1 - flangeThickness) * SharedState.DrawingScale
         ApplyHeadMirror()
         SharedState.EntityKind = "円弧"
         SharedState.ArcCenterX = (SharedState.OriginX + halfWeb) * SharedState.DrawingScale
-        SharedState.ArcCenterY = (SharedState.OriginY - hx1 + flangeLength) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY - hx1 + flangeThickness) * SharedState.DrawingScale
         ' As with the plate corners, the value passed is twice the gap, here 2 × cornerRadius.
         SharedState.ArcRadius = cornerRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 180
         SharedState.ArcEndAngle = 90
         AlignPartWithOffset()
         SharedState.ArcCenterX = (SharedState.OriginX - halfWeb) * SharedState.DrawingScale
-        SharedState.ArcCenterY = (SharedState.OriginY - hx1 + flangeLength) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY - hx1 + flangeThickness) * SharedState.DrawingScale
         SharedState.ArcRadius = cornerRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 270
         SharedState.ArcEndAngle = 90
         AlignPartWithOffset()
         SharedState.ArcCenterX = (SharedState.OriginX + halfWeb) * SharedState.DrawingScale
-        SharedState.ArcCenterY = (SharedState.OriginY + hx1 - flangeLength) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY + hx1 - flangeThickness) * SharedState.DrawingScale
         SharedState.ArcRadius = cornerRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 90
         SharedState.ArcEndAngle = 90
         AlignPartWithOffset()
         SharedState.ArcCenterX = (SharedState.OriginX - halfWeb) * SharedState.DrawingScale
-        SharedState.ArcCenterY = (SharedState.OriginY + hx1 - flangeLength) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY + hx1 - flangeThickness) * SharedState.DrawingScale
         SharedState.ArcRadius = cornerRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 0
         SharedState.ArcEndAngle = 90
@@ -469,8 +469,9 @@ Partial Public Class DrawingForm
     End Sub
 
     ''' <summary>
-    ''' Fields are mainSize x branchSize x plate. The outline is like the cross, but both sides
-    ''' run the full height and all four corners are rounded. Corner offsets depend on HeadMark.
+    ''' Fields are sectionHeight x sectionWidth x thickness. The outline is like the lip channel,
+    ''' but both sides run the full height and all four corners are rounded. Corner offsets depend
+    ''' on HeadMark.
     ''' </summary>
     Private Sub DrawSquareTube()
         Dim hx2, hy2 As Single
@@ -478,34 +479,34 @@ Partial Public Class DrawingForm
         Dim arrext(10) As String                                               '拡張データの分割用
         arrext = Split(SharedState.SizeText, "x")                            '"x"を区切りに分割
         int_num = UBound(arrext)                                               '拡張データの数
-        Dim gug, plate, branchSize, hy1, previewSize As Single
-        Dim mainSize As Single = Val(arrext(0))
+        Dim gug, thickness, sectionWidth, hy1, previewSize As Single
+        Dim sectionHeight As Single = Val(arrext(0))
         previewSize = previewPicture.Height * 0.75
         Dim hx1 As Single
         Select Case SharedState.DrawMode                                       '縮尺
             Case "jww図面"
                 SharedState.DrawingScale = 1
             Case "VB2010"
-                SharedState.DrawingScale = Int(previewSize / mainSize * 100 + 0.5) / 100
+                SharedState.DrawingScale = Int(previewSize / sectionHeight * 100 + 0.5) / 100
             Case Else
                 Stop
         End Select
-        branchSize = Val(arrext(1))
-        plate = Val(arrext(2))                                                 '板厚
-        hx1 = mainSize / 2
-        hy1 = branchSize / 2
+        sectionWidth = Val(arrext(1))
+        thickness = Val(arrext(2))                                             '板厚
+        hx1 = sectionHeight / 2
+        hy1 = sectionWidth / 2
         ' A HeadMark not listed here leaves hx2 and hy2 at their default 0. The edges then run
         ' into the corners and every corner arc gets a zero size.
         Select Case SharedState.HeadMark
             Case "ﾛ", "ﾛ_JFE", "ﾛ_J_BCR"
-                hx2 = 1.5 * plate
-                hy2 = 1.5 * plate + plate
+                hx2 = 1.5 * thickness
+                hy2 = 1.5 * thickness + thickness
             Case "ﾛ_J_BCP"
-                ' Same rule as the case above, hx2 = hy2 - plate, so inner and outer edges
-                ' still end together, only with a larger offset. Plate 9 gives hy2 31.5 and
+                ' Same rule as the case above, hx2 = hy2 - thickness, so inner and outer edges
+                ' still end together, only with a larger offset. Thickness 9 gives hy2 31.5 and
                 ' hx2 22.5.
-                hy2 = 3.5 * plate
-                hx2 = hy2 - plate
+                hy2 = 3.5 * thickness
+                hx2 = hy2 - thickness
         End Select
         SharedState.MarkerSize = 15
         BuildPointTable(SharedState.DrawingScale, hx1, hy1, SharedState.MarkerSize)
@@ -535,7 +536,7 @@ Partial Public Class DrawingForm
         SharedState.StartY = (SharedState.OriginY + hx1 - hy2) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY * -1
         ApplyHeadMirror()
-        SharedState.StartX = (SharedState.OriginX - hy1 + plate) * SharedState.DrawingScale
+        SharedState.StartX = (SharedState.OriginX - hy1 + thickness) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
         ApplyHeadMirror()
         SharedState.StartX = (SharedState.OriginX - hy1 + hy2) * SharedState.DrawingScale
@@ -543,7 +544,7 @@ Partial Public Class DrawingForm
         SharedState.StartY = (SharedState.OriginY - hx1) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
-        SharedState.StartY = (SharedState.OriginY - hx1 + plate) * SharedState.DrawingScale
+        SharedState.StartY = (SharedState.OriginY - hx1 + thickness) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
         SharedState.StartX = (SharedState.OriginX + hy1) * SharedState.DrawingScale
@@ -553,7 +554,7 @@ Partial Public Class DrawingForm
         SharedState.StartY = (SharedState.OriginY + hx1 - hy2) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY * -1
         ApplyHeadMirror()
-        SharedState.StartX = (SharedState.OriginX + hy1 - plate) * SharedState.DrawingScale
+        SharedState.StartX = (SharedState.OriginX + hy1 - thickness) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
         ApplyHeadMirror()
         SharedState.EntityKind = "円弧"
@@ -563,8 +564,8 @@ Partial Public Class DrawingForm
         SharedState.ArcStartAngle = 180
         SharedState.ArcEndAngle = 90
         AlignPartWithOffset()
-        SharedState.ArcCenterX = (SharedState.OriginX - hy1 + plate) * SharedState.DrawingScale
-        SharedState.ArcCenterY = (SharedState.OriginY - hx1 + plate) * SharedState.DrawingScale
+        SharedState.ArcCenterX = (SharedState.OriginX - hy1 + thickness) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY - hx1 + thickness) * SharedState.DrawingScale
         SharedState.ArcRadius = hx2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 180
         SharedState.ArcEndAngle = 90
@@ -575,8 +576,8 @@ Partial Public Class DrawingForm
         SharedState.ArcStartAngle = 270
         SharedState.ArcEndAngle = 90
         AlignPartWithOffset()
-        SharedState.ArcCenterX = (SharedState.OriginX + hy1 - plate) * SharedState.DrawingScale
-        SharedState.ArcCenterY = (SharedState.OriginY - hx1 + plate) * SharedState.DrawingScale
+        SharedState.ArcCenterX = (SharedState.OriginX + hy1 - thickness) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY - hx1 + thickness) * SharedState.DrawingScale
         SharedState.ArcRadius = hx2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 270
         SharedState.ArcEndAngle = 90
@@ -587,7 +588,7 @@ Partial Public Class DrawingForm
         SharedState.StartY = (SharedState.OriginY + hx1) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
-        SharedState.StartY = (SharedState.OriginY + hx1 - plate) * SharedState.DrawingScale
+        SharedState.StartY = (SharedState.OriginY + hx1 - thickness) * SharedState.DrawingScale
         SharedState.EndY = SharedState.StartY
         ApplyHeadMirror()
         SharedState.EntityKind = "円弧"
@@ -597,8 +598,8 @@ Partial Public Class DrawingForm
         SharedState.ArcStartAngle = 90
         SharedState.ArcEndAngle = 90
         AlignPartWithOffset()
-        SharedState.ArcCenterX = (SharedState.OriginX - hy1 + plate) * SharedState.DrawingScale
-        SharedState.ArcCenterY = (SharedState.OriginY + hx1 - plate) * SharedState.DrawingScale
+        SharedState.ArcCenterX = (SharedState.OriginX - hy1 + thickness) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY + hx1 - thickness) * SharedState.DrawingScale
         SharedState.ArcRadius = hx2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 90
         SharedState.ArcEndAngle = 90
@@ -609,8 +610,8 @@ Partial Public Class DrawingForm
         SharedState.ArcStartAngle = 0
         SharedState.ArcEndAngle = 90
         AlignPartWithOffset()
-        SharedState.ArcCenterX = (SharedState.OriginX + hy1 - plate) * SharedState.DrawingScale
-        SharedState.ArcCenterY = (SharedState.OriginY + hx1 - plate) * SharedState.DrawingScale
+        SharedState.ArcCenterX = (SharedState.OriginX + hy1 - thickness) * SharedState.DrawingScale
+        SharedState.ArcCenterY = (SharedState.OriginY + hx1 - thickness) * SharedState.DrawingScale
         SharedState.ArcRadius = hx2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 0
         SharedState.ArcEndAngle = 90
@@ -618,31 +619,31 @@ Partial Public Class DrawingForm
     End Sub
 
     ''' <summary>
-    ''' Fields are plateWidth x plateLength, in that order. The length sets the vertical extent
-    ''' and the scale, and the width sets the horizontal one. No arcs are drawn.
+    ''' Fields are barThickness x barWidth, in that order. The width sets the vertical extent
+    ''' and the scale, and the thickness sets the horizontal one. No arcs are drawn.
     ''' </summary>
     Private Sub DrawFlatBar()
         Dim int_num As Integer
         Dim arrext(10) As String                                               '拡張データの分割用
         arrext = Split(SharedState.SizeText, "x")                            '"x"を区切りに分割
         int_num = UBound(arrext)                                               '拡張データの数
-        Dim gug, plateWidth, hy1, previewSize As Single
-        Dim plateLength As Single = Val(arrext(1))
+        Dim gug, barThickness, hy1, previewSize As Single
+        Dim barWidth As Single = Val(arrext(1))
         previewSize = previewPicture.Height * 0.75
         Dim hx1 As Single
         Select Case SharedState.DrawMode                                       '縮尺
             Case "jww図面"
                 SharedState.DrawingScale = 1
             Case "VB2010"
-                ' The scale divides by plateLength, field 1. Every other shape takes its scale
+                ' The scale divides by barWidth, field 1. Every other shape takes its scale
                 ' from field 0.
-                SharedState.DrawingScale = Int(previewSize / plateLength * 100 + 0.5) / 100
+                SharedState.DrawingScale = Int(previewSize / barWidth * 100 + 0.5) / 100
             Case Else
                 Stop
         End Select
-        plateWidth = Val(arrext(0))
-        hx1 = plateLength / 2
-        hy1 = plateWidth / 2
+        barThickness = Val(arrext(0))
+        hx1 = barWidth / 2
+        hy1 = barThickness / 2
         SharedState.MarkerSize = 15
         BuildPointTable(SharedState.DrawingScale, hx1, hy1, SharedState.MarkerSize)
         SharedState.OriginX = 0
@@ -689,8 +690,8 @@ Partial Public Class DrawingForm
     End Sub
 
     ''' <summary>
-    ''' Fields are outerSize x thickness. diameterY copies outerSize, so hx1 equals hy1 and both
-    ''' centre lines have the same length.
+    ''' Fields are outerDiameter x thickness. diameterY copies outerDiameter, so hx1 equals hy1 and
+    ''' both centre lines have the same length.
     ''' </summary>
     Private Sub DrawPipe()
         Dim int_num As Integer
@@ -698,20 +699,20 @@ Partial Public Class DrawingForm
         arrext = Split(SharedState.SizeText, "x")                            '"x"を区切りに分割
         int_num = UBound(arrext)                                               '拡張データの数
         Dim gug, diameterY, hy1, previewSize, thickness As Single
-        Dim outerSize As Single = Val(arrext(0))
+        Dim outerDiameter As Single = Val(arrext(0))
         previewSize = previewPicture.Height * 0.75
         Dim hx1 As Single
         Select Case SharedState.DrawMode                                       '縮尺
             Case "jww図面"
                 SharedState.DrawingScale = 1
             Case "VB2010"
-                SharedState.DrawingScale = Int(previewSize / outerSize * 100 + 0.5) / 100
+                SharedState.DrawingScale = Int(previewSize / outerDiameter * 100 + 0.5) / 100
             Case Else
                 Stop
         End Select
-        diameterY = outerSize
+        diameterY = outerDiameter
         thickness = Val(arrext(1))                                             '板厚
-        hx1 = outerSize / 2
+        hx1 = outerDiameter / 2
         hy1 = diameterY / 2
         SharedState.MarkerSize = 15
         BuildPointTable(SharedState.DrawingScale, hx1, hy1, SharedState.MarkerSize)
@@ -740,7 +741,7 @@ Partial Public Class DrawingForm
         ' for a part of 100.
         SharedState.ArcCenterX = hy1 * SharedState.DrawingScale
         SharedState.ArcCenterY = hx1 * SharedState.DrawingScale
-        SharedState.ArcRadius = outerSize * SharedState.DrawingScale
+        SharedState.ArcRadius = outerDiameter * SharedState.DrawingScale
         SharedState.ArcStartAngle = 0
         SharedState.ArcEndAngle = 360
 
@@ -758,10 +759,10 @@ Partial Public Class DrawingForm
 
         SharedState.ArcCenterX = (hy1 - thickness) * SharedState.DrawingScale
         SharedState.ArcCenterY = (hx1 - thickness) * SharedState.DrawingScale
-        ' Inner size is outerSize - 2 × thickness. outerSize 100 and thickness 6 give 88, with
-        ' centre values 44, the same half relation as the outer circle. A thickness of half
-        ' outerSize or more gives a zero or negative size.
-        SharedState.ArcRadius = (outerSize - 2 * thickness) * SharedState.DrawingScale
+        ' Inner size is outerDiameter - 2 × thickness. outerDiameter 100 and thickness 6 give 88,
+        ' with centre values 44, the same half relation as the outer circle. A thickness of half
+        ' outerDiameter or more gives a zero or negative size.
+        SharedState.ArcRadius = (outerDiameter - 2 * thickness) * SharedState.DrawingScale
         SharedState.ArcStartAngle = 0
         SharedState.ArcEndAngle = 360
 
@@ -777,7 +778,7 @@ Partial Public Class DrawingForm
 
     ''' <summary>
     ''' Reads only field 0, so any later fields in SizeText are ignored. Draws one circle with
-    ''' the same centre lines as the ring.
+    ''' the same centre lines as the pipe.
     ''' </summary>
     Private Sub DrawRoundBar()
         Dim int_num As Integer
@@ -785,19 +786,19 @@ Partial Public Class DrawingForm
         arrext = Split(SharedState.SizeText, "x")                            '"x"を区切りに分割
         int_num = UBound(arrext)                                               '拡張データの数
         Dim gug, diameterY, hy1, previewSize As Single
-        Dim outerSize As Single = Val(arrext(0))
+        Dim diameter As Single = Val(arrext(0))
         previewSize = previewPicture.Height * 0.75
         Dim hx1 As Single
         Select Case SharedState.DrawMode                                       '縮尺
             Case "jww図面"
                 SharedState.DrawingScale = 1
             Case "VB2010"
-                SharedState.DrawingScale = Int(previewSize / outerSize * 100 + 0.5) / 100
+                SharedState.DrawingScale = Int(previewSize / diameter * 100 + 0.5) / 100
             Case Else
                 Stop
         End Select
-        diameterY = outerSize
-        hx1 = outerSize / 2
+        diameterY = diameter
+        hx1 = diameter / 2
         hy1 = diameterY / 2
         SharedState.MarkerSize = 15
         BuildPointTable(SharedState.DrawingScale, hx1, hy1, SharedState.MarkerSize)
@@ -824,7 +825,7 @@ Partial Public Class DrawingForm
         SharedState.EntityKind = "円弧"
         SharedState.ArcCenterX = hy1 * SharedState.DrawingScale
         SharedState.ArcCenterY = hx1 * SharedState.DrawingScale
-        SharedState.ArcRadius = outerSize * SharedState.DrawingScale
+        SharedState.ArcRadius = diameter * SharedState.DrawingScale
         SharedState.ArcStartAngle = 0
         SharedState.ArcEndAngle = 360
 
