@@ -13,12 +13,12 @@ Partial Public Class DrawingForm
 		SharedState.ArcRadius = (SharedState.ArcRadius / 2)
 		
 		Dim anatax As Single
-		' The written point is the centre minus one radius. For example, CenterX 100, ArcCenterX
+		' The written point is the centre minus one radius. For example, PickedX 100, ArcCenterX
 		' 20, OffsetX 0 and a halved radius of 10 give 110.
-		anatax = SharedState.CenterX + SharedState.ArcCenterX + SharedState.OffsetX - SharedState.ArcRadius
+		anatax = SharedState.PickedX + SharedState.ArcCenterX + SharedState.OffsetX - SharedState.ArcRadius
 		
 		Dim anatay As Single
-		anatay = SharedState.CenterY + SharedState.ArcCenterY + SharedState.OffsetY - SharedState.ArcRadius
+		anatay = SharedState.PickedY + SharedState.ArcCenterY + SharedState.OffsetY - SharedState.ArcRadius
 		
 		Dim anata2 As String
 		Dim anatax2, anatay2, anataw2, anatawu2, anatawz2 As String

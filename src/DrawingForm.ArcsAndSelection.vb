@@ -114,7 +114,7 @@ Partial Public Class DrawingForm
             Case Else
                 Stop
         End Select
-        ExportWriter.RenderCurrentEntity()
+        EntityRenderer.RenderCurrentEntity()
 
     End Sub
 
@@ -169,7 +169,7 @@ Partial Public Class DrawingForm
             Case Else
                 Stop
         End Select
-        ExportWriter.RenderCurrentEntity()
+        EntityRenderer.RenderCurrentEntity()
 
 
 
@@ -230,7 +230,7 @@ Partial Public Class DrawingForm
             Case Else
                 Stop
         End Select
-        ExportWriter.RenderCurrentEntity()
+        EntityRenderer.RenderCurrentEntity()
 
 
     End Sub
@@ -297,7 +297,7 @@ Partial Public Class DrawingForm
                 joined = ""
 
                 ' Runs of spaces collapse to one so that Split yields head, X and Y. For example,
-                ' "hp1   12.5  -3" becomes "hp1 12.5 -3", giving CenterX 12.5 and CenterY -3.
+                ' "hp1   12.5  -3" becomes "hp1 12.5 -3", giving PickedX 12.5 and PickedY -3.
                 For k2 = 1 To jn
                     a1 = Mid(rowText, k2, 1)
                     Select Case a1
@@ -325,8 +325,8 @@ Partial Public Class DrawingForm
                 yText = moc(2)
 
 
-                SharedState.CenterX = Val(xText)
-                SharedState.CenterY = Val(yText)
+                SharedState.PickedX = Val(xText)
+                SharedState.PickedY = Val(yText)
                 c2 = UBound(moc)
 
             End If

@@ -34,7 +34,7 @@ Partial Public Class DrawingForm
                 ' become the centre point.
                 sk = Split(ys, " ") ' 座標分離
                 xs = sk(0) : ys1 = sk(1) : ls = sk(2)
-                SharedState.CenterX = Val(sk(3)) : SharedState.CenterY = Val(sk(4))
+                SharedState.PickedX = Val(sk(3)) : SharedState.PickedY = Val(sk(4))
                 lz = UBound(sk)
             End If
             If Mid(ys, 1, 2) = "lt" Then
@@ -54,9 +54,9 @@ Partial Public Class DrawingForm
         SharedState.OffsetX = SharedState.DrawingPoints(SharedState.PointIndex).ExportX
         SharedState.OffsetY = SharedState.DrawingPoints(SharedState.PointIndex).ExportY
         If centerCheck.Checked = False Then
-            SharedState.DrawSetting = "作図しない"
+            SharedState.CenterLineMode = "作図しない"
         Else
-            SharedState.DrawSetting = "作図する"
+            SharedState.CenterLineMode = "作図する"
         End If
         ' When checked, the values read from the "lt"/"lc" lines are used. Otherwise the two
         ' combo-box indexes are used.

@@ -75,8 +75,8 @@ Module SharedState
     Public TempLineCount As Short
     Public ReservedHandle As Object
     Public FileNumber As Object
-    Public CenterX As Double
-    Public CenterY As Double
+    Public PickedX As Double
+    Public PickedY As Double
     Public ReservedValue As Object
     Public ChosenLineColor As String
     Public CenterLinePresence As String
@@ -107,7 +107,7 @@ Module SharedState
     Public FooterText As String
     Public EntityKind As String
     Public PaperName As String
-    Public DrawSetting As String
+    Public CenterLineMode As String
     Public ArcRadius As Double
     Public ArcCenterX As Double
     Public ArcCenterY As Double
@@ -128,7 +128,7 @@ Module SharedState
     Public LineWidth As Single
 End Module
 
-Module ExportWriter
+Module EntityRenderer
     ''' <summary>
     ''' Dispatches on DrawMode and then EntityKind. Any other value reaches Stop.
     ''' </summary>
@@ -167,12 +167,12 @@ Module ExportWriter
                 PaintFlag = PaintFlag
                 Select Case EntityKind
                     Case "直線"
-                        ' Local coordinates are shifted by CenterX and OffsetX. For example,
-                        ' CenterX 100, StartX -85 and OffsetX 10 give 25.
-                        x1 = CenterX + StartX + OffsetX
-                        y1 = CenterY + StartY + OffsetY
-                        x2 = CenterX + EndX + OffsetX
-                        y2 = CenterY + EndY + OffsetY
+                        ' Local coordinates are shifted by PickedX and OffsetX. For example,
+                        ' PickedX 100, StartX -85 and OffsetX 10 give 25.
+                        x1 = PickedX + StartX + OffsetX
+                        y1 = PickedY + StartY + OffsetY
+                        x2 = PickedX + EndX + OffsetX
+                        y2 = PickedY + EndY + OffsetY
                         ' Str always writes "." as the decimal point and puts a leading space
                         ' before non-negative values, so Trim is needed. Str(25) gives " 25".
                         sx1 = Trim(Str(x1))
@@ -182,7 +182,7 @@ Module ExportWriter
                         lineText = sx1 + "   " + sy1 + "   " + sx2 + "   " + sy2
                         Select Case LineLabel
                             Case "中心線の1本目"
-                                If DrawSetting = "作図する" Then
+                                If CenterLineMode = "作図する" Then
                                     ' The first centre line writes its line type and colour before
                                     ' its coordinates.
                                     PrintLine(FileNumber, "lt" + CenterLineType)
@@ -195,7 +195,7 @@ Module ExportWriter
                                     PaintFlag = PaintFlag
                                 End If
                             Case "中心線の2本目"
-                                If DrawSetting = "作図する" Then
+                                If CenterLineMode = "作図する" Then
                                     ' The second centre line writes its coordinates and then
                                     ' switches to ShapeLineType, so the lines that follow are
                                     ' drawn in it. Reordering these calls gives lines the wrong
@@ -226,15 +226,15 @@ Module ExportWriter
                             PrintLine(FileNumber, "lc" + ColorCode)
                             PaintFlag = PaintFlag
                         End If
-                        x1 = CenterX + ArcCenterX + OffsetX
-                        y1 = CenterY + ArcCenterY + OffsetY
+                        x1 = PickedX + ArcCenterX + OffsetX
+                        y1 = PickedY + ArcCenterY + OffsetY
                         sx1 = Trim(Str(x1))
                         sy1 = Trim(Str(y1))
                         sRadius = Trim(Str(ArcRadius))
                         sStart = Trim(Str(ArcStartAngle))
                         sEnd = Trim(Str(ArcEndAngle))
                         ' Builds, for example, "ci   0   0   7.5   0   360   0     0". The arc is
-                        ' shifted by the same CenterX and OffsetX as lines.
+                        ' shifted by the same PickedX and OffsetX as lines.
                         lineText = "ci   " + sx1 + "   " + sy1 + "   "
                         lineText = lineText + sRadius + "   " + sStart + "   " + sEnd + "   "
                         lineText = lineText & "0     0"

@@ -5,9 +5,9 @@ Public Class JwwOutputTests
     ''' <summary>Runs the chosen section's routine in jww mode, centred on (1000, 2000).</summary>
     Private Function Export(ByVal f As DrawingForm, ByVal centre As String) As String()
         Dim p As String = Path.Combine(Directory.GetCurrentDirectory(), "export.txt")
-        SharedState.CenterX = 1000 : SharedState.CenterY = 2000
+        SharedState.PickedX = 1000 : SharedState.PickedY = 2000
         SharedState.OffsetX = 0 : SharedState.OffsetY = 0
-        SharedState.DrawSetting = centre
+        SharedState.CenterLineMode = centre
         SharedState.ShapeLineType = "2" : SharedState.ColorCode = "3"
         SharedState.DrawMode = "jww図面" : SharedState.ExportCount = 0
         SharedState.FileNumber = FreeFile()

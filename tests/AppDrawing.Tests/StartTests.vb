@@ -16,8 +16,8 @@ Public Class StartTests
             Assert.Equal(Color.Red.ToArgb(), f.previewPicture.BackColor.ToArgb())
             Assert.False(f.useJwwLineAttrCheck.Checked)
             Assert.Equal(New String() {"lt3", "lc4", "hp1   100 200"}, ReadLines("JWC_TEMP.txt"))
-            Assert.Equal(100.0, SharedState.CenterX)
-            Assert.Equal(200.0, SharedState.CenterY)
+            Assert.Equal(100.0, SharedState.PickedX)
+            Assert.Equal(200.0, SharedState.PickedY)
         Finally
             CloseForm(f)
         End Try
@@ -52,8 +52,8 @@ Public Class StartTests
         Dim f As DrawingForm = StartForm()
         Try
             Assert.Equal(304, ReadLines("JWC_TEMP.txt").Length)
-            Assert.Equal(300.0, SharedState.CenterX)
-            Assert.Equal(400.0, SharedState.CenterY)
+            Assert.Equal(300.0, SharedState.PickedX)
+            Assert.Equal(400.0, SharedState.PickedY)
             Assert.Equal("52 種類", f.categoryCountLabel.Text)
             Assert.Equal(513, f.bhList.Items.Count)
             f.categoryList.SelectedIndex = 1
