@@ -503,7 +503,7 @@ Partial Public Class DrawingForm
 
     End Sub
 
-    Private Sub SaveTextInputs(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles exitButton.Click
+    Private Sub SaveTextsAndExit(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles exitButton.Click
 
         ' The combo box texts are taken before cleanup, since the form is disposed on exit.
         SharedState.ChosenLineType = lineTypeCombo.Text

@@ -568,11 +568,11 @@ SALOOP:
     Private Sub OnPlaceClicked(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles placeJwwButton.Click
         ' The combo box text is copied into SharedState before exit, so the export sees what
         ' is on screen.
-        Call SaveTextValues()
+        Call SaveTextsAndExport()
         Call ExitApplication()
     End Sub
 
-    Private Sub SaveTextValues()
+    Private Sub SaveTextsAndExport()
         SharedState.ChosenLineType = lineTypeCombo.Text
         SharedState.ChosenLineColor = lineColorCombo.Text
         Call ExportJwwScript()

@@ -11,7 +11,7 @@ Partial Public Class DrawingForm
     Private Sub HandleFormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If SharedState.LastAction = "終了No" Then
 
-            Call SaveTextInputs(sender, e)
+            Call SaveTextsAndExit(sender, e)
 
         End If
     End Sub
