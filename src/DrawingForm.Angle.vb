@@ -131,7 +131,7 @@ Partial Public Class DrawingForm
 	End Sub
 	''' <summary>
 	''' Draws six straight edges and three arcs around OriginX and OriginY. Each value is scaled by
-	''' DrawingScale before ApplyHeadMirror or AlignPartWithOffset receives it.
+	''' DrawingScale before ApplyHeadMirror or DrawCornerArc receives it.
 	''' </summary>
 	Private Sub DrawAngleEdges(ByVal bh As Object, ByVal bw As Object, ByVal bt As Object, ByVal Moto4 As Object, ByVal Moto5 As Object, ByVal Moto3 As Object, ByVal Moto2 As Object)
 		'角が右の場合の通常
@@ -179,21 +179,21 @@ Partial Public Class DrawingForm
 		SharedState.ArcRadius = (Moto3 * 2) * SharedState.DrawingScale
 		SharedState.ArcStartAngle = 0
 		SharedState.ArcEndAngle = 90
-		Call AlignPartWithOffset()
+		Call DrawCornerArc()
 		
 		SharedState.ArcCenterX = (SharedState.OriginX + Moto5) * SharedState.DrawingScale
 		SharedState.ArcCenterY = (SharedState.OriginY - Moto4 + bt) * SharedState.DrawingScale
 		SharedState.ArcRadius = (Moto3 * 2) * SharedState.DrawingScale
 		SharedState.ArcStartAngle = 0
 		SharedState.ArcEndAngle = 90
-		Call AlignPartWithOffset()
+		Call DrawCornerArc()
 		
 		SharedState.ArcCenterX = (SharedState.OriginX - Moto5 + bt) * SharedState.DrawingScale
 		SharedState.ArcCenterY = (SharedState.OriginY - Moto4 + bt) * SharedState.DrawingScale
 		SharedState.ArcRadius = (Moto2 * 2) * SharedState.DrawingScale
 		SharedState.ArcStartAngle = 180
 		SharedState.ArcEndAngle = 90
-		Call AlignPartWithOffset()
+		Call DrawCornerArc()
 		
 	End Sub
 	''' <summary>
@@ -247,7 +247,7 @@ Partial Public Class DrawingForm
 		SharedState.ArcRadius = (Moto3 * 2) * SharedState.DrawingScale
 		SharedState.ArcStartAngle = 90
 		SharedState.ArcEndAngle = 90
-		Call AlignPartWithOffset()
+		Call DrawCornerArc()
 		
 		SharedState.ArcCenterX = (SharedState.OriginX - Moto5) * SharedState.DrawingScale
 		
@@ -255,14 +255,14 @@ Partial Public Class DrawingForm
 		SharedState.ArcRadius = (Moto3 * 2) * SharedState.DrawingScale
 		SharedState.ArcStartAngle = 90
 		SharedState.ArcEndAngle = 90
-		Call AlignPartWithOffset()
+		Call DrawCornerArc()
 		
 		SharedState.ArcCenterX = (SharedState.OriginX + Moto5 - bt) * SharedState.DrawingScale
 		SharedState.ArcCenterY = (SharedState.OriginY - Moto4 + bt) * SharedState.DrawingScale
 		SharedState.ArcRadius = (Moto2 * 2) * SharedState.DrawingScale
 		SharedState.ArcStartAngle = 270
 		SharedState.ArcEndAngle = 90
-		Call AlignPartWithOffset()
+		Call DrawCornerArc()
 		
     End Sub
 
@@ -328,14 +328,14 @@ Partial Public Class DrawingForm
         SharedState.ArcRadius = edgeRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 270
         SharedState.ArcEndAngle = 90
-        AlignPartWithOffset()
+        DrawCornerArc()
 
         SharedState.ArcCenterX = (SharedState.OriginX - halfWidth + thickness) * SharedState.DrawingScale
         SharedState.ArcCenterY = (SharedState.OriginY - halfHeight) * SharedState.DrawingScale
         SharedState.ArcRadius = edgeRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 270
         SharedState.ArcEndAngle = 90
-        AlignPartWithOffset()
+        DrawCornerArc()
 
         ' This is the inside bend between the inner vertical and inner horizontal faces, both of
         ' which stop filletRadius short of this centre.
@@ -344,7 +344,7 @@ Partial Public Class DrawingForm
         SharedState.ArcRadius = filletRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 90
         SharedState.ArcEndAngle = 90
-        AlignPartWithOffset()
+        DrawCornerArc()
 
     End Sub
 
@@ -399,21 +399,21 @@ Partial Public Class DrawingForm
         SharedState.ArcRadius = edgeRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 180
         SharedState.ArcEndAngle = 90
-        AlignPartWithOffset()
+        DrawCornerArc()
 
         SharedState.ArcCenterX = (SharedState.OriginX + halfWidth - thickness) * SharedState.DrawingScale
         SharedState.ArcCenterY = (SharedState.OriginY - halfHeight) * SharedState.DrawingScale
         SharedState.ArcRadius = edgeRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 180
         SharedState.ArcEndAngle = 90
-        AlignPartWithOffset()
+        DrawCornerArc()
 
         SharedState.ArcCenterX = (SharedState.OriginX + halfWidth - thickness) * SharedState.DrawingScale
         SharedState.ArcCenterY = (SharedState.OriginY + halfHeight - thickness) * SharedState.DrawingScale
         SharedState.ArcRadius = filletRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 0
         SharedState.ArcEndAngle = 90
-        AlignPartWithOffset()
+        DrawCornerArc()
 
     End Sub
 

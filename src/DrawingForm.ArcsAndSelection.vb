@@ -12,18 +12,18 @@ Partial Public Class DrawingForm
         '線1
         SharedState.EntityKind = "円弧"
 
-        ' This point is a corner, not the arc center. AlignPartWithQuadrants moves it by the
+        ' This point is a corner, not the arc center. DrawTaperedCornerArc moves it by the
         ' radius in a direction set by the start angle.
         SharedState.ArcCenterX = (SharedState.OriginX - halfWidth + webThickness) * SharedState.DrawingScale
         SharedState.ArcCenterY = (SharedState.OriginY - halfHeight + flangeThickness + outerDepth + outerStep - filletRadius) * SharedState.DrawingScale
 
-        ' The radius is doubled on purpose, because AlignPartWithQuadrants halves it again in jww
+        ' The radius is doubled on purpose, because DrawTaperedCornerArc halves it again in jww
         ' mode.
         SharedState.ArcRadius = filletRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 180
         SharedState.ArcEndAngle = 90 - SharedState.LineWidth
 
-        AlignPartWithQuadrants()
+        DrawTaperedCornerArc()
         '線2
         SharedState.ArcCenterX = (SharedState.OriginX + halfWidth) * SharedState.DrawingScale
         SharedState.ArcCenterY = (SharedState.OriginY - halfHeight + flangeThickness - innerDepth - innerStep + edgeRadius) * SharedState.DrawingScale
@@ -31,7 +31,7 @@ Partial Public Class DrawingForm
         SharedState.ArcStartAngle = 0
         SharedState.ArcEndAngle = 90 - SharedState.LineWidth
 
-        AlignPartWithQuadrants()
+        DrawTaperedCornerArc()
         '線3
         SharedState.EntityKind = "円弧"
 
@@ -41,7 +41,7 @@ Partial Public Class DrawingForm
         SharedState.ArcStartAngle = 90 + SharedState.LineWidth
         SharedState.ArcEndAngle = 82
 
-        AlignPartWithQuadrants()
+        DrawTaperedCornerArc()
 
         '線4
         SharedState.ArcCenterX = (SharedState.OriginX + halfWidth) * SharedState.DrawingScale
@@ -50,7 +50,7 @@ Partial Public Class DrawingForm
         SharedState.ArcStartAngle = 270 + SharedState.LineWidth
         SharedState.ArcEndAngle = 82
 
-        AlignPartWithQuadrants()
+        DrawTaperedCornerArc()
 
     End Sub
 
@@ -67,7 +67,7 @@ Partial Public Class DrawingForm
         SharedState.ArcRadius = filletRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 270 + SharedState.LineWidth
         SharedState.ArcEndAngle = 82
-        AlignPartWithQuadrants()
+        DrawTaperedCornerArc()
         '線2
         SharedState.ArcCenterX = (SharedState.OriginX - halfWidth) * SharedState.DrawingScale
         SharedState.ArcCenterY = (SharedState.OriginY - halfHeight + flangeThickness - innerDepth - innerStep + edgeRadius) * SharedState.DrawingScale
@@ -75,7 +75,7 @@ Partial Public Class DrawingForm
         SharedState.ArcStartAngle = 90 + SharedState.LineWidth
         SharedState.ArcEndAngle = 82
 
-        AlignPartWithQuadrants()
+        DrawTaperedCornerArc()
         '線3
         SharedState.EntityKind = "円弧"
 
@@ -85,7 +85,7 @@ Partial Public Class DrawingForm
         SharedState.ArcStartAngle = 0
         SharedState.ArcEndAngle = 90 - SharedState.LineWidth
 
-        AlignPartWithQuadrants()
+        DrawTaperedCornerArc()
 
         '線4
         SharedState.ArcCenterX = (SharedState.OriginX - halfWidth) * SharedState.DrawingScale
@@ -94,7 +94,7 @@ Partial Public Class DrawingForm
         SharedState.ArcStartAngle = 180
         SharedState.ArcEndAngle = 90 - SharedState.LineWidth
 
-        AlignPartWithQuadrants()
+        DrawTaperedCornerArc()
 
     End Sub
 
@@ -119,12 +119,12 @@ Partial Public Class DrawingForm
     End Sub
 
 
-    Private Sub AlignPartWithOffset()
+    Private Sub DrawCornerArc()
         Select Case SharedState.DrawMode
             Case "jww図面"
                 SharedState.ArcRadius = SharedState.ArcRadius / 2
                 ' These bands are only 10 degrees either side, narrower than in
-                ' AlignPartWithQuadrants. When one matches in jww mode, the end angle becomes the
+                ' DrawTaperedCornerArc. When one matches in jww mode, the end angle becomes the
                 ' next quarter.
                 Select Case SharedState.ArcStartAngle
                     Case 0 To 10, 350 To 360
@@ -174,7 +174,7 @@ Partial Public Class DrawingForm
 
 
     End Sub
-    Private Sub AlignPartWithQuadrants()
+    Private Sub DrawTaperedCornerArc()
         Select Case SharedState.DrawMode
             Case "jww図面"
                 ' Callers pass the radius doubled, so jww mode halves it back while VB2010 mode
@@ -497,9 +497,9 @@ Partial Public Class DrawingForm
         SharedState.ArcStartAngle = 0
         SharedState.ArcEndAngle = 360
 
-        ' The pen is set before AlignPartWithOffset, which renders the entity.
+        ' The pen is set before DrawCornerArc, which renders the entity.
         SharedState.CurrentPen = New Pen(SharedState.PointColor, 1)
-        AlignPartWithOffset()
+        DrawCornerArc()
 
     End Sub
 

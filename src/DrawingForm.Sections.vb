@@ -135,25 +135,25 @@ Partial Public Class DrawingForm
         ' 270, 90 and 0, so it is used as a sweep, not an end angle. The full circles below
         ' pass 360 the same way.
         SharedState.ArcEndAngle = 90
-        AlignPartWithOffset()
+        DrawCornerArc()
         SharedState.ArcCenterX = (SharedState.OriginX - hy1 + thickness) * SharedState.DrawingScale
         SharedState.ArcCenterY = (SharedState.OriginY - hx1 + thickness) * SharedState.DrawingScale
         SharedState.ArcRadius = hx2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 180
         SharedState.ArcEndAngle = 90
-        AlignPartWithOffset()
+        DrawCornerArc()
         SharedState.ArcCenterX = (SharedState.OriginX + hy1) * SharedState.DrawingScale
         SharedState.ArcCenterY = (SharedState.OriginY - hx1) * SharedState.DrawingScale
         SharedState.ArcRadius = hy2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 270
         SharedState.ArcEndAngle = 90
-        AlignPartWithOffset()
+        DrawCornerArc()
         SharedState.ArcCenterX = (SharedState.OriginX + hy1 - thickness) * SharedState.DrawingScale
         SharedState.ArcCenterY = (SharedState.OriginY - hx1 + thickness) * SharedState.DrawingScale
         SharedState.ArcRadius = hx2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 270
         SharedState.ArcEndAngle = 90
-        AlignPartWithOffset()
+        DrawCornerArc()
         SharedState.EntityKind = "直線"
         SharedState.StartX = (SharedState.OriginX + hy1) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX
@@ -183,25 +183,25 @@ Partial Public Class DrawingForm
         SharedState.ArcRadius = hy2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 90
         SharedState.ArcEndAngle = 90
-        AlignPartWithOffset()
+        DrawCornerArc()
         SharedState.ArcCenterX = (SharedState.OriginX - hy1 + thickness) * SharedState.DrawingScale
         SharedState.ArcCenterY = (SharedState.OriginY + hx1 - thickness) * SharedState.DrawingScale
         SharedState.ArcRadius = hx2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 90
         SharedState.ArcEndAngle = 90
-        AlignPartWithOffset()
+        DrawCornerArc()
         SharedState.ArcCenterX = (SharedState.OriginX + hy1) * SharedState.DrawingScale
         SharedState.ArcCenterY = (SharedState.OriginY + hx1) * SharedState.DrawingScale
         SharedState.ArcRadius = hy2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 0
         SharedState.ArcEndAngle = 90
-        AlignPartWithOffset()
+        DrawCornerArc()
         SharedState.ArcCenterX = (SharedState.OriginX + hy1 - thickness) * SharedState.DrawingScale
         SharedState.ArcCenterY = (SharedState.OriginY + hx1 - thickness) * SharedState.DrawingScale
         SharedState.ArcRadius = hx2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 0
         SharedState.ArcEndAngle = 90
-        AlignPartWithOffset()
+        DrawCornerArc()
     End Sub
 
     ''' <summary>
@@ -286,13 +286,13 @@ Partial Public Class DrawingForm
         SharedState.ArcRadius = hy2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 180
         SharedState.ArcEndAngle = 90
-        AlignPartWithOffset()
+        DrawCornerArc()
         SharedState.ArcCenterX = (SharedState.OriginX - hy1 + thickness) * SharedState.DrawingScale
         SharedState.ArcCenterY = (SharedState.OriginY - hx1 + thickness) * SharedState.DrawingScale
         SharedState.ArcRadius = hx2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 180
         SharedState.ArcEndAngle = 90
-        AlignPartWithOffset()
+        DrawCornerArc()
         SharedState.EntityKind = "直線"
         SharedState.StartX = (SharedState.OriginX - hy1 + hy2) * SharedState.DrawingScale
         SharedState.EndX = (SharedState.OriginX + hy1) * SharedState.DrawingScale
@@ -313,13 +313,13 @@ Partial Public Class DrawingForm
         SharedState.ArcRadius = hy2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 90
         SharedState.ArcEndAngle = 90
-        AlignPartWithOffset()
+        DrawCornerArc()
         SharedState.ArcCenterX = (SharedState.OriginX - hy1 + thickness) * SharedState.DrawingScale
         SharedState.ArcCenterY = (SharedState.OriginY + hx1 - thickness) * SharedState.DrawingScale
         SharedState.ArcRadius = hx2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 90
         SharedState.ArcEndAngle = 90
-        AlignPartWithOffset()
+        DrawCornerArc()
     End Sub
 
     ''' <summary>
@@ -447,25 +447,25 @@ Partial Public Class DrawingForm
         SharedState.ArcRadius = cornerRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 180
         SharedState.ArcEndAngle = 90
-        AlignPartWithOffset()
+        DrawCornerArc()
         SharedState.ArcCenterX = (SharedState.OriginX - halfWeb) * SharedState.DrawingScale
         SharedState.ArcCenterY = (SharedState.OriginY - hx1 + flangeThickness) * SharedState.DrawingScale
         SharedState.ArcRadius = cornerRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 270
         SharedState.ArcEndAngle = 90
-        AlignPartWithOffset()
+        DrawCornerArc()
         SharedState.ArcCenterX = (SharedState.OriginX + halfWeb) * SharedState.DrawingScale
         SharedState.ArcCenterY = (SharedState.OriginY + hx1 - flangeThickness) * SharedState.DrawingScale
         SharedState.ArcRadius = cornerRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 90
         SharedState.ArcEndAngle = 90
-        AlignPartWithOffset()
+        DrawCornerArc()
         SharedState.ArcCenterX = (SharedState.OriginX - halfWeb) * SharedState.DrawingScale
         SharedState.ArcCenterY = (SharedState.OriginY + hx1 - flangeThickness) * SharedState.DrawingScale
         SharedState.ArcRadius = cornerRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 0
         SharedState.ArcEndAngle = 90
-        AlignPartWithOffset()
+        DrawCornerArc()
     End Sub
 
     ''' <summary>
@@ -563,25 +563,25 @@ Partial Public Class DrawingForm
         SharedState.ArcRadius = hy2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 180
         SharedState.ArcEndAngle = 90
-        AlignPartWithOffset()
+        DrawCornerArc()
         SharedState.ArcCenterX = (SharedState.OriginX - hy1 + thickness) * SharedState.DrawingScale
         SharedState.ArcCenterY = (SharedState.OriginY - hx1 + thickness) * SharedState.DrawingScale
         SharedState.ArcRadius = hx2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 180
         SharedState.ArcEndAngle = 90
-        AlignPartWithOffset()
+        DrawCornerArc()
         SharedState.ArcCenterX = (SharedState.OriginX + hy1) * SharedState.DrawingScale
         SharedState.ArcCenterY = (SharedState.OriginY - hx1) * SharedState.DrawingScale
         SharedState.ArcRadius = hy2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 270
         SharedState.ArcEndAngle = 90
-        AlignPartWithOffset()
+        DrawCornerArc()
         SharedState.ArcCenterX = (SharedState.OriginX + hy1 - thickness) * SharedState.DrawingScale
         SharedState.ArcCenterY = (SharedState.OriginY - hx1 + thickness) * SharedState.DrawingScale
         SharedState.ArcRadius = hx2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 270
         SharedState.ArcEndAngle = 90
-        AlignPartWithOffset()
+        DrawCornerArc()
         SharedState.EntityKind = "直線"
         SharedState.StartX = (SharedState.OriginX - hy1 + hy2) * SharedState.DrawingScale
         SharedState.EndX = SharedState.StartX * -1
@@ -597,25 +597,25 @@ Partial Public Class DrawingForm
         SharedState.ArcRadius = hy2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 90
         SharedState.ArcEndAngle = 90
-        AlignPartWithOffset()
+        DrawCornerArc()
         SharedState.ArcCenterX = (SharedState.OriginX - hy1 + thickness) * SharedState.DrawingScale
         SharedState.ArcCenterY = (SharedState.OriginY + hx1 - thickness) * SharedState.DrawingScale
         SharedState.ArcRadius = hx2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 90
         SharedState.ArcEndAngle = 90
-        AlignPartWithOffset()
+        DrawCornerArc()
         SharedState.ArcCenterX = (SharedState.OriginX + hy1) * SharedState.DrawingScale
         SharedState.ArcCenterY = (SharedState.OriginY + hx1) * SharedState.DrawingScale
         SharedState.ArcRadius = hy2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 0
         SharedState.ArcEndAngle = 90
-        AlignPartWithOffset()
+        DrawCornerArc()
         SharedState.ArcCenterX = (SharedState.OriginX + hy1 - thickness) * SharedState.DrawingScale
         SharedState.ArcCenterY = (SharedState.OriginY + hx1 - thickness) * SharedState.DrawingScale
         SharedState.ArcRadius = hx2 * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 0
         SharedState.ArcEndAngle = 90
-        AlignPartWithOffset()
+        DrawCornerArc()
     End Sub
 
     ''' <summary>
@@ -746,13 +746,13 @@ Partial Public Class DrawingForm
         SharedState.ArcEndAngle = 360
 
         ' Full circles are dispatched by mode, unlike the corner arcs of the other shapes,
-        ' which always go to AlignPartWithOffset. A new mode string must be added here as well
+        ' which always go to DrawCornerArc. A new mode string must be added here as well
         ' as in the scale selection above.
         Select Case SharedState.DrawMode
             Case "VB2010"
-                AlignPartWithOffset()       'VB2010・描画前
+                DrawCornerArc()             'VB2010・描画前
             Case "jww図面"
-                PrintArcLine()          'jww図面・描画前
+                PrintArcLine()              'jww図面・描画前
             Case Else
                 Stop
         End Select
@@ -768,9 +768,9 @@ Partial Public Class DrawingForm
 
         Select Case SharedState.DrawMode
             Case "VB2010"
-                AlignPartWithOffset()       'VB2010・描画前
+                DrawCornerArc()             'VB2010・描画前
             Case "jww図面"
-                PrintArcLine()          'jww図面・描画前
+                PrintArcLine()              'jww図面・描画前
             Case Else
                 Stop
         End Select
@@ -831,9 +831,9 @@ Partial Public Class DrawingForm
 
         Select Case SharedState.DrawMode
             Case "VB2010"
-                AlignPartWithOffset()       'VB2010・描画前
+                DrawCornerArc()             'VB2010・描画前
             Case "jww図面"
-                PrintArcLine()          'jww図面・描画前
+                PrintArcLine()              'jww図面・描画前
             Case Else
                 Stop
         End Select

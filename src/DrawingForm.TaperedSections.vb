@@ -242,7 +242,7 @@ Partial Public Class DrawingForm
         SharedState.ArcRadius = filletRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 270 + SharedState.LineWidth
         SharedState.ArcEndAngle = 82
-        AlignPartWithQuadrants()
+        DrawTaperedCornerArc()
 
         '右上
         SharedState.ArcCenterX = (SharedState.OriginX + halfWeb) * SharedState.DrawingScale
@@ -250,7 +250,7 @@ Partial Public Class DrawingForm
         SharedState.ArcRadius = filletRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 180
         SharedState.ArcEndAngle = 90 - SharedState.LineWidth
-        AlignPartWithQuadrants()
+        DrawTaperedCornerArc()
 
         '左上の傾き
         SharedState.ArcCenterX = (SharedState.OriginX - halfWidth) * SharedState.DrawingScale
@@ -262,7 +262,7 @@ Partial Public Class DrawingForm
         ' 82 is 90 minus the 8-degree taper written as a literal, so it does not follow a change
         ' to LineWidth the way ArcStartAngle does.
         SharedState.ArcEndAngle = 82
-        AlignPartWithQuadrants()
+        DrawTaperedCornerArc()
 
         '右上の傾き
         SharedState.ArcCenterX = (SharedState.OriginX + halfWidth) * SharedState.DrawingScale
@@ -270,7 +270,7 @@ Partial Public Class DrawingForm
         SharedState.ArcRadius = edgeRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 0
         SharedState.ArcEndAngle = 90 - SharedState.LineWidth
-        AlignPartWithQuadrants()
+        DrawTaperedCornerArc()
 
 
         SharedState.EntityKind = "円弧"
@@ -281,7 +281,7 @@ Partial Public Class DrawingForm
         SharedState.ArcRadius = filletRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 0
         SharedState.ArcEndAngle = 90 - SharedState.LineWidth
-        AlignPartWithQuadrants()
+        DrawTaperedCornerArc()
 
         '右下
         SharedState.ArcCenterX = (SharedState.OriginX + halfWeb) * SharedState.DrawingScale
@@ -289,7 +289,7 @@ Partial Public Class DrawingForm
         SharedState.ArcRadius = filletRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 90 + SharedState.LineWidth
         SharedState.ArcEndAngle = 82
-        AlignPartWithQuadrants()
+        DrawTaperedCornerArc()
 
         '左下の傾き
         SharedState.ArcCenterX = (SharedState.OriginX - halfWidth) * SharedState.DrawingScale
@@ -297,7 +297,7 @@ Partial Public Class DrawingForm
         SharedState.ArcRadius = edgeRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 180
         SharedState.ArcEndAngle = 90 - SharedState.LineWidth
-        AlignPartWithQuadrants()
+        DrawTaperedCornerArc()
 
         '右下の傾き
         SharedState.ArcCenterX = (SharedState.OriginX + halfWidth) * SharedState.DrawingScale
@@ -305,7 +305,7 @@ Partial Public Class DrawingForm
         SharedState.ArcRadius = edgeRadius * 2 * SharedState.DrawingScale
         SharedState.ArcStartAngle = 270 + SharedState.LineWidth
         SharedState.ArcEndAngle = 82
-        AlignPartWithQuadrants()
+        DrawTaperedCornerArc()
 
     End Sub
 
